@@ -453,7 +453,7 @@ Public Structure gs_Text
         Dim FontBrush As Brush = Nothing
         Dim blackBrush As Brush
         Dim resultPanelBmp As Bitmap
-        Dim resultPanelMetaImage As Metafile
+        Dim resultPanelMetaImage As Image
         Dim resultPanelMetaMs As MemoryStream
 
         'brush
@@ -589,6 +589,8 @@ Public Structure gs_Text
                                             New Rectangle(0, 0, returnWidth, returnHeight), _
                                             MetafileFrameUnit.Pixel, _
                                             EmfType.EmfPlusDual)
+        ' libgdiplus (Mono) records nothing into a Metafile, so there the view image is a bitmap.
+        If System.Type.GetType("Mono.Runtime") IsNot Nothing Then resultPanelMetaImage = New Bitmap(returnWidth, returnHeight)
         g = Graphics.FromImage(resultPanelMetaImage)
 
         subG.ReleaseHdc(subBmpHDC)
@@ -698,12 +700,13 @@ Public Structure gs_Text
         subG = Graphics.FromImage(subBmp)
         subDC = subG.GetHdc()
 
-        Dim subMetaImage As New Imaging.Metafile(subDC, _
+        Dim subMetaImage As Image = New Imaging.Metafile(subDC, _
     New Rectangle(0, 0, _
                   PanelImageWidth, _
                   PanelImageHeight), _
     MetafileFrameUnit.Pixel, _
     EmfType.EmfPlusDual)
+        If System.Type.GetType("Mono.Runtime") IsNot Nothing Then subMetaImage = New Bitmap(PanelImageWidth, PanelImageHeight)
 
         g = Graphics.FromImage(subMetaImage)
 

@@ -203,4 +203,25 @@ Public Class GeometryHelper
 
 #End Region
 
+#Region "回転"
+
+    ''' <summary>
+    ''' Turns point about centre by angle degrees, clockwise on the screen (Y grows downward) as
+    ''' Graphics.RotateTransform does.
+    ''' </summary>
+    Friend Shared Function TryRotatePoint(ByVal centre As Point, ByVal point As Point, ByVal angle As Double, ByRef result As Point) As Boolean
+        Try
+            Dim radian As Double = angle * Math.PI / 180
+            Dim dx As Double = point.X - centre.X
+            Dim dy As Double = point.Y - centre.Y
+            result = New Point(CInt(centre.X + dx * Math.Cos(radian) - dy * Math.Sin(radian)), _
+                               CInt(centre.Y + dx * Math.Sin(radian) + dy * Math.Cos(radian)))
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+#End Region
+
 End Class

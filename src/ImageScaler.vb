@@ -1,0 +1,102 @@
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Imaging
+Imports System.Runtime.InteropServices
+
+''' <summary>
+''' Blur and resize for the canvas picture menu and for dropped stamps. Each call returns a new
+''' image and leaves the source as it was.
+''' </summary>
+Module ImageScaler
+
+    ''' <summary>
+    ''' Box blur: every pixel becomes the mean of the square of the given radius around it, run as
+    ''' a horizontal and then a vertical pass.
+    ''' </summary>
+    Public Function Blur(ByVal source As Image, ByVal radius As Integer) As Image
+        Dim result As New Bitmap(source.Width, source.Height, PixelFormat.Format32bppArgb)
+        Using g As Graphics = Graphics.FromImage(result)
+            g.DrawImage(source, New Rectangle(0, 0, source.Width, source.Height))
+        End Using
+        Dim rect As New Rectangle(0, 0, result.Width, result.Height)
+        Dim data As BitmapData = result.LockBits(rect, ImageLockMode.ReadWrite, PixelFormat.Format32bppArgb)
+        Dim pixels(result.Width * result.Height - 1) As Integer
+        Marshal.Copy(data.Scan0, pixels, 0, pixels.Length)
+        pixels = BoxPass(pixels, result.Width, result.Height, radius, 1, result.Width)
+        pixels = BoxPass(pixels, result.Height, result.Width, radius, result.Width, 1)
+        Marshal.Copy(pixels, 0, data.Scan0, pixels.Length)
+        result.UnlockBits(data)
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' A strong blur for large radii: the picture is shrunk by the radius and drawn back at its
+    ''' size with smoothing.
+    ''' </summary>
+    Public Function BlurLarge(ByVal source As Image, ByVal radius As Integer) As Image
+        Dim small As New Bitmap(Math.Max(1, source.Width \ radius), Math.Max(1, source.Height \ radius))
+        Using g As Graphics = Graphics.FromImage(small)
+            g.InterpolationMode = InterpolationMode.HighQualityBilinear
+            g.DrawImage(source, New Rectangle(0, 0, small.Width, small.Height))
+        End Using
+        Dim result As New Bitmap(source.Width, source.Height)
+        Using g As Graphics = Graphics.FromImage(result)
+            g.InterpolationMode = InterpolationMode.HighQualityBilinear
+            g.PixelOffsetMode = PixelOffsetMode.Half
+            g.DrawImage(small, New Rectangle(0, 0, result.Width, result.Height))
+        End Using
+        small.Dispose()
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' A copy of the picture scaled to fit inside maxWidth by maxHeight with its proportions kept.
+    ''' </summary>
+    Public Function ResizeToFit(ByVal source As Image, ByVal maxWidth As Integer, ByVal maxHeight As Integer) As Image
+        Dim rate As Double = Math.Min(maxWidth / source.Width, maxHeight / source.Height)
+        Dim result As New Bitmap(Math.Max(1, CInt(source.Width * rate)), Math.Max(1, CInt(source.Height * rate)))
+        Using g As Graphics = Graphics.FromImage(result)
+            g.InterpolationMode = InterpolationMode.HighQualityBicubic
+            g.DrawImage(source, New Rectangle(0, 0, result.Width, result.Height))
+        End Using
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Averages each line of pixels over a window of 2·radius+1; lines run with the given strides
+    ''' and the window is clamped at the ends.
+    ''' </summary>
+    Private Function BoxPass(ByVal pixels() As Integer, ByVal length As Integer, ByVal lines As Integer, ByVal radius As Integer, ByVal stepAlong As Integer, ByVal stepAcross As Integer) As Integer()
+        Dim output(pixels.Length - 1) As Integer
+        For line As Integer = 0 To lines - 1
+            Dim start As Integer = line * stepAcross
+            Dim sums(3) As Long
+            Dim count As Integer = 0
+            For i As Integer = 0 To Math.Min(radius, length - 1)
+                AddPixel(sums, pixels(start + i * stepAlong), 1)
+                count += 1
+            Next
+            For i As Integer = 0 To length - 1
+                output(start + i * stepAlong) = ((CInt(sums(0) \ count) << 24) Or (CInt(sums(1) \ count) << 16) Or (CInt(sums(2) \ count) << 8) Or CInt(sums(3) \ count))
+                Dim leaving As Integer = i - radius
+                If leaving >= 0 Then
+                    AddPixel(sums, pixels(start + leaving * stepAlong), -1)
+                    count -= 1
+                End If
+                Dim entering As Integer = i + radius + 1
+                If entering < length Then
+                    AddPixel(sums, pixels(start + entering * stepAlong), 1)
+                    count += 1
+                End If
+            Next
+        Next
+        Return output
+    End Function
+
+    Private Sub AddPixel(ByVal sums() As Long, ByVal argb As Integer, ByVal sign As Integer)
+        sums(0) += sign * ((argb >> 24) And &HFF)
+        sums(1) += sign * ((argb >> 16) And &HFF)
+        sums(2) += sign * ((argb >> 8) And &HFF)
+        sums(3) += sign * (argb And &HFF)
+    End Sub
+
+End Module
