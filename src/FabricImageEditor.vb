@@ -35,14 +35,28 @@ Partial Class FabricImageEditor
     Private me_KeyPress As Boolean = False
     Private mb_KeyRedraw As Boolean
 
+    ' ドラッグの開始点・終了点（画像ピクセル）
+    Private mp_DragStart As Point
+    Private mp_DragEnd As Point
+    ' ドラッグ開始時の編集対象の複製（用紙枠は角度 0 の仮のスタンプ）
+    Private mo_DragOriginal As c_Item = Nothing
+    ' Ctrl+移動で落とされるコピー（ドラッグ中のみ）
+    Private mo_CopyItem As c_Item = Nothing
+
     Private mo_SnapshotImage As Image = Nothing
     Private mo_SnapshotPreview As Image = Nothing
     Private mo_SnapshotStream As MemoryStream = Nothing
+
+    ' テンキー配置の番号（7 8 9 / 4 5 6 / 1 2 3、0 = 回転）ごとのハンドル
+    Private Shared ReadOnly ma_HandleKinds() As EditorState.Selection.HandleKind = {EditorState.Selection.HandleKind.Rotate, EditorState.Selection.HandleKind.BottomLeft, EditorState.Selection.HandleKind.Bottom, EditorState.Selection.HandleKind.BottomRight, EditorState.Selection.HandleKind.Left, EditorState.Selection.HandleKind.Center2, EditorState.Selection.HandleKind.Right, EditorState.Selection.HandleKind.TopLeft, EditorState.Selection.HandleKind.Top, EditorState.Selection.HandleKind.TopRight}
 #End Region
 
-    Friend Event ImageAction As ActionEventHandler
-    Friend Event ImageMouseAction As MouseActionHandler
-    Friend Event ImageDoubleClick As NotifyEventHandler
+    ' ContentChanged: once per committed change (move, resize, rotate, copy) of a stamp or the frame.
+    ' CanvasClick: on every mouse button press on the canvas.
+    ' ToolClick: a double-click on a selected stamp.
+    Friend Event ContentChanged As ActionEventHandler
+    Friend Event CanvasClick As MouseActionHandler
+    Friend Event ToolClick As NotifyEventHandler
 
 #Region " Friend Properties "
     Friend ReadOnly Property StartPoint() As Point
@@ -131,7 +145,24 @@ Partial Class FabricImageEditor
             End If
         End With
     End Sub
+
+    ''' <summary>
+    ''' Draws the background through the preview brush, so the picture menu's adjustments show, and
+    ''' every stamp from the back (1) to the front (Count), in picture pixels: no scale, no dimming
+    ''' and no handles. Export and print set their own transform (the paper's offset) first.
+    ''' </summary>
+    Friend Sub DrawDocument(ByVal g As Graphics)
+        g.FillRectangle(ms_State.PreviewBrush, New Rectangle(Point.Empty, AppState.Document.CurrentImage.Size))
+        For i As Integer = 1 To AppState.Document.Items.Count
+            Call DrawItem(g, AppState.Document.Items(i))
+        Next
+    End Sub
 #End Region
+
+    ' ドラッグの開始点（False）・終了点（True）、画像ピクセル。終了点はマウスを最後に離した位置か今のポインタ位置
+    Private Function GetDragPoint(ByVal isEnd As Boolean) As Point
+        Return If(isEnd, mp_DragEnd, mp_DragStart)
+    End Function
 
 #Region " Private Methods（Sub) "
     ''' <summary>
@@ -192,6 +223,208 @@ Partial Class FabricImageEditor
             End Select
         End If
     End Sub
+
+    Private Sub FabricImageEditor_PreviewKeyDown(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs)
+        ' Shift, Ctrl and Alt go on to KeyDown as input keys, not as dialog or menu keys.
+        Select Case e.KeyCode
+            Case Keys.ShiftKey, Keys.ControlKey, Keys.Menu
+                e.IsInputKey = True
+        End Select
+    End Sub
+#End Region
+
+#Region " マウス操作 "
+    Private Sub Pic1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        RaiseEvent CanvasClick(sender, e)
+        If Not AppState.Document.HasImage Then Exit Sub
+
+        ' キーによる再描画（KeyDown/KeyUp）がこのコントロールに届くように
+        Me.Focus()
+        Call Me.UpdateScale()
+        ms_State.LastMouse = e
+        ms_State.ActiveSelection.Origin = e.Location
+        ms_State.Pointer.Location = e.Location
+        mp_DragStart = ToPicturePoint(e.Location)
+        mp_DragEnd = mp_DragStart
+        ' 右クリックのメニュー：用紙枠の外は画像メニュー、内はスタンプメニュー（MainForm が設定する ContextMenuStrip）
+        Me.pic1.ContextMenuStrip = If(New Rectangle(AppState.Document.PaperPosPixel, AppState.Document.PaperSizePixel).Contains(mp_DragStart), Me.ContextMenuStrip, cmnImage)
+
+        ' 選択中（用紙枠またはスタンプ）のハンドル
+        Dim handle As EditorState.Selection.HandleKind = EditorState.Selection.HandleKind.None
+        Dim target As c_Item = GetEditTarget()
+        If target IsNot Nothing Then
+            Dim points() As Point = GetHandlePoints(target)
+            For i As Integer = If(AppState.Document.IsReady, 1, 0) To 9
+                If GetHandleRect(points(i)).Contains(e.Location) Then handle = ma_HandleKinds(i) : Exit For
+            Next
+        End If
+        ' ハンドルでなければ、ポインタの下の最前面のスタンプを選んで移動、なければ用紙枠を選んで選択枠
+        If handle = EditorState.Selection.HandleKind.None Then
+            AppState.Document.Items.ClearSelection()
+            AppState.Document.IsReady = True
+            For i As Integer = AppState.Document.Items.Count To 1 Step -1
+                Dim item As c_Item = AppState.Document.Items(i)
+                Dim local As Point
+                GeometryHelper.TryRotatePoint(item.CPosPixel, mp_DragStart, -item.Angle, local)
+                If Math.Abs(local.X - item.CPosPixel.X) * 2 <= item.SizePixel.Width AndAlso Math.Abs(local.Y - item.CPosPixel.Y) * 2 <= item.SizePixel.Height Then
+                    item.Selected = True
+                    AppState.Document.IsReady = False
+                    handle = EditorState.Selection.HandleKind.Center2
+                    Exit For
+                End If
+            Next
+            target = GetEditTarget()
+        End If
+
+        If e.Button = MouseButtons.Left Then
+            ms_State.Stage = EditorState.DragStage.Pressed
+            ms_State.ActiveSelection.Handle = handle
+            mo_DragOriginal = target.Duplicate()
+            If handle = EditorState.Selection.HandleKind.None Then
+                ' 選択枠は今の表示の上に描く
+                Using view As New Bitmap(Me.pic1.Width, Me.pic1.Height)
+                    Using g As Graphics = Graphics.FromImage(view)
+                        Call DrawEditView(g)
+                    End Using
+                    ms_State.ActiveSelection.HandleBrush = New TextureBrush(view)
+                End Using
+            End If
+            Call UpdateToolTip()
+        End If
+        Me.pic1.Refresh()
+    End Sub
+
+    Private Sub Pic1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
+        If Not AppState.Document.HasImage Then Exit Sub
+        ms_State.LastMouse = e
+        ms_State.Pointer.Location = e.Location
+        mp_DragEnd = ToPicturePoint(e.Location)
+        If ms_State.Stage <> EditorState.DragStage.Pressed Then Exit Sub
+
+        Dim handle As EditorState.Selection.HandleKind = ms_State.ActiveSelection.Handle
+        Dim isShift As Boolean = (Control.ModifierKeys And Keys.Shift) = Keys.Shift
+        Dim isCtrl As Boolean = (Control.ModifierKeys And Keys.Control) = Keys.Control
+        Dim isAlt As Boolean = (Control.ModifierKeys And Keys.Alt) = Keys.Alt
+        Dim d As New Point(mp_DragEnd.X - mp_DragStart.X, mp_DragEnd.Y - mp_DragStart.Y)
+        Dim c As c_Item = mo_DragOriginal.Duplicate()
+        ' 用紙枠は画像の中、スタンプは用紙枠の中に留める（Alt で解除）
+        Dim area As Rectangle = New Rectangle(AppState.Document.PaperPosPixel, AppState.Document.PaperSizePixel)
+        If AppState.Document.IsReady Then area = New Rectangle(Point.Empty, AppState.Document.CurrentImage.Size)
+        mo_CopyItem = Nothing
+
+        Select Case handle
+            Case EditorState.Selection.HandleKind.None
+                ' 選択枠を描くだけ
+
+            Case EditorState.Selection.HandleKind.Center2
+                If isShift Then
+                    ' 水平・垂直移動：動きの大きい方だけ残す
+                    If Math.Abs(d.X) > Math.Abs(d.Y) Then d.Y = 0 Else d.X = 0
+                End If
+                If Not isAlt Then
+                    Dim r As Rectangle = GetItemBounds(c)
+                    If AppState.Document.IsReady Then
+                        Call CalculateBounds(area.Width, area.Height, r.Left, r.Top, r.Right, r.Bottom)
+                    Else
+                        ' CalculateBounds と同じ決まり（はみ出している分はそのまま）を用紙枠に対して
+                        ms_State.Shape.Main.Left = Math.Min(0, area.Left - r.Left)
+                        ms_State.Shape.Main.Right = Math.Min(0, area.Top - r.Top)
+                        ms_State.Shape.Main.Top = Math.Max(0, area.Right - r.Right)
+                        ms_State.Shape.Main.Bottom = Math.Max(0, area.Bottom - r.Bottom)
+                    End If
+                    ' Main.Left・Top は X の下限・上限、Main.Right・Bottom は Y の下限・上限
+                    d = New Point(Math.Max(ms_State.Shape.Main.Left, Math.Min(ms_State.Shape.Main.Top, d.X)), Math.Max(ms_State.Shape.Main.Right, Math.Min(ms_State.Shape.Main.Bottom, d.Y)))
+                End If
+                c.CPosPixel = New Point(c.CPosPixel.X + d.X, c.CPosPixel.Y + d.Y)
+                ' Ctrl+移動：スタンプは元の位置に残り、コピーがポインタについてくる（用紙枠は除く）
+                If isCtrl AndAlso Not AppState.Document.IsReady Then
+                    mo_CopyItem = c
+                    c = mo_DragOriginal
+                End If
+
+            Case EditorState.Selection.HandleKind.Rotate
+                Dim angle As Double
+                GeometryHelper.TryGetSignedAngle(c.CPosPixel, mp_DragStart, mp_DragEnd, angle)
+                angle = c.Angle + angle
+                If isShift Then angle = GeometryHelper.RoundToStep(angle, 15)
+                c.Angle = CSng(angle Mod 360)
+
+            Case Else
+                ' テンキー配置の番号から、動かす辺の向き（-1, 0, 1）。Ctrl は中心固定で両側が動く
+                Dim code As Integer = Array.IndexOf(ma_HandleKinds, handle)
+                Dim sx As Integer = (code - 1) Mod 3 - 1
+                Dim sy As Integer = 1 - (code - 1) \ 3
+                Dim k As Integer = If(isCtrl, 2, 1)
+                Dim local As Point
+                GeometryHelper.TryRotatePoint(Point.Empty, d, -c.Angle, local)
+                Dim w As Integer = Math.Max(_iLimitDestBlockPixelMin, c.SizePixel.Width + k * sx * local.X)
+                Dim h As Integer = Math.Max(_iLimitDestBlockPixelMin, c.SizePixel.Height + k * sy * local.Y)
+                If AppState.Document.IsReady Then
+                    ' 用紙枠は用紙の縦横比のまま
+                    Dim paper As Size = PaperSizeHelper.GetPaperSize()
+                    If sx <> 0 Then h = CInt(w * paper.Height / paper.Width) Else w = CInt(h * paper.Width / paper.Height)
+                End If
+                Dim shift As Point
+                If Not isCtrl Then GeometryHelper.TryRotatePoint(Point.Empty, New Point(sx * (w - c.SizePixel.Width) \ 2, sy * (h - c.SizePixel.Height) \ 2), c.Angle, shift)
+                c.CPosPixel = New Point(c.CPosPixel.X + shift.X, c.CPosPixel.Y + shift.Y)
+                c.SizePixel = New Size(w, h)
+                If Not isAlt AndAlso Not area.Contains(GetItemBounds(c)) AndAlso area.Contains(GetItemBounds(mo_DragOriginal)) Then Exit Sub
+        End Select
+
+        If handle <> EditorState.Selection.HandleKind.None Then Call SetEditTarget(c)
+        Me.pic1.Refresh()
+    End Sub
+
+    Private Sub Pic1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+        If ms_State.Stage <> EditorState.DragStage.Pressed Then Exit Sub
+        mp_DragEnd = ToPicturePoint(e.Location)
+        ms_State.Stage = EditorState.DragStage.Idle
+        Dim handle As EditorState.Selection.HandleKind = ms_State.ActiveSelection.Handle
+        ms_State.ActiveSelection.Handle = EditorState.Selection.HandleKind.None
+        Call UpdateToolTip()
+        ' Ctrl+移動のコピーを最前面に加えて選択する
+        If mo_CopyItem IsNot Nothing Then
+            AppState.Document.Items.ClearSelection()
+            mo_CopyItem.Selected = True
+            AppState.Document.Items.Add(mo_CopyItem)
+            mo_CopyItem = Nothing
+        End If
+        Me.pic1.Refresh()
+        If handle <> EditorState.Selection.HandleKind.None AndAlso mp_DragEnd <> mp_DragStart Then RaiseEvent ContentChanged(Me)
+    End Sub
+
+    ' 編集対象：用紙枠（IsReady）は角度 0 の仮のスタンプ、そうでなければ選択中のスタンプ（なければ Nothing）
+    Private Function GetEditTarget() As c_Item
+        If AppState.Document.IsReady Then
+            Dim frame As New c_Item
+            frame.SizePixel = AppState.Document.PaperSizePixel
+            frame.CPosPixel = New Point(AppState.Document.PaperPosPixel.X + frame.SizePixel.Width \ 2, AppState.Document.PaperPosPixel.Y + frame.SizePixel.Height \ 2)
+            Return frame
+        End If
+        For i As Integer = AppState.Document.Items.Count To 1 Step -1
+            If AppState.Document.Items(i).Selected Then Return AppState.Document.Items(i)
+        Next
+        Return Nothing
+    End Function
+
+    ' ドラッグ中の結果を編集対象に書き戻す
+    Private Sub SetEditTarget(ByVal c As c_Item)
+        If AppState.Document.IsReady Then
+            AppState.Document.PaperSizePixel = c.SizePixel
+            AppState.Document.PaperPosPixel = New Point(c.CPosPixel.X - c.SizePixel.Width \ 2, c.CPosPixel.Y - c.SizePixel.Height \ 2)
+        Else
+            Dim target As c_Item = GetEditTarget()
+            target.CPosPixel = c.CPosPixel
+            target.SizePixel = c.SizePixel
+            target.Angle = c.Angle
+        End If
+    End Sub
+
+    ' 回転を含めた外接矩形（画像ピクセル）
+    Private Function GetItemBounds(ByVal item As c_Item) As Rectangle
+        Dim size As Size = item.RotatedBounds()
+        Return New Rectangle(item.CPosPixel.X - size.Width \ 2, item.CPosPixel.Y - size.Height \ 2, size.Width, size.Height)
+    End Function
 #End Region
 
     Private Sub FabricImageEditor_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -289,7 +522,8 @@ Partial Class FabricImageEditor
 #End Region
 
     Private Sub pic1_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles pic1.DoubleClick
-        RaiseEvent ImageDoubleClick(sender, e)
+        ' The first click has already selected the stamp under the pointer, or the paper frame.
+        If Not AppState.Document.IsReady Then RaiseEvent ToolClick(sender, e)
     End Sub
 
     Private Sub pic1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pic1.Click
@@ -598,6 +832,70 @@ Partial Class FabricImageEditor
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The document fitted by UpdateScale and centred in pic1, the area outside the paper frame
+    ''' dimmed (lighter while the frame itself is edited), the paper frame, and the handles of the
+    ''' selection: the paper frame when IsReady, otherwise the selected stamp, which also has the
+    ''' rotate handle.
+    ''' </summary>
+    Private Sub DrawEditView(ByVal g As Graphics)
+        Dim s As Single = Me.mss_ImageViewMagnificationPerMM
+        g.Clear(Me.pic1.BackColor)
+        Call SetViewTransform(g)
+        Call DrawDocument(g)
+        Using outside As New Region(New Rectangle(Point.Empty, AppState.Document.CurrentImage.Size))
+            outside.Exclude(New Rectangle(AppState.Document.PaperPosPixel, AppState.Document.PaperSizePixel))
+            Using b As New SolidBrush(Color.FromArgb(If(AppState.Document.IsReady, iFOREGROUND_BRUSH_MIN_ALPHA, iFOREGROUND_BRUSH_MAX_ALPHA), Color.Black))
+                g.FillRegion(b, outside)
+            End Using
+        End Using
+        g.ResetTransform()
+        g.DrawRectangle(Pens.Red, New Rectangle(ToViewPoint(AppState.Document.PaperPosPixel), New Size(CInt(AppState.Document.PaperSizePixel.Width * s), CInt(AppState.Document.PaperSizePixel.Height * s))))
+
+        Dim target As c_Item = GetEditTarget()
+        If target Is Nothing Then Exit Sub
+        Dim points() As Point = GetHandlePoints(target)
+        g.DrawPolygon(Pens.Black, New Point() {points(7), points(9), points(3), points(1)})
+        For i As Integer = If(AppState.Document.IsReady, 1, 0) To 9
+            Dim r As Rectangle = GetHandleRect(points(i))
+            If i = 0 Then g.FillEllipse(Brushes.Black, r) Else g.FillRectangle(Brushes.White, r) : g.DrawRectangle(Pens.Black, r)
+        Next
+    End Sub
+
+    Private Sub DrawCopyPreview(ByVal g As Graphics)
+        Call DrawEditView(g)
+        ' The copy exists once the pointer has moved with Ctrl held on a stamp (not the paper frame).
+        If mo_CopyItem Is Nothing Then Exit Sub
+        Call SetViewTransform(g)
+        Call DrawItem(g, mo_CopyItem)
+        g.ResetTransform()
+    End Sub
+
+    ' スタンプの MetaImage を中心 CPosPixel、大きさ SizePixel、角度 Angle で描く（画像ピクセル）
+    Private Sub DrawItem(ByVal g As Graphics, ByVal item As c_Item)
+        Dim saved As GraphicsState = g.Save()
+        g.TranslateTransform(item.CPosPixel.X, item.CPosPixel.Y)
+        g.RotateTransform(item.Angle)
+        g.DrawImage(item.MetaImage, -item.SizePixel.Width \ 2, -item.SizePixel.Height \ 2, item.SizePixel.Width, item.SizePixel.Height)
+        g.Restore(saved)
+    End Sub
+
+    ' ハンドル位置（表示座標）。添字はテンキー配置の番号（5 = 中央）、0 = 回転ハンドル（右上の角の外側）
+    Private Function GetHandlePoints(ByVal target As c_Item) As Point()
+        Dim s As Single = Me.mss_ImageViewMagnificationPerMM
+        Dim points(9) As Point
+        For i As Integer = 1 To 9
+            points(i) = ToViewPoint(If(i = 5, target.CPosPixel, target.GetHandlePosition(i)))
+        Next
+        GeometryHelper.TryRotatePoint(target.CPosPixel, New Point(CInt(target.CPosPixel.X + target.SizePixel.Width / 2 + _iHandleOffsetX / s), CInt(target.CPosPixel.Y - target.SizePixel.Height / 2 - _iHandleOffsetY / s)), target.Angle, points(0))
+        points(0) = ToViewPoint(points(0))
+        Return points
+    End Function
+
+    Private Function GetHandleRect(ByVal p As Point) As Rectangle
+        Return New Rectangle(p.X - _iHandleLengthPixel \ 2, p.Y - _iHandleLengthPixel \ 2, _iHandleLengthPixel, _iHandleLengthPixel)
+    End Function
+
 #Region " キー押し＝ツールチップ表示 "
 
     Private Sub UpdateToolTip()
@@ -682,6 +980,30 @@ Partial Class FabricImageEditor
         size1 = AppState.Document.PaperSizePixel.Height / PaperSizeHelper.GetPaperSize().Height
         Me.mss_GraphMagnificationPerMM = Math.Min(size2, size1)
     End Sub
+
+    ' 画像を pic1 の中央に置いたときの左上（表示座標）
+    Private Function GetViewOffset() As PointF
+        Dim s As Single = Me.mss_ImageViewMagnificationPerMM
+        Return New PointF((Me.pic1.Width - AppState.Document.CurrentImage.Width * s) / 2.0F, (Me.pic1.Height - AppState.Document.CurrentImage.Height * s) / 2.0F)
+    End Function
+
+    ' 画像ピクセルから表示座標へ
+    Private Sub SetViewTransform(ByVal g As Graphics)
+        Dim o As PointF = GetViewOffset()
+        g.TranslateTransform(o.X, o.Y)
+        g.ScaleTransform(Me.mss_ImageViewMagnificationPerMM, Me.mss_ImageViewMagnificationPerMM)
+    End Sub
+
+    Private Function ToViewPoint(ByVal p As Point) As Point
+        Dim o As PointF = GetViewOffset()
+        Return New Point(CInt(o.X + p.X * Me.mss_ImageViewMagnificationPerMM), CInt(o.Y + p.Y * Me.mss_ImageViewMagnificationPerMM))
+    End Function
+
+    ' 表示座標から画像ピクセルへ
+    Private Function ToPicturePoint(ByVal p As Point) As Point
+        Dim o As PointF = GetViewOffset()
+        Return New Point(CInt((p.X - o.X) / Me.mss_ImageViewMagnificationPerMM), CInt((p.Y - o.Y) / Me.mss_ImageViewMagnificationPerMM))
+    End Function
 
 #End Region
 
