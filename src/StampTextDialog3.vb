@@ -267,7 +267,7 @@ Public Class StampTextDialog3
 
     End Sub
 
-    Private Sub cboFont_Size_TextChanged(sender As Object, e As EventArgs) Handles cboFont_Size.TextChanged, useFont_Name.OnChange
+    Private Sub cboFont_Size_TextChanged(sender As Object, e As EventArgs) Handles cboFont_Size.TextChanged, useFont_Name.SelectionChanged
 
         If m_EnableChanging Then Exit Sub
 
@@ -571,14 +571,14 @@ Public Class StampTextDialog3
         End Try
     End Sub
 
-    Private Sub WidthPercentBox_OnValueChanged(sender As Object, e As EventArgs) Handles WidthPercentBox.OnValueChanged
+    Private Sub WidthPercentBox_OnValueChanged(sender As Object, e As EventArgs) Handles WidthPercentBox.ValueChanged
 
         Call SetCalcSizeToTextBox()
         Call SetControlByBizLogic()
 
     End Sub
 
-    Private Sub HeightPercentBox_OnValueChanged(sender As Object, e As EventArgs) Handles HeightPercentBox.OnValueChanged
+    Private Sub HeightPercentBox_OnValueChanged(sender As Object, e As EventArgs) Handles HeightPercentBox.ValueChanged
 
         Call SetCalcSizeToTextBox()
         Call SetControlByBizLogic()
