@@ -4,6 +4,9 @@ Public Class StampImageForm
     Private m_changing As Boolean = False
     Private m_selectedPanelIndex As Integer = 0
 
+    ''' <summary>編集する画像スタンプ。ShowDialog の前に設定する</summary>
+    Friend Item As c_Item
+
     Private Const m_minimam_pen_weight As Single = 0.0F
     Private Const m_maximam_pen_weight As Single = 50.0F
 
@@ -15,6 +18,40 @@ Public Class StampImageForm
 
         AddHandler Me.Load, AddressOf StampImageForm_Load
         AddHandler btnOK.Click, AddressOf btnOK_Click
+
+    End Sub
+
+    Private Sub StampImageForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        m_changing = True
+        With Item
+            Me.RectangleTypeButton.Checked = (.StampInfo.Type = c_Item.gs_Stamp.ge_Stamp_Type.Rectangle)
+            Me.EllipseTypeButton.Checked = (.StampInfo.Type = c_Item.gs_Stamp.ge_Stamp_Type.Ellipse)
+            Me.chkPen.Checked = (.PenInfo.Type <> c_Item.PenStyle.ge_Pen_Type.null)
+            Me.cboPen_Weight.Text = .PenInfo.Weight.ToString("0.## px")
+            Me.btnPen_Color.BackColor = Color.FromArgb(.PenInfo.Color)
+            Me.trbPenTransparencyPer.Value = .PenInfo.TransparencyPer
+            Me.trbBrushTransparencyPer.Value = .BrushInfo.TransparencyPer
+        End With
+        m_changing = False
+
+        Call SetPenControlsEnabled()
+
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        ' Only the outline and the picture's transparency change; the caller renders.
+        With Item
+            .PenInfo.Type = If(Me.chkPen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
+            .PenInfo.Weight = CSng(Val(Me.cboPen_Weight.Text))
+            .PenInfo.Color = Me.btnPen_Color.BackColor.ToArgb
+            .PenInfo.TransparencyPer = Me.trbPenTransparencyPer.Value
+            .BrushInfo.TransparencyPer = Me.trbBrushTransparencyPer.Value
+        End With
+
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
 
     End Sub
 

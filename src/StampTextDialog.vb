@@ -23,6 +23,10 @@ Partial Public Class StampTextDialog
     Friend _isDirty As Boolean = False
     Private bBtnSizeResetClick As Boolean = False
     Private bBtnKiteiClick As Boolean = False
+    ''' <summary>
+    ''' 編集するスタンプ。追加（stmp）では OK で作られたスタンプ
+    ''' </summary>
+    Friend Item As c_Item
 
     Private Const max_fwd As Single = 3
     Private Const max_fht As Single = 600
@@ -51,6 +55,49 @@ Partial Public Class StampTextDialog
     End Property
 
     '■コントロールイベント--------------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' コントロールの内容を Item に書き込む。描画と配置は呼び出し側が行う
+    ''' </summary>
+    Private Sub btnOK_Click(sender As Object, e As EventArgs)
+        ' A new c_Item is a text stamp at angle 0.
+        If _WndMode = FormMode.stmp Then Item = New c_Item
+        Dim align As Integer = If(rdoAlignCenter_VAlignMiddle.Checked, 1, If(rdoAlignRight_VAlignBottom.Checked, 2, 0))
+        With Item
+            .TextInfo.Text = txtText.Text
+            .TextInfo.Font_Name = useFont_Name.Text
+            .TextInfo.Font_Size = CSng(Val(cboFont_Size.Text))
+            .TextInfo.Font_V = chkFont_V.Checked
+            If chkFont_V.Checked Then .TextInfo.VAlign = align Else .TextInfo.Align = align
+            .BrushInfo.Type = If(chkBrush.Checked, c_Item.gs_Brush.ge_Brush_Type.Solid, c_Item.gs_Brush.ge_Brush_Type.null)
+            .BrushInfo.Color = btnBrush_Color.BackColor.ToArgb
+            .BrushInfo.TransparencyPer = trbBrushTransparencyPer.Value
+            .PenInfo.Type = If(chkPen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
+            .PenInfo.Weight = CSng(Val(cboPen_Weight.Text))
+            .PenInfo.Color = btnPen_Color.BackColor.ToArgb
+            .PenInfo.TransparencyPer = trbPenTransparencyPer.Value
+            ' An edited stamp keeps its placed size unless 配置サイズリセット was clicked.
+            If _WndMode = FormMode.stmp OrElse bBtnSizeResetClick Then .SizePixel = GetTextBoundingSize()
+        End With
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' 塗潰し・縁取りの有効状態、文字揃えの絵、OK ボタンの有効状態を更新する
+    ''' </summary>
+    Private Sub UpdateSample()
+        btnBrush_Color.Enabled = chkBrush.Checked
+        trbBrushTransparencyPer.Enabled = chkBrush.Checked
+        cboPen_Weight.Enabled = chkPen.Checked
+        btnPen_Color.Enabled = chkPen.Checked
+        trbPenTransparencyPer.Enabled = chkPen.Checked
+        rdoAlignLeft_VAlignTop.ImageKey = If(chkFont_V.Checked, "valign_top", "align_left")
+        rdoAlignCenter_VAlignMiddle.ImageKey = If(chkFont_V.Checked, "valign_middle", "align_center")
+        rdoAlignRight_VAlignBottom.ImageKey = If(chkFont_V.Checked, "valign_bottom", "align_right")
+        ' OK needs text and a fill or an outline, otherwise nothing would be drawn.
+        btnOK.Enabled = txtText.Text <> "" AndAlso (chkBrush.Checked OrElse chkPen.Checked)
+    End Sub
 
     Private Sub btnBrush_Color_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
         ' Both color buttons share this handler, and each button's BackColor is where its color is
@@ -163,7 +210,6 @@ Partial Public Class StampTextDialog
                                          , System.Drawing.GraphicsUnit.Pixel)
 
         txtText.Font = fnt
-        fnt.Dispose()
         fnt = Nothing
         Dim family As FontFamily
         ' The raw value is tested here, not the clamped one, so the note appears whenever the

@@ -30,6 +30,9 @@ Public Class StampTextDialog3
 
     Friend _isDirty As Boolean = False
 
+    ''' <summary>Edit モードでは編集するスタンプ、Add モードでは OK で作られたスタンプ</summary>
+    Friend Item As c_Item
+
     ''' <summary>フォントサイズ最小値（単位：px）</summary>
     Private Const c_MinFontSize_px As Single = 3
 
@@ -123,6 +126,10 @@ Public Class StampTextDialog3
             rdoAlignRight_VAlignBottom.ImageKey = "align_right"
 
         End If
+        ' Mono paints a button's image from ImageIndex only; a key alone throws when painted.
+        For Each rdo As RadioButton In {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}
+            rdo.ImageIndex = AlignImageList.Images.IndexOfKey(rdo.ImageKey)
+        Next
 
         ' The default-format button only applies to the Format tab.
         btnKitei.Enabled =
@@ -140,6 +147,74 @@ Public Class StampTextDialog3
 #End Region
 
 #Region "ボタン等のイベント"
+
+    ''' <summary>Edit モードは Item を、Add モードは既定の書式を表示する</summary>
+    Private Sub StampTextDialog3_Load(sender As Object, e As EventArgs)
+
+        Dim source As c_Item = If(m_EditMode = EditMode.Edit, Item, StampDefaultFormat.DefaultTextItem())
+        m_EnableChanging = True
+        With source
+            txtText.Text = .TextInfo.Text
+            useFont_Name.Text = If(.TextInfo.Font_Name = "", useFont_Name.DefaultFontName, .TextInfo.Font_Name)
+            cboFont_Size.Text = .TextInfo.Font_Size.ToString("0 px")
+            chkFont_V.Checked = .TextInfo.Font_V
+            ' The buttons show VAlign for vertical text and Align for horizontal text.
+            Dim align As Integer = If(.TextInfo.Font_V, CInt(.TextInfo.VAlign), CInt(.TextInfo.Align))
+            rdoAlignLeft_VAlignTop.Checked = (align = 0)
+            rdoAlignCenter_VAlignMiddle.Checked = (align = 1)
+            rdoAlignRight_VAlignBottom.Checked = (align = 2)
+            chkBrush.Checked = (.BrushInfo.Type <> c_Item.gs_Brush.ge_Brush_Type.null)
+            btnBrush_Color.BackColor = Color.FromArgb(.BrushInfo.Color)
+            trbBrushTransparencyPer.Value = .BrushInfo.TransparencyPer
+            chkPen.Checked = (.PenInfo.Type <> c_Item.PenStyle.ge_Pen_Type.null)
+            cboPen_Weight.Text = .PenInfo.Weight.ToString("0.## px")
+            btnPen_Color.BackColor = Color.FromArgb(.PenInfo.Color)
+            trbPenTransparencyPer.Value = .PenInfo.TransparencyPer
+            If m_EditMode = EditMode.Edit Then
+                ' The percent boxes are the placed size relative to the natural size of the text.
+                WidthPercentBox.Value = CDec(.SizePixel.Width * 100 / .TextSize().Width)
+                HeightPercentBox.Value = CDec(.SizePixel.Height * 100 / .TextSize().Height)
+                AngleBox.Value = CDec(.Angle)
+            End If
+        End With
+        m_EnableChanging = False
+
+        Call SetFontToTextBox()
+        Call SetBoundSizeToTextBox()
+        Call SetCalcSizeToTextBox()
+        Call SetControlByBizLogic()
+
+    End Sub
+
+    ''' <summary>コントロールの内容を Item に書き込む。描画と配置は呼び出し側が行う</summary>
+    Private Sub btnOK_Click(sender As Object, e As EventArgs)
+
+        ' A new c_Item is a text stamp.
+        If m_EditMode = EditMode.Add Then Item = New c_Item
+        Dim align As Integer = If(rdoAlignCenter_VAlignMiddle.Checked, 1, If(rdoAlignRight_VAlignBottom.Checked, 2, 0))
+        With Item
+            .TextInfo.Text = txtText.Text
+            .TextInfo.Font_Name = useFont_Name.Text
+            .TextInfo.Font_Size = CSng(Val(cboFont_Size.Text))
+            .TextInfo.Font_V = chkFont_V.Checked
+            If chkFont_V.Checked Then .TextInfo.VAlign = align Else .TextInfo.Align = align
+            ' The trackbars hold the transparency percent, which is what TransparencyPer means.
+            .BrushInfo.Type = If(chkBrush.Checked, c_Item.gs_Brush.ge_Brush_Type.Solid, c_Item.gs_Brush.ge_Brush_Type.null)
+            .BrushInfo.Color = btnBrush_Color.BackColor.ToArgb
+            .BrushInfo.TransparencyPer = trbBrushTransparencyPer.Value
+            .PenInfo.Type = If(chkPen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
+            .PenInfo.Weight = CSng(Val(cboPen_Weight.Text))
+            .PenInfo.Color = btnPen_Color.BackColor.ToArgb
+            .PenInfo.TransparencyPer = trbPenTransparencyPer.Value
+            Dim natural As Size = .TextSize()
+            .SizePixel = New Size(CInt(natural.Width * WidthPercentBox.Value / 100), CInt(natural.Height * HeightPercentBox.Value / 100))
+            .Angle = CSng(AngleBox.Value)
+        End With
+
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.Close()
+
+    End Sub
 
     ''' <summary>色選択ダイアログを表示するサブルーチン</summary>
     Private Sub btnBrush_Color_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
@@ -287,7 +362,6 @@ Public Class StampTextDialog3
                                                           System.Drawing.FontStyle.Regular,
                                                           System.Drawing.GraphicsUnit.Pixel)
         txtText.Font = _FontInText
-        _FontInText.Dispose()
         _FontInText = Nothing
 
         Dim _FontSize As Double = Val(cboFont_Size.Text)

@@ -28,6 +28,11 @@ Partial Public Class StampTextForm
 
     Friend _isModified As Boolean = False
 
+    ''' <summary>
+    ''' The stamp being edited in Edit mode; in Add mode OK puts the new stamp here.
+    ''' </summary>
+    Friend Item As c_Item
+
     'スプリッタの幅を元に展開時の幅を算出する
     Private _splitWidth As Integer = 0
 
@@ -59,6 +64,68 @@ Partial Public Class StampTextForm
         End Set
     End Property
 
+
+    ''' <summary>
+    ''' Edit mode shows Item, Add mode the saved default format.
+    ''' </summary>
+    Private Sub StampTextForm_Load(sender As Object, e As EventArgs)
+        Dim source As c_Item = If(_Mode = EditMode.Edit, Item, StampDefaultFormat.DefaultTextItem())
+        _splitTerm = True
+        With source
+            txtText.Text = .TextInfo.Text
+            useFont_Name.Text = If(.TextInfo.Font_Name = "", useFont_Name.DefaultFontName, .TextInfo.Font_Name)
+            cboFont_Size.Text = .TextInfo.Font_Size.ToString("0 px")
+            chkFont_V.Checked = .TextInfo.Font_V
+            Dim align As Integer = If(.TextInfo.Font_V, CInt(.TextInfo.VAlign), CInt(.TextInfo.Align))
+            rdoAlignLeft_VAlignTop.Checked = (align = 0)
+            rdoAlignCenter_VAlignMiddle.Checked = (align = 1)
+            rdoAlignRight_VAlignBottom.Checked = (align = 2)
+            chkBrush.Checked = (.BrushInfo.Type <> c_Item.gs_Brush.ge_Brush_Type.null)
+            btnBrush_Color.BackColor = Color.FromArgb(.BrushInfo.Color)
+            trbBrushTransparencyPer.Value = .BrushInfo.TransparencyPer
+            chkPen.Checked = (.PenInfo.Type <> c_Item.PenStyle.ge_Pen_Type.null)
+            cboPen_Weight.Text = .PenInfo.Weight.ToString("0.## px")
+            btnPen_Color.BackColor = Color.FromArgb(.PenInfo.Color)
+            trbPenTransparencyPer.Value = .PenInfo.TransparencyPer
+            If _Mode = EditMode.Edit Then
+                WidthPercent.Value = CDec(.SizePixel.Width * 100 / .TextSize().Width)
+                HeightPercent.Value = CDec(.SizePixel.Height * 100 / .TextSize().Height)
+                AngleUpDown.Value = CDec(.Angle)
+            End If
+        End With
+        _splitTerm = False
+        UpdateTextFont()
+        MeasureTextSize()
+        UpdateControlState()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the controls into Item; the caller renders and places it.
+    ''' </summary>
+    Private Sub btnOK_Click(sender As Object, e As EventArgs)
+        ' A new c_Item is a text stamp.
+        If _Mode = EditMode.Add Then Item = New c_Item
+        Dim align As Integer = If(rdoAlignCenter_VAlignMiddle.Checked, 1, If(rdoAlignRight_VAlignBottom.Checked, 2, 0))
+        With Item
+            .TextInfo.Text = txtText.Text
+            .TextInfo.Font_Name = useFont_Name.Text
+            .TextInfo.Font_Size = CSng(Val(cboFont_Size.Text))
+            .TextInfo.Font_V = chkFont_V.Checked
+            If chkFont_V.Checked Then .TextInfo.VAlign = align Else .TextInfo.Align = align
+            .BrushInfo.Type = If(chkBrush.Checked, c_Item.gs_Brush.ge_Brush_Type.Solid, c_Item.gs_Brush.ge_Brush_Type.null)
+            .BrushInfo.Color = btnBrush_Color.BackColor.ToArgb
+            .BrushInfo.TransparencyPer = trbBrushTransparencyPer.Value
+            .PenInfo.Type = If(chkPen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
+            .PenInfo.Weight = CSng(Val(cboPen_Weight.Text))
+            .PenInfo.Color = btnPen_Color.BackColor.ToArgb
+            .PenInfo.TransparencyPer = trbPenTransparencyPer.Value
+            Dim natural As Size = .TextSize()
+            .SizePixel = New Size(CInt(natural.Width * WidthPercent.Value / 100), CInt(natural.Height * HeightPercent.Value / 100))
+            .Angle = CSng(AngleUpDown.Value)
+        End With
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
 
     ''' <summary>
     ''' Fill and outline controls are enabled only while their own check box is on.
@@ -187,7 +254,6 @@ Partial Public Class StampTextForm
         ' example, a size of 200 is previewed at 72, and the tip below says so.
         Dim f As New Font(useFont_Name.Text, Math.Max(10.0!, Math.Min(72.0!, CSng(Val(cboFont_Size.Text)))), FontStyle.Regular, GraphicsUnit.Pixel)
         txtText.Font = f
-        f.Dispose() : f = Nothing
 
         Dim _i = Val(cboFont_Size.Text)
         If _i < 10.0! Then
