@@ -296,6 +296,7 @@ Partial Class FabricImageEditor
 
     Private Sub Pic1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
         If Not AppState.Document.HasImage Then Exit Sub
+        Call Me.UpdateScale()
         ms_State.LastMouse = e
         ms_State.Pointer.Location = e.Location
         mp_DragEnd = ToPicturePoint(e.Location)

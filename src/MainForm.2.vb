@@ -18,7 +18,7 @@ Partial Public Class MainForm
         Me.MainSplitContainer = New System.Windows.Forms.SplitContainer
         Me.SwatchPicture22 = New System.Windows.Forms.PictureBox
         Me.SwatchPicture23 = New System.Windows.Forms.PictureBox
-        Me.DesignOwnerPanel = New DesignHostPanel
+        Me.DesignOwnerPanel = New ImageButtonPanel
         Me.DesignEditor = New FabricImageEditor
         Me.SwatchPicture19 = New System.Windows.Forms.PictureBox
         Me.SwatchPicture20 = New System.Windows.Forms.PictureBox
@@ -1015,37 +1015,37 @@ Partial Public Class MainForm
     ''' - 1 = 42 px wide.
     ''' </summary>
     Public WithEvents MainSplitContainer As System.Windows.Forms.SplitContainer
-    Private SwatchPicture22 As System.Windows.Forms.PictureBox
-    Private SwatchPicture23 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture22 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture23 As System.Windows.Forms.PictureBox
     ''' <summary>
     ''' AutoScroll is on, so an editor larger than this panel scrolls instead of being clipped.
     ''' </summary>
-    Private DesignOwnerPanel As DesignHostPanel
+    Private DesignOwnerPanel As ImageButtonPanel
     ''' <summary>
     ''' AllowDrop is set, so drag-and-drop events reach this control.
     ''' </summary>
-    Private DesignEditor As FabricImageEditor
-    Private SwatchPicture19 As System.Windows.Forms.PictureBox
-    Private SwatchPicture20 As System.Windows.Forms.PictureBox
-    Private SwatchPicture21 As System.Windows.Forms.PictureBox
-    Private SwatchPicture17 As System.Windows.Forms.PictureBox
-    Private SwatchPicture15 As System.Windows.Forms.PictureBox
-    Private SwatchPicture14 As System.Windows.Forms.PictureBox
-    Private SwatchPicture11 As System.Windows.Forms.PictureBox
-    Private SwatchPicture18 As System.Windows.Forms.PictureBox
-    Private SwatchPicture12 As System.Windows.Forms.PictureBox
-    Private SwatchPicture13 As System.Windows.Forms.PictureBox
-    Private SwatchPicture01 As System.Windows.Forms.PictureBox
-    Private SwatchPicture02 As System.Windows.Forms.PictureBox
-    Private SwatchPicture03 As System.Windows.Forms.PictureBox
-    Private SwatchContextMenu As System.Windows.Forms.ContextMenuStrip
+    Private WithEvents DesignEditor As FabricImageEditor
+    Private WithEvents SwatchPicture19 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture20 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture21 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture17 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture15 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture14 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture11 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture18 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture12 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture13 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture01 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture02 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture03 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchContextMenu As System.Windows.Forms.ContextMenuStrip
     ''' <summary>
     ''' Starts hidden but is still the form's MainMenuStrip. Its items carry the keyboard shortcuts.
     ''' </summary>
     Private MainMenu As System.Windows.Forms.MenuStrip
     Private ToolMenuItem07 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolMenuItem08 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolMenuItem01 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolMenuItem08 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolMenuItem01 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolMenuItem02 As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' Bound to Ctrl+Shift+V, so it does not clash with the stamp paste on Ctrl+V.
@@ -1056,11 +1056,11 @@ Partial Public Class MainForm
     Private WithEvents ToolMenuItem10 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolMenuItem11 As System.Windows.Forms.ToolStripMenuItem
     Private ToolSeparator02 As System.Windows.Forms.ToolStripSeparator
-    Private ToolMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolMenuItem12 As System.Windows.Forms.ToolStripMenuItem
     Private ToolSeparator03 As System.Windows.Forms.ToolStripSeparator
     Private WithEvents ToolMenuItem13 As System.Windows.Forms.ToolStripMenuItem
     Private ToolSeparator04 As System.Windows.Forms.ToolStripSeparator
-    Private ToolMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolMenuItem14 As System.Windows.Forms.ToolStripMenuItem
     Private ToolMenuItem04 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolMenuItem05 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolMenuItem06 As System.Windows.Forms.ToolStripMenuItem
@@ -1075,25 +1075,25 @@ Partial Public Class MainForm
     ''' </summary>
     Private WithEvents ToolMenuItem16 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolMenuItem18 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolMenuItem17 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents SizeA2MenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents SizeA2LandscapeMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolMenuItem19 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolMenuItem20 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolMenuItem20 As System.Windows.Forms.ToolStripMenuItem
     Private ToolSeparator05 As System.Windows.Forms.ToolStripSeparator
-    Private SwatchPicture09 As System.Windows.Forms.PictureBox
-    Private SwatchPicture08 As System.Windows.Forms.PictureBox
-    Private SwatchPicture07 As System.Windows.Forms.PictureBox
-    Private SwatchPicture06 As System.Windows.Forms.PictureBox
-    Private SwatchPicture05 As System.Windows.Forms.PictureBox
-    Private SwatchPicture04 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture09 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture08 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture07 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture06 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture05 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture04 As System.Windows.Forms.PictureBox
     ''' <summary>
     ''' DoWork runs off the UI thread, so its handler must not touch controls. Results belong in
     ''' RunWorkerCompleted.
     ''' </summary>
     Private WithEvents ImageLoadWorker As System.ComponentModel.BackgroundWorker
-    Private SwatchPicture10 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture10 As System.Windows.Forms.PictureBox
     Private HintToolTip As System.Windows.Forms.ToolTip
-    Private SwatchPicture16 As System.Windows.Forms.PictureBox
+    Private WithEvents SwatchPicture16 As System.Windows.Forms.PictureBox
 
 End Class

@@ -73,6 +73,7 @@ Partial Public Class MainForm
             ' Every assignment records a snapshot, so setting False still pushes the current
             ' document onto the undo list.
             _historyOverride = value
+            AppState2.IsModified = Not value
             ' Without a loaded document there is nothing to snapshot, so both lists are emptied
             ' and nothing is added.
             If Not AppState.Document.IsLoaded Then

@@ -70,7 +70,7 @@ Partial Public Class MainForm
 
         AppState.Document.CurrentImage = Nothing
 
-        ImageEditor.RebuildBrush()
+        DesignEditor.RebuildBrush()
     End Sub
 
     ''' <summary>
@@ -97,8 +97,8 @@ Partial Public Class MainForm
         '------------------------------------------------------------------------------------------------------
         'フォームのサイズ変更
         '------------------------------------------------------------------------------------------------------
-        ImageEditor.Size = New Size(CInt(CanvasContainer.Width * _scaleFactor), CInt(CanvasContainer.Height * _scaleFactor))
-        ImageEditor.Refresh()
+        DesignEditor.Size = New Size(CInt(DesignOwnerPanel.Width * _scaleFactor), CInt(DesignOwnerPanel.Height * _scaleFactor))
+        DesignEditor.Refresh()
     End Sub
 
     Private Sub AttachClickHandlers()
@@ -188,7 +188,7 @@ Partial Public Class MainForm
 
         ' The latch is set before this check, so a key pressed while a handle is active still
         ' counts as held until it is released.
-        If ImageEditor.HasActiveHandle = True Then
+        If DesignEditor.HasActiveHandle = True Then
             Exit Sub
         End If
 
@@ -204,13 +204,13 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub MarkNeedsRefresh(ByVal sender As Object, ByVal e As System.EventArgs)
-        ImageEditor.Refresh()
+    Private Sub MarkNeedsRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles _stampList.OrderChanged
+        DesignEditor.Refresh()
         _isDrawing = True
     End Sub
 
-    Private Sub RefreshCanvas(ByVal sender As Object, ByVal e As System.EventArgs)
-        ImageEditor.Refresh()
+    Private Sub RefreshCanvas(ByVal sender As Object, ByVal e As System.EventArgs) Handles _stampList.StampChanged
+        DesignEditor.Refresh()
     End Sub
 
     Private Sub HandleKeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
@@ -230,7 +230,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Every content change marks the data as unsaved. The closing and drop prompts read this flag.
     ''' </summary>
-    Private Sub ClearSaveFlag(ByVal sender As Object) Handles ImageEditor.ContentChanged
+    Private Sub ClearSaveFlag(ByVal sender As Object) Handles DesignEditor.ContentChanged
         HistoryEnabled = False
     End Sub
 
@@ -240,7 +240,7 @@ Partial Public Class MainForm
     ''' Yes adds the image as a stamp, No falls through to replace everything with a new background,
     ''' and Cancel does nothing.
     ''' </summary>
-    Private Sub HandleFileDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ImageEditor.DragDrop
+    Private Sub HandleFileDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DesignEditor.DragDrop
         Dim fEdit As Boolean
         Dim wf_Extension As String
 
@@ -301,7 +301,7 @@ Partial Public Class MainForm
                     wc_Item = Nothing
 
                     'Refresh
-                    ImageEditor.Refresh()
+                    DesignEditor.Refresh()
                     ' Adding a stamp counts as an unsaved change.
                     HistoryEnabled = False
                     EnableEditMenu()
@@ -362,7 +362,7 @@ Partial Public Class MainForm
                     AppState.Document.AutoRotatedImage = Bitmap.FromFile(filename)
                     AppState.Document.UpdateImage()
 
-                    ImageEditor.RebuildBrush()
+                    DesignEditor.RebuildBrush()
                     SetViewScale(1, 0, 0)
                     HistoryEnabled = False
                 Catch ex As Exception
@@ -388,7 +388,7 @@ Partial Public Class MainForm
     ''' The drop is accepted only for exactly one existing file whose extension is .fab or matches a
     ''' pattern in _fileFilter. Here fEdit means "accepted", not "data file".
     ''' </summary>
-    Private Sub HandleFileDragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles ImageEditor.DragEnter
+    Private Sub HandleFileDragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles DesignEditor.DragEnter
         'ドラッグされているデータがファイルだけ受け付ける
         Try
             Dim fEdit = False
@@ -427,7 +427,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub HandleToolClick(ByVal sender As Object, ByVal e As EventArgs) Handles ImageEditor.ToolClick
+    Private Sub HandleToolClick(ByVal sender As Object, ByVal e As EventArgs) Handles DesignEditor.ToolClick
         ProcessToolClick(sender, e)
     End Sub
 
@@ -462,7 +462,7 @@ Partial Public Class MainForm
         MainMenu.Visible = True
     End Sub
 
-    Private Sub ShowHelpFile(ByVal sender As Object, ByVal e As EventArgs) Handles HelpFilePictureBox.Click
+    Private Sub ShowHelpFile(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture10.Click, SwatchPicture18.Click, HelpOnePointMenuItem.Click
         Dim W_ProcessStartInfo As ProcessStartInfo
         ' The help file is expected in the application directory.
         Dim w_helpFilePath = My.Application.Info.DirectoryPath & "\" & "FabricPanelMaker_help.chm"
@@ -485,11 +485,11 @@ Partial Public Class MainForm
         MainMenu.Visible = False
     End Sub
 
-    Private Sub RelayPrintAction(ByVal sender As Object, ByVal e As EventArgs) Handles PrintActionPictureBox.Click
+    Private Sub RelayPrintAction(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture22.Click
         PrintAction(Nothing, Nothing)
     End Sub
 
-    Private Sub RelayHelpAction(ByVal sender As Object, ByVal e As EventArgs) Handles HelpActionPictureBox.Click
+    Private Sub RelayHelpAction(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture23.Click
         HelpAction(Nothing, Nothing)
     End Sub
 
@@ -658,7 +658,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub RunPaperTypeActionA(ByVal sender As Object, ByVal e As EventArgs) Handles PaperButtonA.Click
+    Private Sub RunPaperTypeActionA(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture13.Click
         ' The C-suffixed paper sizes use one action whatever the orientation, while the plain
         ' sizes choose by orientation. Any other PaperType does nothing. The B to E buttons follow
         ' the same rule.
@@ -668,7 +668,7 @@ Partial Public Class MainForm
                 c_Data.PaperSize.A3C, _
                 c_Data.PaperSize.A2C, _
                 c_Data.PaperSize.A2NC
-                ApplyPaperActionAC(Nothing, Nothing)
+                SelectA4CLayout(Nothing, Nothing)
             Case c_Data.PaperSize.A4, _
                 c_Data.PaperSize.B4, _
                 c_Data.PaperSize.A3, _
@@ -676,21 +676,21 @@ Partial Public Class MainForm
                 c_Data.PaperSize.A2N
 
                 If AppState.Document.PaperOrientation = c_Data.ge_PaperOrientation.Landscape Then
-                    ApplyPaperActionALandscape(Nothing, Nothing)
+                    SelectA4LandscapeLayout(Nothing, Nothing)
                 Else
-                    ApplyPaperActionAPortrait(Nothing, Nothing)
+                    SelectA4PortraitLayout(Nothing, Nothing)
                 End If
         End Select
     End Sub
 
-    Private Sub RunPaperTypeActionB(ByVal sender As Object, ByVal e As EventArgs) Handles PaperButtonB.Click
+    Private Sub RunPaperTypeActionB(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture12.Click
         Select Case AppState.Document.PaperType
             Case c_Data.PaperSize.A4C, _
                 c_Data.PaperSize.B4C, _
                 c_Data.PaperSize.A3C, _
                 c_Data.PaperSize.A2C, _
                 c_Data.PaperSize.A2NC
-                ApplyPaperActionBC(Nothing, Nothing)
+                SelectB4CLayout(Nothing, Nothing)
             Case c_Data.PaperSize.A4, _
                 c_Data.PaperSize.B4, _
                 c_Data.PaperSize.A3, _
@@ -698,9 +698,9 @@ Partial Public Class MainForm
                 c_Data.PaperSize.A2N
 
                 If AppState.Document.PaperOrientation = c_Data.ge_PaperOrientation.Landscape Then
-                    ApplyPaperActionBLandscape(Nothing, Nothing)
+                    SelectB4LandscapeLayout(Nothing, Nothing)
                 Else
-                    ApplyPaperActionBPortrait(Nothing, Nothing)
+                    SelectB4PortraitLayout(Nothing, Nothing)
                 End If
         End Select
     End Sub
@@ -715,7 +715,7 @@ Partial Public Class MainForm
                 c_Data.PaperSize.A3C, _
                 c_Data.PaperSize.A2C, _
                 c_Data.PaperSize.A2NC
-                ApplyPaperActionCC(Nothing, Nothing)
+                SelectA3CLayout(Nothing, Nothing)
             Case c_Data.PaperSize.A4, _
                 c_Data.PaperSize.B4, _
                 c_Data.PaperSize.A3, _
@@ -723,21 +723,21 @@ Partial Public Class MainForm
                 c_Data.PaperSize.A2N
 
                 If AppState.Document.PaperOrientation = c_Data.ge_PaperOrientation.Landscape Then
-                    ApplyPaperActionCLandscape(Nothing, Nothing)
+                    SelectA3LandscapeLayout(Nothing, Nothing)
                 Else
-                    ApplyPaperActionCPortrait(Nothing, Nothing)
+                    SelectA3PortraitLayout(Nothing, Nothing)
                 End If
         End Select
     End Sub
 
-    Private Sub RunPaperTypeActionD(ByVal sender As Object, ByVal e As EventArgs) Handles PaperButtonD.Click
+    Private Sub RunPaperTypeActionD(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture14.Click
         Select Case AppState.Document.PaperType
             Case c_Data.PaperSize.A4C, _
                 c_Data.PaperSize.B4C, _
                 c_Data.PaperSize.A3C, _
                 c_Data.PaperSize.A2C, _
                 c_Data.PaperSize.A2NC
-                ApplyPaperActionDC(Nothing, Nothing)
+                SelectA2CLayout(Nothing, Nothing)
             Case c_Data.PaperSize.A4, _
                 c_Data.PaperSize.B4, _
                 c_Data.PaperSize.A3, _
@@ -745,21 +745,21 @@ Partial Public Class MainForm
                 c_Data.PaperSize.A2N
 
                 If AppState.Document.PaperOrientation = c_Data.ge_PaperOrientation.Landscape Then
-                    ApplyPaperActionDLandscape(Nothing, Nothing)
+                    SelectA2LandscapeLayout(Nothing, Nothing)
                 Else
-                    ApplyPaperActionDPortrait(Nothing, Nothing)
+                    SelectA2PortraitLayout(Nothing, Nothing)
                 End If
         End Select
     End Sub
 
-    Private Sub RunPaperTypeActionE(ByVal sender As Object, ByVal e As EventArgs) Handles PaperButtonE.Click
+    Private Sub RunPaperTypeActionE(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture15.Click
         Select Case AppState.Document.PaperType
             Case c_Data.PaperSize.A4C, _
                 c_Data.PaperSize.B4C, _
                 c_Data.PaperSize.A3C, _
                 c_Data.PaperSize.A2C, _
                 c_Data.PaperSize.A2NC
-                ApplyPaperActionEC(Nothing, Nothing)
+                SelectA2NCLayout(Nothing, Nothing)
             Case c_Data.PaperSize.A4, _
                 c_Data.PaperSize.B4, _
                 c_Data.PaperSize.A3, _
@@ -767,9 +767,9 @@ Partial Public Class MainForm
                 c_Data.PaperSize.A2N
 
                 If AppState.Document.PaperOrientation = c_Data.ge_PaperOrientation.Landscape Then
-                    ApplyPaperActionELandscape(Nothing, Nothing)
+                    SelectA2NLandscapeLayout(Nothing, Nothing)
                 Else
-                    ApplyPaperActionEPortrait(Nothing, Nothing)
+                    SelectA2NPortraitLayout(Nothing, Nothing)
                 End If
         End Select
     End Sub

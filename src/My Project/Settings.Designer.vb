@@ -53,7 +53,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>
+         Global.System.Configuration.DefaultSettingValueAttribute("1024")>
         Public Property width() As Integer
             Get
                 Return CType(Me("width"), Integer)
@@ -64,7 +64,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>
+         Global.System.Configuration.DefaultSettingValueAttribute("750")>
         Public Property height() As Integer
             Get
                 Return CType(Me("height"), Integer)

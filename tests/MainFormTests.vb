@@ -1,0 +1,170 @@
+Imports System.Reflection
+
+''' <summary>
+''' MainForm as the program creates it (New, Show), its handlers called as the menus and pictures
+''' call them.
+''' </summary>
+Public Class MainFormTests
+    Implements IDisposable
+
+    Private ReadOnly form As New MainForm
+    Private ReadOnly folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(folder)
+        My.Settings.Reset()
+        AppState.Document = New c_Data
+        form.Show()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        IO.Directory.Delete(folder, True)
+        form.GetType().GetProperty("HistoryEnabled", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(form, True)
+        form.Close()
+        Application.DoEvents()
+        form.Dispose()
+    End Sub
+
+    Friend Shared Function Run(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
+    End Function
+
+    ''' <summary>
+    ''' A control field; WithEvents makes it a property.
+    ''' </summary>
+    Friend Shared Function Field(Of T)(ByVal target As Object, ByVal name As String) As T
+        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p As PropertyInfo = target.GetType().GetProperty(name, flags)
+        Return CType(If(p IsNot Nothing, p.GetValue(target), target.GetType().GetField(name, flags).GetValue(target)), T)
+    End Function
+
+    ''' <summary>
+    ''' Drops one file on the canvas, as the user does.
+    ''' </summary>
+    Friend Shared Sub Drop(ByVal form As MainForm, ByVal fileName As String)
+        Dim data As New DataObject(DataFormats.FileDrop, New String() {fileName})
+        Run(form, "HandleFileDrop", Nothing, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    ''' <summary>
+    ''' The next message box is answered with the button of that result.
+    ''' </summary>
+    Friend Shared Sub Answer(ByVal result As DialogResult)
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If box.GetType().Name = "MessageBoxForm" Then timer.Stop() : box.DialogResult = result
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Private Function NewFromImage() As String
+        Dim fileName As String = IO.Path.Combine(folder, "background.png")
+        DocumentTests.Flat(400, 300, Color.Blue).Save(fileName)
+        Drop(form, fileName)
+        Return fileName
+    End Function
+
+    <Fact>
+    Public Sub NewFromAnImageFileEnablesTheOutputs()
+        NewFromImage()
+        Dim doc As c_Data = AppState.Document
+        Assert.True(doc.HasImage)
+        Assert.True(New Rectangle(Point.Empty, doc.CurrentImage.Size).Contains(New Rectangle(doc.PaperPosPixel, doc.PaperSizePixel)))
+        Assert.Equal(300, doc.PaperSizePixel.Height)
+        For Each name In {"ToolMenuItem10", "ToolMenuItem12", "ToolMenuItem13", "StampMenuItem"}
+            Assert.True(Field(Of ToolStripMenuItem)(form, name).Enabled, name)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PaperHandlersSetPaperFrameAndCheck()
+        NewFromImage()
+        Run(form, "SelectA4LandscapeLayout", Nothing, Nothing)
+        Assert.Equal(c_Data.PaperSize.A4, AppState.Document.PaperType)
+        Assert.Equal(c_Data.ge_PaperOrientation.Landscape, AppState.Document.PaperOrientation)
+        Assert.Equal(New Size(400, CInt(Math.Floor(210 * 400 / 297))), AppState.Document.PaperSizePixel)
+        Assert.True(Field(Of ToolStripMenuItem)(form, "ToolMenuItem18").Checked)
+        Assert.False(Field(Of ToolStripMenuItem)(form, "ToolMenuItem16").Checked)
+        ' The B4 size picture keeps the plain layout and its orientation; the C picture takes B4C.
+        Run(form, "RunPaperTypeActionB", Nothing, Nothing)
+        Assert.Equal(c_Data.PaperSize.B4, AppState.Document.PaperType)
+        Assert.True(Field(Of ToolStripMenuItem)(form, "SizeB4LandscapeMenuItem").Checked)
+        Run(form, "RouteStageOneByPaper", Nothing, Nothing)
+        Assert.Equal(c_Data.PaperSize.B4C, AppState.Document.PaperType)
+        Assert.Equal(AppState.Document.PaperSizePixel.Width, AppState.Document.PaperSizePixel.Height)
+    End Sub
+
+    <Fact>
+    Public Sub SaveThenOpenGivesBackPaperFrameAndStamps()
+        NewFromImage()
+        Run(form, "SelectA3PortraitLayout", Nothing, Nothing)
+        AppState.Document.Items.AddItem(New Point(100, 80), New Size(40, 30), c_Item.gs_Stamp.ge_Stamp_Type.Rectangle, DocumentTests.Flat(40, 30, Color.Red), 0, c_Item.PenStyle.ge_Pen_Type.null, 1, 0, 0)
+        Dim frame As New Rectangle(AppState.Document.PaperPosPixel, AppState.Document.PaperSizePixel)
+        Dim fileName As String = IO.Path.Combine(folder, "panel.fab")
+        Assert.True(CBool(Run(form, "SaveDataFile", fileName)))
+
+        Run(form, "NewClear", Nothing, Nothing)
+        Assert.False(AppState.Document.HasImage)
+        Drop(form, fileName)
+        Dim doc As c_Data = AppState.Document
+        Assert.Equal(c_Data.PaperSize.A3, doc.PaperType)
+        Assert.Equal(frame, New Rectangle(doc.PaperPosPixel, doc.PaperSizePixel))
+        Assert.Equal(1, doc.Items.Count)
+        Assert.Equal(Color.Red.ToArgb, CType(doc.Items(1).SourceImage, Bitmap).GetPixel(20, 15).ToArgb)
+        Assert.NotNull(doc.Items(1).MetaImage)
+        Assert.StartsWith("panel.fab", form.Text)
+    End Sub
+
+    <Fact>
+    Public Sub UndoAndRedoStepThroughTwoChanges()
+        NewFromImage()
+        Dim undo = Field(Of ToolStripMenuItem)(form, "ToolMenuItem05")
+        Dim redo = Field(Of ToolStripMenuItem)(form, "ToolMenuItem06")
+        Assert.False(undo.Enabled)
+        Run(form, "SelectB4PortraitLayout", Nothing, Nothing)
+        Run(form, "SelectA2LandscapeLayout", Nothing, Nothing)
+        Assert.True(undo.Enabled)
+        Assert.False(redo.Enabled)
+
+        Run(form, "PerformUndo", Nothing, Nothing)
+        Assert.Equal(c_Data.PaperSize.B4, AppState.Document.PaperType)
+        Assert.True(Field(Of ToolStripMenuItem)(form, "SizeB4PortraitMenuItem").Checked)
+        Run(form, "PerformUndo", Nothing, Nothing)
+        Assert.Equal(c_Data.PaperSize.A4C, AppState.Document.PaperType)
+        Assert.False(undo.Enabled)
+        Assert.True(redo.Enabled)
+
+        Run(form, "PerformRedo", Nothing, Nothing)
+        Run(form, "PerformRedo", Nothing, Nothing)
+        Assert.Equal(c_Data.PaperSize.A2, AppState.Document.PaperType)
+        Assert.False(redo.Enabled)
+        Assert.True(AppState.Document.HasImage)
+    End Sub
+
+    <Fact>
+    Public Sub ExportWritesThePaperAtItsPixelSize()
+        NewFromImage()
+        Run(form, "SelectA4PortraitLayout", Nothing, Nothing)
+        Dim fileName As String = IO.Path.Combine(folder, "panel.jpg")
+        Run(form, "ExportImageFile", fileName)
+        Using exported As New Bitmap(fileName)
+            Assert.Equal(AppState.Document.PaperSizePixel, exported.Size)
+            Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, exported.RawFormat.Guid)
+            Dim c As Color = exported.GetPixel(exported.Width \ 2, exported.Height \ 2)
+            Assert.True(c.B > 200 AndAlso c.R < 60, c.ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithUnsavedChangesAsksAndCancelKeepsTheForm()
+        NewFromImage()
+        Answer(DialogResult.Cancel)
+        form.Close()
+        Assert.True(form.Visible)
+        Assert.False(form.IsDisposed)
+    End Sub
+
+End Class
