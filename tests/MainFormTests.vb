@@ -167,4 +167,64 @@ Public Class MainFormTests
         Assert.False(form.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub StampMenuCopiesPastesOrdersAndDeletes()
+        NewFromImage()
+        AppState.Document.Items.AddItem(New Point(100, 100), New Size(20, 20), c_Item.gs_Stamp.ge_Stamp_Type.Rectangle, DocumentTests.Flat(20, 20, Color.Red), 0, c_Item.PenStyle.ge_Pen_Type.null, 1, 0, 0).Selected = True
+        AppState.Document.IsReady = False
+        Run(form, "CopyStamp", Nothing, Nothing)
+        Run(form, "PasteStamp", Nothing, Nothing)
+        Dim items As c_Items = AppState.Document.Items
+        Dim pasted As c_Item = items(2)
+        Assert.Equal(2, items.Count)
+        Assert.Equal(New Point(110, 110), pasted.CPosPixel)
+        Assert.True(pasted.Selected AndAlso Not items(1).Selected)
+
+        Run(form, "OrderStamp", Field(Of ToolStripMenuItem)(form, "StampOrderLastMenuItem"), Nothing)
+        Assert.Same(pasted, items(1))
+        Run(form, "OrderStamp", Field(Of ToolStripMenuItem)(form, "StampOrderFrontMenuItem"), Nothing)
+        Assert.Same(pasted, items(2))
+        Run(form, "DeleteStamp", Nothing, Nothing)
+        Assert.Equal(1, items.Count)
+        Assert.NotSame(pasted, items(1))
+        Assert.True(AppState.Document.IsReady)
+        Assert.True(Field(Of ToolStripMenuItem)(form, "ToolMenuItem05").Enabled)
+    End Sub
+
+    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean), ByVal seconds As Integer)
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        While Not done() AndAlso Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+    End Sub
+
+    <Fact>
+    Public Sub ExternalEditReadsTheChangedBackgroundUntilTheWatchStops()
+        NewFromImage()
+        Dim corner As Func(Of Integer) = Function() CType(AppState.Document.CurrentImage, Bitmap).GetPixel(5, 5).ToArgb
+        Run(form, "StartExternalEdit", "mspaint")
+        WaitFor(Function() corner() <> Color.Blue.ToArgb, 20)
+        ' The Paint stand-in turns the picture into its negative: blue becomes yellow.
+        Assert.Equal(Color.Yellow.ToArgb, corner())
+        Assert.True(Field(Of ToolStripMenuItem)(form, "ToolMenuItem05").Enabled)
+
+        Run(form, "DisposeFileWatcher", False)
+        DocumentTests.Flat(400, 300, Color.Red).Save(AppState2.PendingPaths.Last())
+        WaitFor(Function() corner() <> Color.Yellow.ToArgb, 2)
+        Assert.Equal(Color.Yellow.ToArgb, corner())
+    End Sub
+
+    <Fact>
+    Public Sub HelpOpensTheHelpFileAndTheOnePointPageInTheViewer()
+        Dim log As String = IO.Path.Combine(folder, "hh.log")
+        Environment.SetEnvironmentVariable("HH_LOG", log)
+        Run(form, "OpenHelp", Nothing, Nothing)
+        Run(form, "ShowHelpFile", Nothing, Nothing)
+        WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Length = 2, 10)
+        Dim lines() As String = IO.File.ReadAllLines(log).OrderBy(Function(l) l.Length).ToArray()
+        Assert.EndsWith("FabricPanelMaker_help.chm", lines(0))
+        Assert.EndsWith("FabricPanelMaker_help.chm::/08.html", lines(1))
+    End Sub
+
 End Class
