@@ -27,4 +27,47 @@ Module StampDefaultFormat
         Return item
     End Function
 
+    ''' <summary>
+    ''' Fills the controls that all four text stamp dialogs share from the item. Font size, pen
+    ''' weight and placed size stay with each dialog, whose controls for them differ.
+    ''' </summary>
+    Friend Sub ShowTextFormat(ByVal item As c_Item, ByVal text As TextBox, ByVal fontName As FontListControl, ByVal vertical As CheckBox, ByVal aligns() As RadioButton, ByVal brush As CheckBox, ByVal brushColor As Button, ByVal brushTransparency As TrackBar, ByVal pen As CheckBox, ByVal penColor As Button, ByVal penTransparency As TrackBar)
+        With item
+            text.Text = .TextInfo.Text
+            fontName.Text = If(.TextInfo.Font_Name = "", fontName.DefaultFontName, .TextInfo.Font_Name)
+            vertical.Checked = .TextInfo.Font_V
+            ' The buttons show VAlign for vertical text and Align for horizontal text.
+            Dim align As Integer = If(.TextInfo.Font_V, CInt(.TextInfo.VAlign), CInt(.TextInfo.Align))
+            For i As Integer = 0 To 2
+                aligns(i).Checked = (align = i)
+            Next
+            brush.Checked = (.BrushInfo.Type <> c_Item.gs_Brush.ge_Brush_Type.null)
+            brushColor.BackColor = Color.FromArgb(.BrushInfo.Color)
+            brushTransparency.Value = .BrushInfo.TransparencyPer
+            pen.Checked = (.PenInfo.Type <> c_Item.PenStyle.ge_Pen_Type.null)
+            penColor.BackColor = Color.FromArgb(.PenInfo.Color)
+            penTransparency.Value = .PenInfo.TransparencyPer
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Writes the shared controls into the item, the reverse of ShowTextFormat. The trackbars hold
+    ''' the transparency percent, which is what TransparencyPer means.
+    ''' </summary>
+    Friend Sub WriteTextFormat(ByVal item As c_Item, ByVal text As TextBox, ByVal fontName As FontListControl, ByVal vertical As CheckBox, ByVal aligns() As RadioButton, ByVal brush As CheckBox, ByVal brushColor As Button, ByVal brushTransparency As TrackBar, ByVal pen As CheckBox, ByVal penColor As Button, ByVal penTransparency As TrackBar)
+        Dim align As Integer = If(aligns(1).Checked, 1, If(aligns(2).Checked, 2, 0))
+        With item
+            .TextInfo.Text = text.Text
+            .TextInfo.Font_Name = fontName.Text
+            .TextInfo.Font_V = vertical.Checked
+            If vertical.Checked Then .TextInfo.VAlign = align Else .TextInfo.Align = align
+            .BrushInfo.Type = If(brush.Checked, c_Item.gs_Brush.ge_Brush_Type.Solid, c_Item.gs_Brush.ge_Brush_Type.null)
+            .BrushInfo.Color = brushColor.BackColor.ToArgb
+            .BrushInfo.TransparencyPer = brushTransparency.Value
+            .PenInfo.Type = If(pen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
+            .PenInfo.Color = penColor.BackColor.ToArgb
+            .PenInfo.TransparencyPer = penTransparency.Value
+        End With
+    End Sub
+
 End Module

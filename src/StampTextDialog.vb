@@ -62,20 +62,10 @@ Partial Public Class StampTextDialog
     Private Sub btnOK_Click(sender As Object, e As EventArgs)
         ' A new c_Item is a text stamp at angle 0.
         If _WndMode = FormMode.stmp Then Item = New c_Item
-        Dim align As Integer = If(rdoAlignCenter_VAlignMiddle.Checked, 1, If(rdoAlignRight_VAlignBottom.Checked, 2, 0))
+        StampDefaultFormat.WriteTextFormat(Item, txtText, useFont_Name, chkFont_V, {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}, chkBrush, btnBrush_Color, trbBrushTransparencyPer, chkPen, btnPen_Color, trbPenTransparencyPer)
         With Item
-            .TextInfo.Text = txtText.Text
-            .TextInfo.Font_Name = useFont_Name.Text
             .TextInfo.Font_Size = CSng(Val(cboFont_Size.Text))
-            .TextInfo.Font_V = chkFont_V.Checked
-            If chkFont_V.Checked Then .TextInfo.VAlign = align Else .TextInfo.Align = align
-            .BrushInfo.Type = If(chkBrush.Checked, c_Item.gs_Brush.ge_Brush_Type.Solid, c_Item.gs_Brush.ge_Brush_Type.null)
-            .BrushInfo.Color = btnBrush_Color.BackColor.ToArgb
-            .BrushInfo.TransparencyPer = trbBrushTransparencyPer.Value
-            .PenInfo.Type = If(chkPen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
             .PenInfo.Weight = CSng(Val(cboPen_Weight.Text))
-            .PenInfo.Color = btnPen_Color.BackColor.ToArgb
-            .PenInfo.TransparencyPer = trbPenTransparencyPer.Value
             ' An edited stamp keeps its placed size unless 配置サイズリセット was clicked.
             If _WndMode = FormMode.stmp OrElse bBtnSizeResetClick Then .SizePixel = GetTextBoundingSize()
         End With

@@ -66,20 +66,8 @@ Partial Public Class StampTextDialog2
         Dim source As c_Item = If(_ModeFlag = DialogMode.Edit, Item, StampDefaultFormat.DefaultTextItem())
         bolChanging = True
         With source
-            txtText.Text = .TextInfo.Text
-            useFont_Name.Text = If(.TextInfo.Font_Name = "", useFont_Name.DefaultFontName, .TextInfo.Font_Name)
-            chkFont_V.Checked = .TextInfo.Font_V
-            Dim align As Integer = If(.TextInfo.Font_V, CInt(.TextInfo.VAlign), CInt(.TextInfo.Align))
-            rdoAlignLeft_VAlignTop.Checked = (align = 0)
-            rdoAlignCenter_VAlignMiddle.Checked = (align = 1)
-            rdoAlignRight_VAlignBottom.Checked = (align = 2)
-            chkBrush.Checked = (.BrushInfo.Type <> c_Item.gs_Brush.ge_Brush_Type.null)
-            btnBrush_Color.BackColor = Color.FromArgb(.BrushInfo.Color)
-            trbBrushTransparencyPer.Value = .BrushInfo.TransparencyPer
-            chkPen.Checked = (.PenInfo.Type <> c_Item.PenStyle.ge_Pen_Type.null)
+            StampDefaultFormat.ShowTextFormat(source, txtText, useFont_Name, chkFont_V, {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}, chkBrush, btnBrush_Color, trbBrushTransparencyPer, chkPen, btnPen_Color, trbPenTransparencyPer)
             PenWeightSpinner.Value = Math.Max(PenWeightSpinner.MinimumValue, CDec(.PenInfo.Weight))
-            btnPen_Color.BackColor = Color.FromArgb(.PenInfo.Color)
-            trbPenTransparencyPer.Value = .PenInfo.TransparencyPer
         End With
         bolChanging = False
         FormEnableOrDisable()
@@ -90,19 +78,9 @@ Partial Public Class StampTextDialog2
     Private Sub btnOK_Click(sender As Object, e As System.EventArgs)
         ' There is no font size box, so a new stamp takes the default format's size.
         If _ModeFlag = DialogMode.Add Then Item = StampDefaultFormat.DefaultTextItem()
-        Dim align As Integer = If(rdoAlignCenter_VAlignMiddle.Checked, 1, If(rdoAlignRight_VAlignBottom.Checked, 2, 0))
+        StampDefaultFormat.WriteTextFormat(Item, txtText, useFont_Name, chkFont_V, {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}, chkBrush, btnBrush_Color, trbBrushTransparencyPer, chkPen, btnPen_Color, trbPenTransparencyPer)
         With Item
-            .TextInfo.Text = txtText.Text
-            .TextInfo.Font_Name = useFont_Name.Text
-            .TextInfo.Font_V = chkFont_V.Checked
-            If chkFont_V.Checked Then .TextInfo.VAlign = align Else .TextInfo.Align = align
-            .BrushInfo.Type = If(chkBrush.Checked, c_Item.gs_Brush.ge_Brush_Type.Solid, c_Item.gs_Brush.ge_Brush_Type.null)
-            .BrushInfo.Color = btnBrush_Color.BackColor.ToArgb
-            .BrushInfo.TransparencyPer = trbBrushTransparencyPer.Value
-            .PenInfo.Type = If(chkPen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
             .PenInfo.Weight = CSng(PenWeightSpinner.Value)
-            .PenInfo.Color = btnPen_Color.BackColor.ToArgb
-            .PenInfo.TransparencyPer = trbPenTransparencyPer.Value
             .SizePixel = .TextSize()
         End With
         Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -72,21 +72,9 @@ Partial Public Class StampTextForm
         Dim source As c_Item = If(_Mode = EditMode.Edit, Item, StampDefaultFormat.DefaultTextItem())
         _splitTerm = True
         With source
-            txtText.Text = .TextInfo.Text
-            useFont_Name.Text = If(.TextInfo.Font_Name = "", useFont_Name.DefaultFontName, .TextInfo.Font_Name)
+            StampDefaultFormat.ShowTextFormat(source, txtText, useFont_Name, chkFont_V, {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}, chkBrush, btnBrush_Color, trbBrushTransparencyPer, chkPen, btnPen_Color, trbPenTransparencyPer)
             cboFont_Size.Text = .TextInfo.Font_Size.ToString("0 px")
-            chkFont_V.Checked = .TextInfo.Font_V
-            Dim align As Integer = If(.TextInfo.Font_V, CInt(.TextInfo.VAlign), CInt(.TextInfo.Align))
-            rdoAlignLeft_VAlignTop.Checked = (align = 0)
-            rdoAlignCenter_VAlignMiddle.Checked = (align = 1)
-            rdoAlignRight_VAlignBottom.Checked = (align = 2)
-            chkBrush.Checked = (.BrushInfo.Type <> c_Item.gs_Brush.ge_Brush_Type.null)
-            btnBrush_Color.BackColor = Color.FromArgb(.BrushInfo.Color)
-            trbBrushTransparencyPer.Value = .BrushInfo.TransparencyPer
-            chkPen.Checked = (.PenInfo.Type <> c_Item.PenStyle.ge_Pen_Type.null)
             cboPen_Weight.Text = .PenInfo.Weight.ToString("0.## px")
-            btnPen_Color.BackColor = Color.FromArgb(.PenInfo.Color)
-            trbPenTransparencyPer.Value = .PenInfo.TransparencyPer
             If _Mode = EditMode.Edit Then
                 WidthPercent.Value = CDec(.SizePixel.Width * 100 / .TextSize().Width)
                 HeightPercent.Value = CDec(.SizePixel.Height * 100 / .TextSize().Height)
@@ -105,20 +93,10 @@ Partial Public Class StampTextForm
     Private Sub btnOK_Click(sender As Object, e As EventArgs)
         ' A new c_Item is a text stamp.
         If _Mode = EditMode.Add Then Item = New c_Item
-        Dim align As Integer = If(rdoAlignCenter_VAlignMiddle.Checked, 1, If(rdoAlignRight_VAlignBottom.Checked, 2, 0))
+        StampDefaultFormat.WriteTextFormat(Item, txtText, useFont_Name, chkFont_V, {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}, chkBrush, btnBrush_Color, trbBrushTransparencyPer, chkPen, btnPen_Color, trbPenTransparencyPer)
         With Item
-            .TextInfo.Text = txtText.Text
-            .TextInfo.Font_Name = useFont_Name.Text
             .TextInfo.Font_Size = CSng(Val(cboFont_Size.Text))
-            .TextInfo.Font_V = chkFont_V.Checked
-            If chkFont_V.Checked Then .TextInfo.VAlign = align Else .TextInfo.Align = align
-            .BrushInfo.Type = If(chkBrush.Checked, c_Item.gs_Brush.ge_Brush_Type.Solid, c_Item.gs_Brush.ge_Brush_Type.null)
-            .BrushInfo.Color = btnBrush_Color.BackColor.ToArgb
-            .BrushInfo.TransparencyPer = trbBrushTransparencyPer.Value
-            .PenInfo.Type = If(chkPen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
             .PenInfo.Weight = CSng(Val(cboPen_Weight.Text))
-            .PenInfo.Color = btnPen_Color.BackColor.ToArgb
-            .PenInfo.TransparencyPer = trbPenTransparencyPer.Value
             Dim natural As Size = .TextSize()
             .SizePixel = New Size(CInt(natural.Width * WidthPercent.Value / 100), CInt(natural.Height * HeightPercent.Value / 100))
             .Angle = CSng(AngleUpDown.Value)
