@@ -48,16 +48,18 @@ Public Class MainFormTests
     End Sub
 
     ''' <summary>
-    ''' The next message box is answered with the button of that result.
+    ''' Runs action, answering each message box it shows with the button of that result.
     ''' </summary>
-    Friend Shared Sub Answer(ByVal result As DialogResult)
-        Dim timer As New Timer With {.Interval = 200}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If box.GetType().Name = "MessageBoxForm" Then timer.Stop() : box.DialogResult = result
+    Friend Shared Sub Answer(ByVal result As DialogResult, ByVal action As Action)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If f.Modal Then f.DialogResult = result
                                    Next
                                End Sub
-        timer.Start()
+            t.Start()
+            action()
+        End Using
     End Sub
 
     Private Function NewFromImage() As String
@@ -161,8 +163,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub ClosingWithUnsavedChangesAsksAndCancelKeepsTheForm()
         NewFromImage()
-        Answer(DialogResult.Cancel)
-        form.Close()
+        Answer(DialogResult.Cancel, AddressOf form.Close)
         Assert.True(form.Visible)
         Assert.False(form.IsDisposed)
     End Sub

@@ -11,21 +11,6 @@ Public Class StampTests
         Return Nothing
     End Function
 
-    ''' <summary>
-    ''' Runs action, answering OK to each message box it shows.
-    ''' </summary>
-    Private Shared Sub AnswerOK(ByVal action As Action)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal Then f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-        End Using
-    End Sub
-
     Private Shared Function Inked(ByVal image As Image) As Boolean
         Dim bmp As Bitmap = DirectCast(image, Bitmap)
         For x As Integer = 0 To bmp.Width - 1
@@ -128,7 +113,7 @@ Public Class StampTests
                 Find(Of CheckBox)(dlg, "chkPen").Checked = True
                 Find(Of ComboBox)(dlg, "cboPen_Weight").Text = "4 px"
                 Find(Of TrackBar)(dlg, "trbPenTransparencyPer").Value = 30
-                AnswerOK(AddressOf dlg.SaveDefaultItem.PerformClick)
+                MainFormTests.Answer(DialogResult.OK, AddressOf dlg.SaveDefaultItem.PerformClick)
             End Using
             Using dlg As New StampTextDialog3
                 dlg.Show()
