@@ -191,7 +191,7 @@ Partial Public Class MainForm
         Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture02)
         Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture03)
         Me.MainSplitContainer.Size = New System.Drawing.Size(1007, 637)
-        Me.MainSplitContainer.SplitterDistance = 964
+        Me.MainSplitContainer.SplitterDistance = 838
         Me.MainSplitContainer.SplitterWidth = 1
         Me.MainSplitContainer.TabIndex = 2
         '
@@ -199,7 +199,7 @@ Partial Public Class MainForm
         '
         Me.SwatchPicture22.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.SwatchPicture22.Image = Global.PanelImages.ImageResources.ZoomMinusNormal
-        Me.SwatchPicture22.Location = New System.Drawing.Point(922, 6)
+        Me.SwatchPicture22.Location = New System.Drawing.Point(796, 6)
         Me.SwatchPicture22.Name = "picZoomReset"
         Me.SwatchPicture22.Size = New System.Drawing.Size(15, 15)
         Me.SwatchPicture22.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -211,7 +211,7 @@ Partial Public Class MainForm
         '
         Me.SwatchPicture23.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.SwatchPicture23.Image = Global.PanelImages.ImageResources.ZoomPlusNormal
-        Me.SwatchPicture23.Location = New System.Drawing.Point(904, 6)
+        Me.SwatchPicture23.Location = New System.Drawing.Point(778, 6)
         Me.SwatchPicture23.Name = "picZoomPlus"
         Me.SwatchPicture23.Size = New System.Drawing.Size(15, 15)
         Me.SwatchPicture23.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -1011,8 +1011,8 @@ Partial Public Class MainForm
     Private SaveImageDialog As System.Windows.Forms.SaveFileDialog
     ''' <summary>
     ''' Panel2 is fixed and the splitter cannot move, so resizing the form only changes Panel1. At
-    ''' the designer width of 1007 with a distance of 964 and a splitter of 1, Panel2 is 1007 - 964
-    ''' - 1 = 42 px wide.
+    ''' the designer width of 1007 with a distance of 838 and a splitter of 1, Panel2 is 1007 - 838
+    ''' - 1 = 168 px wide, the right edge of its widest picture (picPaperSize3L at 112 + 56).
     ''' </summary>
     Public WithEvents MainSplitContainer As System.Windows.Forms.SplitContainer
     Private WithEvents SwatchPicture22 As System.Windows.Forms.PictureBox

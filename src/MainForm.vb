@@ -189,7 +189,7 @@ Partial Public Class MainForm
         If HistoryEnabled Then Return True
         Select Case MessageBox.Show("現在のデータを保存しますか？", My.Application.Info.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case DialogResult.Yes
-                SaveData(Nothing, Nothing)
+                SaveButtonAction(Nothing, Nothing)
                 Return HistoryEnabled
             Case DialogResult.No
                 Return True
@@ -213,8 +213,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub NewFromClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem03.Click
-        If Not Clipboard.ContainsImage() OrElse Not ConfirmSave() Then Exit Sub
-        NewFromImage(Clipboard.GetImage())
+        Dim picture As Image = Clipboard.GetImage()
+        If picture Is Nothing OrElse Not ConfirmSave() Then Exit Sub
+        NewFromImage(picture)
     End Sub
 
     ''' <summary>
@@ -235,7 +236,6 @@ Partial Public Class MainForm
             dialog.Filter = "Data File (*.fab)|*.fab"
             dialog.InitialDirectory = _dataFolder
             If dialog.ShowDialog(Me) <> DialogResult.OK OrElse Not ConfirmSave() Then Exit Sub
-            InitializeData()
             If LoadDataFile(dialog.FileName) Then
                 SetViewScale(1, 0, 0)
             Else
@@ -247,13 +247,16 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Reads a .fab file: the document with its background, then each stamp's picture from
-    ''' SourceImageBuf, rendered again.
+    ''' SourceImageBuf, rendered again. A file that cannot be read leaves the open document.
     ''' </summary>
     Private Function LoadDataFile(ByVal fileName As String) As Boolean
         Try
+            Dim data As c_Data
             Using stream As New FileStream(fileName, FileMode.Open, FileAccess.Read)
-                AppState.Document = CType(New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(stream), c_Data)
+                data = CType(New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(stream), c_Data)
             End Using
+            InitializeData()
+            AppState.Document = data
             For i As Integer = 1 To AppState.Document.Items.Count
                 With AppState.Document.Items(i)
                     If .BrushInfo.SourceImageBuf IsNot Nothing Then .SourceImage = Image.FromStream(New MemoryStream(.BrushInfo.SourceImageBuf))
@@ -355,9 +358,13 @@ Partial Public Class MainForm
             Case ".BMP"
                 format = System.Drawing.Imaging.ImageFormat.Bmp
         End Select
-        Using panel As Bitmap = RenderPaper()
-            panel.Save(fileName, format)
-        End Using
+        Try
+            Using panel As Bitmap = RenderPaper()
+                panel.Save(fileName, format)
+            End Using
+        Catch ex As Exception
+            MessageBox.Show("処理が失敗しました。" & vbCrLf & ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
 #End Region
@@ -467,6 +474,7 @@ Partial Public Class MainForm
     Private Sub SetViewScale(ByVal scale As Single, ByVal x As Integer, ByVal y As Integer)
         _scaleFactor = scale
         If scale = 1 Then _zoomLevel = 0
+        DesignOwnerPanel.AutoScrollPosition = Point.Empty
         DesignEditor.Size = New Size(CInt(DesignOwnerPanel.Width * _scaleFactor), CInt(DesignOwnerPanel.Height * _scaleFactor))
         DesignOwnerPanel.AutoScrollPosition = New Point(x, y)
         DesignEditor.Refresh()
@@ -712,6 +720,9 @@ Partial Public Class MainForm
             Dim startInfo As New ProcessStartInfo(program, """" & fileName & """")
             startInfo.UseShellExecute = False
             _externalProcess = Process.Start(startInfo)
+            _externalProcess.SynchronizingObject = Me
+            _externalProcess.EnableRaisingEvents = True
+            AddHandler _externalProcess.Exited, AddressOf ExternalEditorExited
         Catch ex As Exception
             DisposeFileWatcher(False)
             MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -733,6 +744,13 @@ Partial Public Class MainForm
         DesignEditor.RebuildBrush()
         HistoryEnabled = False
         DesignEditor.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' The external program has closed: the background can be edited again.
+    ''' </summary>
+    Private Sub ExternalEditorExited(ByVal sender As Object, ByVal e As EventArgs)
+        If sender Is _externalProcess Then DisposeFileWatcher(False)
     End Sub
 
     ''' <summary>
@@ -779,7 +797,7 @@ Partial Public Class MainForm
         Return AppState.Document.PaperPosPixel + New Size(AppState.Document.PaperSizePixel.Width \ 2, AppState.Document.PaperSizePixel.Height \ 2)
     End Function
 
-    Private Sub UpdateStampMenuState(ByVal sender As Object, ByVal e As EventArgs) Handles StampMenuItem.DropDownOpening
+    Private Sub UpdateStampMenuState(ByVal sender As Object, ByVal e As EventArgs) Handles StampMenuItem.DropDownOpening, DesignEditor.PreviewKeyDown
         Dim selected As Boolean = SelectedStampIndex() > 0
         StampEditTextMenuItem.Enabled = selected
         StampCopyMenuItem.Enabled = selected

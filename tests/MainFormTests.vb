@@ -70,6 +70,19 @@ Public Class MainFormTests
     End Function
 
     <Fact>
+    Public Sub StartRestoresTheSavedBounds()
+        My.Settings.left = 30
+        My.Settings.top = 40
+        My.Settings.width = 900
+        My.Settings.height = 700
+        Using started As New MainForm
+            started.Show()
+            Assert.Equal(New Rectangle(30, 40, 900, 700), started.Bounds)
+            started.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewFromAnImageFileEnablesTheOutputs()
         NewFromImage()
         Dim doc As c_Data = AppState.Document
@@ -79,6 +92,60 @@ Public Class MainFormTests
         For Each name In {"ToolMenuItem10", "ToolMenuItem12", "ToolMenuItem13", "StampMenuItem"}
             Assert.True(Field(Of ToolStripMenuItem)(form, name).Enabled, name)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub NewClearAnsweredNoEmptiesTheDocument()
+        NewFromImage()
+        Answer(DialogResult.No, Sub() Run(form, "NewClear", Nothing, Nothing))
+        Assert.False(AppState.Document.HasImage)
+        Assert.False(Field(Of ToolStripMenuItem)(form, "ToolMenuItem05").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub NewFromAnEmptyClipboardKeepsTheDocument()
+        NewFromImage()
+        Clipboard.SetImage(DocumentTests.Flat(20, 20, Color.Red))
+        Run(form, "NewFromClipboard", Nothing, Nothing)
+        Assert.True(AppState.Document.HasImage)
+    End Sub
+
+    <Fact>
+    Public Sub ZoomPlusGrowsTheCanvasAndResetDropsTheScrollRange()
+        NewFromImage()
+        Dim panel = Field(Of ScrollableControl)(form, "DesignOwnerPanel")
+        Dim editor = Field(Of FabricImageEditor)(form, "DesignEditor")
+        Run(form, "HelpAction", Nothing, Nothing)
+        Run(form, "HelpAction", Nothing, Nothing)
+        Assert.Equal(CInt(panel.Width * 2.25), editor.Width)
+        Assert.True(panel.DisplayRectangle.Width > panel.ClientSize.Width)
+        Run(form, "PrintAction", Nothing, Nothing)
+        Assert.Equal(panel.Size, editor.Size)
+        Assert.Equal(panel.ClientSize, panel.DisplayRectangle.Size)
+    End Sub
+
+    <Fact>
+    Public Sub PrintPageDrawsThePaperInMillimetresAndCancelStopsIt()
+        NewFromImage()
+        Dim progress As New PrintProgressForm
+        form.GetType().GetProperty("_printProgress", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(form, progress)
+        Dim paper As Size = PaperSizeHelper.GetPaperSize()
+        Using page As New Bitmap(paper.Width + 20, paper.Height + 20)
+            page.SetResolution(25.4F, 25.4F)
+            Using g As Graphics = Graphics.FromImage(page)
+                g.Clear(Color.White)
+                Dim e As New Printing.PrintPageEventArgs(g, Rectangle.Empty, Rectangle.Empty, New Printing.PageSettings)
+                Run(form, "PrintPanelPage", Nothing, e)
+                Assert.False(e.Cancel)
+                Assert.Equal(Color.Blue.ToArgb, page.GetPixel(paper.Width - 2, paper.Height - 2).ToArgb)
+                Assert.Equal(Color.White.ToArgb, page.GetPixel(paper.Width + 2, paper.Height + 2).ToArgb)
+
+                Run(progress, "btnCancel_Click", Nothing, Nothing)
+                Run(form, "PrintPanelPage", Nothing, e)
+                Assert.True(e.Cancel)
+            End Using
+        End Using
+        progress.Dispose()
     End Sub
 
     <Fact>
@@ -201,7 +268,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub ExternalEditReadsTheChangedBackgroundUntilTheWatchStops()
+    Public Sub ExternalEditReadsTheChangedBackgroundUntilPaintCloses()
         NewFromImage()
         Dim corner As Func(Of Integer) = Function() CType(AppState.Document.CurrentImage, Bitmap).GetPixel(5, 5).ToArgb
         Run(form, "StartExternalEdit", "mspaint")
@@ -210,7 +277,9 @@ Public Class MainFormTests
         Assert.Equal(Color.Yellow.ToArgb, corner())
         Assert.True(Field(Of ToolStripMenuItem)(form, "ToolMenuItem05").Enabled)
 
-        Run(form, "DisposeFileWatcher", False)
+        ' The stand-in closes after saving; then the watch stops and Paint can be started again.
+        WaitFor(Function() Field(Of IO.FileSystemWatcher)(form, "_folderWatcher") Is Nothing, 10)
+        Assert.Null(Field(Of IO.FileSystemWatcher)(form, "_folderWatcher"))
         DocumentTests.Flat(400, 300, Color.Red).Save(AppState2.PendingPaths.Last())
         WaitFor(Function() corner() <> Color.Yellow.ToArgb, 2)
         Assert.Equal(Color.Yellow.ToArgb, corner())
