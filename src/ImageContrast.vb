@@ -11,14 +11,10 @@ Module ImageContrast
     ''' </summary>
     Public Function AdjustContrast(ByVal sourceImage As System.Drawing.Image, ByVal contrast As Single) As System.Drawing.Image
         Dim result As Bitmap = Nothing
-        Dim g As Graphics = Nothing
         Try
             Dim translate As Single
             Dim matrix As Imaging.ColorMatrix
-            Dim attributes As Imaging.ImageAttributes
             Dim scale As Single
-            result = New Bitmap(sourceImage.Width, sourceImage.Height)
-            g = Graphics.FromImage(CType(result, System.Drawing.Image))
             ' Contrast 0 gives the identity. Contrast 20 gives 1.2 squared, which is 1.44.
             ' Contrast -100 gives 0.
             scale = (100 + contrast) / 100
@@ -40,19 +36,10 @@ Module ImageContrast
               New Single() {0, 0, 0, 1, 0},
               New Single() {translate, translate, translate, 0, 1}
              })
-            attributes = New Imaging.ImageAttributes()
-            attributes.SetColorMatrix(matrix)
-            g.DrawImage(sourceImage, _
-                                   New Rectangle(0, 0, sourceImage.Width, sourceImage.Height), _
-                                   0, 0, sourceImage.Width, sourceImage.Height, GraphicsUnit.Pixel, attributes)
+            result = ImageScaler.ApplyColorMatrix(sourceImage, matrix)
 
         Catch ex As Exception
 
-        Finally
-            If g IsNot Nothing Then
-                g.Dispose()
-                g = Nothing
-            End If
         End Try
         Return result
     End Function

@@ -12,12 +12,8 @@ Module ImageSaturation
     ''' </summary>
     Public Function AdjustSaturation(ByVal sourceImage As System.Drawing.Image, ByVal saturation As Single) As System.Drawing.Image
         Dim result As Bitmap = Nothing
-        Dim g As Graphics = Nothing
         Try
             Dim matrix As Imaging.ColorMatrix
-            Dim attributes As Imaging.ImageAttributes
-            result = New Bitmap(sourceImage.Width, sourceImage.Height)
-            g = Graphics.FromImage(CType(result, System.Drawing.Image))
             'Region - ColorMatrix{r,r,r,0,0}<BR>{g,g,g,0,0}<BR>{b,b,b,0,0}<BR>{0,0,0,1,0}}
             matrix = New Imaging.ColorMatrix()
 
@@ -36,19 +32,10 @@ Module ImageSaturation
             ' These two entries keep alpha unchanged and keep the translation row active.
             matrix.Matrix33 = 1.0F
             matrix.Matrix44 = 1.0F
-            attributes = New Imaging.ImageAttributes()
-            attributes.SetColorMatrix(matrix)
-            g.DrawImage(sourceImage, _
-                                   New Rectangle(0, 0, sourceImage.Width, sourceImage.Height), _
-                                   0, 0, sourceImage.Width, sourceImage.Height, GraphicsUnit.Pixel, attributes)
+            result = ImageScaler.ApplyColorMatrix(sourceImage, matrix)
 
         Catch ex As Exception
 
-        Finally
-            If g IsNot Nothing Then
-                g.Dispose()
-                g = Nothing
-            End If
         End Try
         Return result
     End Function

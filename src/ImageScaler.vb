@@ -13,6 +13,28 @@ Module ImageScaler
     ''' a horizontal and then a vertical pass.
     ''' </summary>
     Public Function Blur(ByVal source As Image, ByVal radius As Integer) As Image
+        Return ChangePixels(source, Function(pixels, width, height) BoxPass(BoxPass(pixels, width, height, radius, 1, width), height, width, radius, width, 1))
+    End Function
+
+    ''' <summary>
+    ''' Applies a colour matrix to every pixel as GDI+ does, each channel clamped to 0..255;
+    ''' libgdiplus's DrawImage with ImageAttributes wraps results below 0 instead.
+    ''' </summary>
+    Friend Function ApplyColorMatrix(ByVal source As Image, ByVal matrix As ColorMatrix) As Bitmap
+        Dim m(4, 3) As Single
+        For row As Integer = 0 To 4
+            For column As Integer = 0 To 3
+                m(row, column) = matrix(row, column)
+            Next
+        Next
+        Return ChangePixels(source, Function(pixels, width, height) Array.ConvertAll(pixels, Function(argb) MatrixPixel(argb, m)))
+    End Function
+
+    ''' <summary>
+    ''' Draws the picture into a new 32-bit bitmap and replaces its pixels, one ARGB value each row
+    ''' by row, with what change returns for them and the width and height.
+    ''' </summary>
+    Private Function ChangePixels(ByVal source As Image, ByVal change As Func(Of Integer(), Integer, Integer, Integer())) As Bitmap
         Dim result As New Bitmap(source.Width, source.Height, PixelFormat.Format32bppArgb)
         Using g As Graphics = Graphics.FromImage(result)
             g.DrawImage(source, New Rectangle(0, 0, source.Width, source.Height))
@@ -21,8 +43,7 @@ Module ImageScaler
         Dim data As BitmapData = result.LockBits(rect, ImageLockMode.ReadWrite, PixelFormat.Format32bppArgb)
         Dim pixels(result.Width * result.Height - 1) As Integer
         Marshal.Copy(data.Scan0, pixels, 0, pixels.Length)
-        pixels = BoxPass(pixels, result.Width, result.Height, radius, 1, result.Width)
-        pixels = BoxPass(pixels, result.Height, result.Width, radius, result.Width, 1)
+        pixels = change(pixels, result.Width, result.Height)
         Marshal.Copy(pixels, 0, data.Scan0, pixels.Length)
         result.UnlockBits(data)
         Return result
@@ -90,6 +111,23 @@ Module ImageScaler
             Next
         Next
         Return output
+    End Function
+
+    ''' <summary>
+    ''' One ARGB pixel through m, whose rows are R, G, B, A and the offset and whose columns are the
+    ''' output R, G, B and A; channels run from 0 to 255.
+    ''' </summary>
+    Private Function MatrixPixel(ByVal argb As Integer, ByVal m(,) As Single) As Integer
+        Dim shifts() As Integer = {16, 8, 0, 24}
+        Dim result As Integer = 0
+        For column As Integer = 0 To 3
+            Dim sum As Single = m(4, column) * 255
+            For row As Integer = 0 To 3
+                sum += ((argb >> shifts(row)) And &HFF) * m(row, column)
+            Next
+            result = result Or (CInt(Math.Max(0, Math.Min(255, sum))) << shifts(column))
+        Next
+        Return result
     End Function
 
     Private Sub AddPixel(ByVal sums() As Long, ByVal argb As Integer, ByVal sign As Integer)

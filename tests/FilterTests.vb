@@ -48,6 +48,15 @@ Public Class FilterTests
     End Sub
 
     <Fact>
+    Public Sub DarkChannelsStopAtZero()
+        ' The menu's darker, stronger contrast and vivid on (200, 100, 50); libgdiplus alone wraps these.
+        Dim src As Bitmap = Flat(Color.FromArgb(200, 100, 50))
+        Assert.Equal(0, CInt(Pixel(ImageBrightness.AdjustBrightness(src, -128)).G))
+        Assert.Equal(0, CInt(Pixel(ImageContrast.AdjustContrast(src, 50.0F)).B))
+        Assert.Equal(0, CInt(Pixel(ImageSaturation.AdjustSaturation(src, 2.0F)).B))
+    End Sub
+
+    <Fact>
     Public Sub GrayscaleAndSepiaFollowTheirWeights()
         Dim g As Color = Pixel(GrayscaleFilter.ApplyGrayscale(Flat(Color.FromArgb(200, 100, 50))))
         ' 0.299*200 + 0.587*100 + 0.114*50 = 124.2
