@@ -50,23 +50,11 @@ Module ImageScaler
     End Function
 
     ''' <summary>
-    ''' A strong blur for large radii: the picture is shrunk by the radius and drawn back at its
-    ''' size with smoothing.
+    ''' The strong blur: the box blur of the given radius. Shrinking and enlarging with smoothing
+    ''' gave flat blocks under libgdiplus, whose enlargement ramps over 2 px only.
     ''' </summary>
     Public Function BlurLarge(ByVal source As Image, ByVal radius As Integer) As Image
-        Dim small As New Bitmap(Math.Max(1, source.Width \ radius), Math.Max(1, source.Height \ radius))
-        Using g As Graphics = Graphics.FromImage(small)
-            g.InterpolationMode = InterpolationMode.HighQualityBilinear
-            g.DrawImage(source, New Rectangle(0, 0, small.Width, small.Height))
-        End Using
-        Dim result As New Bitmap(source.Width, source.Height)
-        Using g As Graphics = Graphics.FromImage(result)
-            g.InterpolationMode = InterpolationMode.HighQualityBilinear
-            g.PixelOffsetMode = PixelOffsetMode.Half
-            g.DrawImage(small, New Rectangle(0, 0, result.Width, result.Height))
-        End Using
-        small.Dispose()
-        Return result
+        Return Blur(source, radius)
     End Function
 
     ''' <summary>

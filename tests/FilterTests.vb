@@ -70,4 +70,18 @@ Public Class FilterTests
         Assert.InRange(CInt(s.B), 92, 95)
     End Sub
 
+    <Fact>
+    Public Sub StrongBlurRampsSmoothlyAcrossAnEdge()
+        Dim edge As New Bitmap(64, 16)
+        Using g As Graphics = Graphics.FromImage(edge)
+            g.Clear(Color.Black)
+            g.FillRectangle(Brushes.White, 32, 0, 32, 16)
+        End Using
+        Dim blurred As Bitmap = CType(ImageScaler.BlurLarge(edge, 8), Bitmap)
+        Assert.InRange(CInt(blurred.GetPixel(32, 8).R), 100, 160)
+        For x As Integer = 1 To 63
+            Assert.True(blurred.GetPixel(x, 8).R >= blurred.GetPixel(x - 1, 8).R, "falls at x = " & x)
+        Next
+    End Sub
+
 End Class
