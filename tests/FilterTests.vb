@@ -48,6 +48,15 @@ Public Class FilterTests
     End Sub
 
     <Fact>
+    Public Sub DarkChannelsStopAtZero()
+        ' The menu's darker, stronger contrast and vivid on (200, 100, 50); libgdiplus alone wraps these.
+        Dim src As Bitmap = Flat(Color.FromArgb(200, 100, 50))
+        Assert.Equal(0, CInt(Pixel(ImageBrightness.AdjustBrightness(src, -128)).G))
+        Assert.Equal(0, CInt(Pixel(ImageContrast.AdjustContrast(src, 50.0F)).B))
+        Assert.Equal(0, CInt(Pixel(ImageSaturation.AdjustSaturation(src, 2.0F)).B))
+    End Sub
+
+    <Fact>
     Public Sub GrayscaleAndSepiaFollowTheirWeights()
         Dim g As Color = Pixel(GrayscaleFilter.ApplyGrayscale(Flat(Color.FromArgb(200, 100, 50))))
         ' 0.299*200 + 0.587*100 + 0.114*50 = 124.2
@@ -59,6 +68,20 @@ Public Class FilterTests
         Assert.Equal(135, CInt(s.R), 1)
         Assert.InRange(CInt(s.G), 119, 121)
         Assert.InRange(CInt(s.B), 92, 95)
+    End Sub
+
+    <Fact>
+    Public Sub StrongBlurRampsSmoothlyAcrossAnEdge()
+        Dim edge As New Bitmap(64, 16)
+        Using g As Graphics = Graphics.FromImage(edge)
+            g.Clear(Color.Black)
+            g.FillRectangle(Brushes.White, 32, 0, 32, 16)
+        End Using
+        Dim blurred As Bitmap = CType(ImageScaler.BlurLarge(edge, 8), Bitmap)
+        Assert.InRange(CInt(blurred.GetPixel(32, 8).R), 100, 160)
+        For x As Integer = 1 To 63
+            Assert.True(blurred.GetPixel(x, 8).R >= blurred.GetPixel(x - 1, 8).R, "falls at x = " & x)
+        Next
     End Sub
 
 End Class
