@@ -612,12 +612,20 @@ Public Structure gs_Text
         Dim fam As New FontFamily(FontName)
         Dim fontSize As Single = Me.TextInfo.Font_Size * AppState.Zoom
 
-        resultPath.AddString(Me.TextInfo.Text, fam, FontStyle.Regular, fontSize, charpos, strFormat)
+        ' libgdiplus ignores the alignment at a point, so the text goes into a box of its measured
+        ' size whose start, centre or end along the line (Alignment) is at charpos, as in GDI+.
+        Dim layoutRect As New RectangleF(charpos, stringSizef)
+        If Me.TextInfo.Font_V Then
+            layoutRect.Y -= stringSizef.Height * strFormat.Alignment / 2
+        Else
+            layoutRect.X -= stringSizef.Width * strFormat.Alignment / 2
+        End If
+        resultPath.AddString(Me.TextInfo.Text, fam, FontStyle.Regular, fontSize, layoutRect, strFormat)
 
         ' Without a pen the text is drawn with DrawString. With a pen it is filled and stroked as
         ' one path, so the outline follows the same glyph shapes as the fill.
         If Me.PenInfo.Type = c_Item.PenStyle.ge_Pen_Type.null Then
-            g.DrawString(Me.TextInfo.Text, strFont, FontBrush, charpos, strFormat)
+            g.DrawString(Me.TextInfo.Text, strFont, FontBrush, layoutRect, strFormat)
         Else
 
             If Me.PenInfo.Type = c_Item.PenStyle.ge_Pen_Type.Solid Then
