@@ -277,9 +277,9 @@ Public Class StampTextDialog3
         'ﾌｫｰﾑ情報を更新
         EnableChanging_Current = m_EnableChanging
         m_EnableChanging = True
-        ' Val stops at the first character that is not numeric, so "24 px" stays "24 px" and "abc"
-        ' becomes "0 px".
-        cboFont_Size.Text = Val(cboFont_Size.Text).ToString("0 px")
+        ' Val stops at the first character that is not numeric, so "24 px" stays "24 px"; the size
+        ' is held between c_MinFontSize_px and c_MaxFontSize_px, so "abc" becomes "3 px".
+        cboFont_Size.Text = Math.Max(c_MinFontSize_px, Math.Min(c_MaxFontSize_px, Val(cboFont_Size.Text))).ToString("0 px")
         m_EnableChanging = EnableChanging_Current
 
     End Sub
