@@ -41,8 +41,9 @@ Public Class StampImageForm
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ' Only the outline and the picture's transparency change; the caller renders.
+        ' The shape, the outline and the picture's transparency change; the caller renders.
         With Item
+            .StampInfo.Type = If(Me.EllipseTypeButton.Checked, c_Item.gs_Stamp.ge_Stamp_Type.Ellipse, c_Item.gs_Stamp.ge_Stamp_Type.Rectangle)
             .PenInfo.Type = If(Me.chkPen.Checked, c_Item.PenStyle.ge_Pen_Type.Solid, c_Item.PenStyle.ge_Pen_Type.null)
             .PenInfo.Weight = CSng(Val(Me.cboPen_Weight.Text))
             .PenInfo.Color = Me.btnPen_Color.BackColor.ToArgb
@@ -52,6 +53,13 @@ Public Class StampImageForm
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
+
+    End Sub
+
+    Private Sub TypeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RectangleTypeButton.Click, EllipseTypeButton.Click
+
+        Me.RectangleTypeButton.Checked = (sender Is Me.RectangleTypeButton)
+        Me.EllipseTypeButton.Checked = (sender Is Me.EllipseTypeButton)
 
     End Sub
 
