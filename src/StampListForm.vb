@@ -281,4 +281,8 @@ Public Class StampListForm
 
 #End Region
 
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
 End Class
