@@ -128,4 +128,72 @@ Public Class StampTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DroppedPictureAnsweredYesIsAStampWhoseOutlineTransparencyAndShapeTheImageFormSets()
+        Dim background As String = IO.Path.GetTempFileName(), picture As String = IO.Path.GetTempFileName()
+        DocumentTests.Flat(400, 300, Color.Blue).Save(background)
+        DocumentTests.Flat(100, 80, Color.Red).Save(picture)
+        AppState.Document = New c_Data
+        Using form As New MainForm
+            form.Show()
+            MainFormTests.Drop(form, background)
+            MainFormTests.Answer(DialogResult.Yes, Sub() MainFormTests.Drop(form, picture))
+            Assert.Equal(1, AppState.Document.Items.Count)
+            Dim item As c_Item = AppState.Document.Items(1)
+            ' MainForm opens it on edit and renders after OK.
+            Using dlg As New StampImageForm
+                dlg.Item = item
+                dlg.Show()
+                dlg.RectangleTypeButton.PerformClick()
+                Find(Of CheckBox)(dlg, "chkPen").Checked = True
+                Find(Of Button)(dlg, "btnPen_Color").BackColor = Color.Lime
+                Find(Of TrackBar)(dlg, "trbBrushTransparencyPer").Value = 50
+                Find(Of Button)(dlg, "btnOK").PerformClick()
+            End Using
+            item.Render()
+            Dim bmp As Bitmap = DirectCast(item.MetaImage, Bitmap)
+            Dim middle As Integer = bmp.Height \ 2
+            Dim edge As Integer = Enumerable.Range(0, bmp.Width).First(Function(x) bmp.GetPixel(x, middle).A > 0)
+            Assert.Equal(Color.Lime.ToArgb, bmp.GetPixel(edge, middle).ToArgb)
+            Assert.InRange(bmp.GetPixel(bmp.Width \ 2, middle).A, 120, 135)
+            ' A rectangle keeps the corner of the picture, which an ellipse cuts off.
+            Assert.True(bmp.GetPixel(bmp.Width \ 10, bmp.Height \ 10).R > 200)
+            MainFormTests.Answer(DialogResult.No, AddressOf form.Close)
+        End Using
+        IO.File.Delete(background)
+        IO.File.Delete(picture)
+    End Sub
+
+    <Fact>
+    Public Sub RightAlignmentMovesTheShortLineRightAndVerticalTextIsDrawn()
+        DocumentTests.NewDocument(400, 400)
+        Dim item As c_Item = DocumentTests.TextItem("AB" & vbCrLf & "ABCDEF")
+        item.TextInfo.Align = c_Item.gs_Text.gs_Text_Align.Right
+        item.Render()
+        Dim bmp As Bitmap = DirectCast(item.MetaImage, Bitmap)
+        Dim inkStart = Function(top As Integer) Enumerable.Range(0, bmp.Width).First(Function(x) Enumerable.Range(top, bmp.Height \ 2).Any(Function(y) bmp.GetPixel(x, y).A > 0))
+        Assert.True(inkStart(0) > inkStart(bmp.Height \ 2))
+
+        item.TextInfo.Font_V = True
+        For Each pen As c_Item.PenStyle.ge_Pen_Type In {c_Item.PenStyle.ge_Pen_Type.null, c_Item.PenStyle.ge_Pen_Type.Solid}
+            item.PenInfo.Type = pen
+            item.Render()
+            Assert.True(Inked(item.MetaImage), pen.ToString)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FontSizeOfZeroIsHeldAtTheMinimum()
+        Using dlg As New StampTextDialog3
+            dlg.Show()
+            Find(Of TextBox)(dlg, "txtText").Text = "ABC"
+            Dim size As ComboBox = Find(Of ComboBox)(dlg, "cboFont_Size")
+            size.Text = "0"
+            dlg.ValidateChildren()
+            Assert.Equal("3 px", size.Text)
+            Find(Of Button)(dlg, "btnOK").PerformClick()
+            Assert.Equal(3.0F, dlg.Item.TextInfo.Font_Size)
+        End Using
+    End Sub
+
 End Class
