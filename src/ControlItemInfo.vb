@@ -615,17 +615,31 @@ Public Structure gs_Text
         ' libgdiplus ignores the alignment at a point, so the text goes into a box of its measured
         ' size whose start, centre or end along the line (Alignment) is at charpos, as in GDI+.
         Dim layoutRect As New RectangleF(charpos, stringSizef)
+        Dim layoutFormat As StringFormat = strFormat
+        Dim turn As New Drawing2D.Matrix
         If Me.TextInfo.Font_V Then
             layoutRect.Y -= stringSizef.Height * strFormat.Alignment / 2
+            ' libgdiplus misplaces vertical layout, so there the lines are laid out across and the
+            ' box is turned a quarter clockwise onto layoutRect: the first line is the right column.
+            If System.Type.GetType("Mono.Runtime") IsNot Nothing Then
+                layoutFormat = New StringFormat(strFormat)
+                layoutFormat.FormatFlags = 0
+                turn.Translate(layoutRect.Right, layoutRect.Y)
+                turn.Rotate(90)
+                layoutRect = New RectangleF(0, 0, stringSizef.Height, stringSizef.Width)
+            End If
         Else
             layoutRect.X -= stringSizef.Width * strFormat.Alignment / 2
         End If
-        resultPath.AddString(Me.TextInfo.Text, fam, FontStyle.Regular, fontSize, layoutRect, strFormat)
+        resultPath.AddString(Me.TextInfo.Text, fam, FontStyle.Regular, fontSize, layoutRect, layoutFormat)
+        resultPath.Transform(turn)
 
         ' Without a pen the text is drawn with DrawString. With a pen it is filled and stroked as
         ' one path, so the outline follows the same glyph shapes as the fill.
         If Me.PenInfo.Type = c_Item.PenStyle.ge_Pen_Type.null Then
-            g.DrawString(Me.TextInfo.Text, strFont, FontBrush, layoutRect, strFormat)
+            g.Transform = turn
+            g.DrawString(Me.TextInfo.Text, strFont, FontBrush, layoutRect, layoutFormat)
+            g.ResetTransform()
         Else
 
             If Me.PenInfo.Type = c_Item.PenStyle.ge_Pen_Type.Solid Then
