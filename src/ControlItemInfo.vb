@@ -678,10 +678,12 @@ Public Structure gs_Text
 
         fam.Dispose() : fam = Nothing
         resultPath.Dispose() : resultPath = Nothing
+        turn.Dispose() : turn = Nothing
 
         g.Dispose() : g = Nothing
         strFont.Dispose() : strFont = Nothing
         FontBrush.Dispose() : FontBrush = Nothing
+        If layoutFormat IsNot strFormat Then layoutFormat.Dispose()
         strFormat.Dispose() : strFormat = Nothing
         blackBrush.Dispose() : blackBrush = Nothing
         maskG.Dispose() : maskG = Nothing
