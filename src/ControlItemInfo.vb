@@ -755,6 +755,8 @@ Public Structure gs_Text
         ' 2 the picture starts at (4,4).
         picX = CInt(1 + Me.PenInfo.Weight / 2) * AppState.Zoom
         picY = CInt(1 + Me.PenInfo.Weight / 2) * AppState.Zoom
+        ' Without an outline the canvas has no room for the pen, so the picture starts at (Zoom, Zoom).
+        If Me.PenInfo.Type = c_Item.PenStyle.ge_Pen_Type.null Then picX = AppState.Zoom : picY = AppState.Zoom
 
         Dim panelW As Integer
         Dim panelH As Integer
@@ -807,7 +809,7 @@ Public Structure gs_Text
         If Me.PenInfo.Type <> c_Item.PenStyle.ge_Pen_Type.null Then
             Dim intAlpha As Integer = 255 - Math.Max(0, Math.Min(255, 255 * Me.PenInfo.TransparencyPer / 100))
             Using myPen As New Pen(System.Drawing.Color.FromArgb(intAlpha, System.Drawing.Color.FromArgb(Me.PenInfo.Color)), _
-                                   Me.PenInfo.Weight)
+                                   Me.PenInfo.Weight * AppState.Zoom)
 
                 Select Case Me.StampInfo.Type
                     Case gs_Stamp.ge_Stamp_Type.Rectangle

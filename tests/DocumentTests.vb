@@ -158,6 +158,16 @@ Public Class DocumentTests
         Dim view As Bitmap = CType(ellipse.MetaImage, Bitmap)
         Dim centre As Color = view.GetPixel(52, 32)
         Assert.True(centre.B > 200 AndAlso centre.A < 200, "40% transparency on the blue picture")
+
+        ' At zoom 2 a pen of 4 is 8 wide around the picture's edge at x = 6, so x = 9 is outline.
+        AppState.Zoom = 2
+        Try
+            Dim framed As c_Item = AppState.Document.Items.AddItem(New Point(50, 50), New Size(100, 60), c_Item.gs_Stamp.ge_Stamp_Type.Rectangle,
+                                                                   Flat(100, 60, Color.Blue), 0, c_Item.PenStyle.ge_Pen_Type.Solid, 4, Color.Black.ToArgb(), 0)
+            Assert.Equal(Color.Black.ToArgb, CType(framed.MetaImage, Bitmap).GetPixel(9, 66).ToArgb)
+        Finally
+            AppState.Zoom = 1
+        End Try
     End Sub
 
     <Fact>
