@@ -137,7 +137,9 @@ Public Class GeometryHelper
             Dim dy2 As Double = point2.Y - basePoint.Y
 
             Dim cosValue As Double = (dx1 * dx2 + dy1 * dy2) / (Math.Sqrt(dx1 ^ 2 + dy1 ^ 2) * Math.Sqrt(dx2 ^ 2 + dy2 ^ 2))
-            Dim radian As Double = Math.Acos(cosValue)
+            ' A point on basePoint has no direction; rounding can put collinear points just past ±1.
+            If Double.IsNaN(cosValue) Then Return False
+            Dim radian As Double = Math.Acos(Math.Max(-1, Math.Min(1, cosValue)))
             angle = radian * 180 / Math.PI
             Return True
 
@@ -189,6 +191,8 @@ Public Class GeometryHelper
 
         Try
 
+            ' A vertical line has no Y at target.X, so it has no signed distance here.
+            If lineEnd.X = lineStart.X Then Return False
             Dim slope As Double = (lineEnd.Y - lineStart.Y) / (lineEnd.X - lineStart.X)
             Dim intercept As Double = lineStart.Y - lineStart.X * slope
 

@@ -22,6 +22,10 @@ Public Class GeometryTests
         Dim a As Double
         Assert.True(GeometryHelper.TryGetAngle(New Point(0, 0), New Point(1, 0), New Point(0, 1), a))
         Assert.Equal(90.0, a, 6)
+        Assert.False(GeometryHelper.TryGetAngle(New Point(0, 0), New Point(0, 0), New Point(0, 1), a))
+        ' Collinear points whose cosine rounds just above 1.
+        Assert.True(GeometryHelper.TryGetAngle(New Point(0, 0), New Point(1, 5), New Point(2, 10), a))
+        Assert.Equal(0.0, a)
         Assert.True(GeometryHelper.TryGetSignedAngle(New Point(0, 0), New Point(1, 0), New Point(0, -1), a))
         Assert.Equal(270.0, a, 6)
         Assert.True(GeometryHelper.TryGetSignedAngle(New Point(0, 0), New Point(0, 0), New Point(0, 1), a))
@@ -31,6 +35,7 @@ Public Class GeometryTests
         Assert.Equal(1.414, d, 3)
         Assert.True(GeometryHelper.TryGetLineDistance(New Point(2, 0), New Point(0, 0), New Point(1, 1), d))
         Assert.Equal(-1.414, d, 3)
+        Assert.False(GeometryHelper.TryGetLineDistance(New Point(2, 0), New Point(1, 0), New Point(1, 5), d))
     End Sub
 
 End Class
