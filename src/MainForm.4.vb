@@ -266,7 +266,13 @@ Partial Public Class MainForm
                     '画像スタンプとして読み込む
                     '------------------------------------------------------------------------------------------------------
                     Dim fResize As Boolean = False
-                    Dim w_bmp As Image = Bitmap.FromFile(filename)
+                    Dim w_bmp As Image
+                    Try
+                        w_bmp = Bitmap.FromFile(filename)
+                    Catch ex As Exception
+                        MessageBox.Show("処理が失敗しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Return
+                    End Try
                     Dim p As Point = Nothing
                     Dim s As Size = Nothing
                     ' The stamp is shrunk when either dimension exceeds the background. For
@@ -377,6 +383,7 @@ Partial Public Class MainForm
 
 
 
+        UpdateStampList(Nothing)
         EnableEditMenu()
         EnableToolButtons()
         UpdateFormTitle()

@@ -501,6 +501,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub RefreshAll()
+        UpdateStampList(Nothing)
         EnableEditMenu()
         EnableToolButtons()
         UpdateFormTitle()

@@ -201,8 +201,8 @@ Public Class StampListForm
         Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
         AppState.Document.Items.MoveBackToTop(iPos1)
 
-        ' One step toward the front is one row down, e.g. row 3 becomes row 4.
-        Dim iPos0 As Integer = Me.lsbStamp.SelectedIndex + 1
+        ' One step toward the front is one row down, e.g. row 3 becomes row 4; the last row stays.
+        Dim iPos0 As Integer = Math.Min(Me.lsbStamp.SelectedIndex + 1, AppState.Document.Items.Count)
         '全項目更新
         Me.fe_UpdateList()
         '選択項目を変更
@@ -222,8 +222,8 @@ Public Class StampListForm
         Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
         AppState.Document.Items.MoveForeToBack(iPos1)
 
-        ' One step toward the back is one row up, e.g. row 3 becomes row 2.
-        Dim iPos0 As Integer = Me.lsbStamp.SelectedIndex - 1
+        ' One step toward the back is one row up, e.g. row 3 becomes row 2; row 1 stays.
+        Dim iPos0 As Integer = Math.Max(Me.lsbStamp.SelectedIndex - 1, 1)
         '全項目更新
         Me.fe_UpdateList()
         '選択項目を変更

@@ -259,6 +259,25 @@ Public Class MainFormTests
         Assert.True(Field(Of ToolStripMenuItem)(form, "ToolMenuItem05").Enabled)
     End Sub
 
+    <Fact>
+    Public Sub StampListFollowsUndoAndItsFrontButtonStopsAtTheLastRow()
+        NewFromImage()
+        AppState.Document.Items.AddItem(New Point(100, 100), New Size(20, 20), c_Item.gs_Stamp.ge_Stamp_Type.Rectangle, DocumentTests.Flat(20, 20, Color.Red), 0, c_Item.PenStyle.ge_Pen_Type.null, 1, 0, 0).Selected = True
+        AppState.Document.IsReady = False
+        Run(form, "CommitStampChange")
+        Run(form, "CopyStamp", Nothing, Nothing)
+        Run(form, "PasteStamp", Nothing, Nothing)
+        Run(form, "ShowStampList", Nothing, Nothing)
+        Dim list = Field(Of StampListForm)(form, "_stampList")
+        Dim rows = DirectCast(list.Controls.Find("lsbStamp", True)(0), ListBox)
+        rows.SelectedIndex = 1
+        Run(form, "PerformUndo", Nothing, Nothing)
+        Run(form, "PerformUndo", Nothing, Nothing)
+        Assert.Equal(2, rows.Items.Count)
+        DirectCast(list.Controls.Find("tspOrder", True)(0), ToolStrip).Items("tspOrder_Front").PerformClick()
+        Assert.Equal(1, rows.SelectedIndex)
+    End Sub
+
     Private Shared Sub WaitFor(ByVal done As Func(Of Boolean), ByVal seconds As Integer)
         Dim deadline As Date = Now.AddSeconds(seconds)
         While Not done() AndAlso Now < deadline
