@@ -142,9 +142,9 @@ Partial Public Class StampTextDialog
         ' The flag stops FontSetting_Changed from rebuilding the preview when the text is
         ' rewritten below.
         bSuppressEvents = True
-        ' Text with no number becomes "0 px"; the " px" suffix is harmless because later reads go
-        ' through Val.
-        cboFont_Size.Text = Val(cboFont_Size.Text).ToString("0 px")
+        ' The size is held between max_fwd and max_fht, so text with no number becomes "3 px"; the
+        ' " px" suffix is harmless because later reads go through Val.
+        cboFont_Size.Text = Math.Max(max_fwd, Math.Min(max_fht, Val(cboFont_Size.Text))).ToString("0 px")
         bSuppressEvents = False
     End Sub
 
@@ -265,7 +265,7 @@ Partial Public Class StampTextDialog
         s = ""
         s += vbCrLf & "フォント=" & useFont_Name.DefaultFontName & "(" & My.Settings.DefFormat_Stamp_Font_Size.ToString() & "px)"
         s += vbCrLf & "横書き(左揃え)"
-        s += vbCrLf & "塗潰し 色=RGB(" & btnBrush_Color.BackColor.R.ToString & "," & btnBrush_Color.BackColor.G.ToString & "," & btnBrush_Color.BackColor.B.ToString & ")"
+        s += vbCrLf & "塗潰し 色=RGB(0,0,0)"
         s += vbCrLf & "縁取り なし"
 
         ' The open dialog keeps its current controls; only the settings are reset.

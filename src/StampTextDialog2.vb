@@ -195,9 +195,7 @@ Partial Public Class StampTextDialog2
         strFontInfo &= vbCrLf & "フォント=" & strFont_V
         strFontInfo &= vbCrLf & "横書き(左揃え)"
 
-        strFontInfo &= vbCrLf & "塗潰し" & " 色=RGB(" & btnBrush_Color.BackColor.R.ToString & _
-                        "," & btnBrush_Color.BackColor.G.ToString & _
-                        "," & btnBrush_Color.BackColor.B.ToString & ")"
+        strFontInfo &= vbCrLf & "塗潰し" & " 色=RGB(0,0,0)"
 
         strFontInfo &= vbCrLf & "縁取り なし"
 

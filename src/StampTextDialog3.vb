@@ -433,7 +433,7 @@ Public Class StampTextDialog3
         ' 文字揃え情報
         _CreatingDefFormat2 += vbCrLf & "横書き(左揃え)"
         ' 塗潰し
-        _CreatingDefFormat2 += vbCrLf & "塗潰し 色=RGB(" & btnBrush_Color.BackColor.R.ToString & "," & btnBrush_Color.BackColor.G.ToString & "," & btnBrush_Color.BackColor.B.ToString & ")"
+        _CreatingDefFormat2 += vbCrLf & "塗潰し 色=RGB(0,0,0)"
         ' 縁取り
         _CreatingDefFormat2 += vbCrLf & "縁取り なし"
 

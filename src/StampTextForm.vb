@@ -192,10 +192,10 @@ Partial Public Class StampTextForm
         If _splitTerm Then Exit Sub
         _splitTerm = True
 
-        ' Val reads only the leading number, so "12 px" gives 12 and empty text gives 0. The guard
-        ' flag is set around this so the resulting TextChanged does not re-measure or restyle the
-        ' preview.
-        cboFont_Size.Text = Val(cboFont_Size.Text).ToString("0 px")
+        ' Val reads only the leading number, so "12 px" gives 12; the size is held between
+        ' FontSizeMinimum and FontSizeMaximum, so empty text gives 3. The guard flag is set around
+        ' this so the resulting TextChanged does not re-measure or restyle the preview.
+        cboFont_Size.Text = Math.Max(FontSizeMinimum, Math.Min(FontSizeMaximum, Val(cboFont_Size.Text))).ToString("0 px")
 
         _splitTerm = False
     End Sub
@@ -302,9 +302,7 @@ Partial Public Class StampTextForm
         InfoMessage = ""
         InfoMessage += vbCrLf + "フォント=" + useFont_Name.DefaultFontName + "(" + My.Settings.DefFormat_Stamp_Font_Size.ToString + "px)"
         InfoMessage += vbCrLf + "横書き(左揃え)"
-        InfoMessage += vbCrLf + "塗潰し 色=RGB(" + btnBrush_Color.BackColor.R.ToString + "," + _
-                                             btnBrush_Color.BackColor.G.ToString + "," + _
-                                             btnBrush_Color.BackColor.B.ToString + ")"
+        InfoMessage += vbCrLf + "塗潰し 色=RGB(0,0,0)"
         InfoMessage += vbCrLf + "縁取り なし"
 
         MessageBox.Show("保存済みの既定の書式を以下の通りリセットしました。" + vbCrLf + _

@@ -184,16 +184,19 @@ Public Class StampTests
 
     <Fact>
     Public Sub FontSizeOfZeroIsHeldAtTheMinimum()
-        Using dlg As New StampTextDialog3
-            dlg.Show()
-            Find(Of TextBox)(dlg, "txtText").Text = "ABC"
-            Dim size As ComboBox = Find(Of ComboBox)(dlg, "cboFont_Size")
-            size.Text = "0"
-            dlg.ValidateChildren()
-            Assert.Equal("3 px", size.Text)
-            Find(Of Button)(dlg, "btnOK").PerformClick()
-            Assert.Equal(3.0F, dlg.Item.TextInfo.Font_Size)
-        End Using
+        For Each dlg As Form In New Form() {New StampTextDialog3, New StampTextDialog, New StampTextForm}
+            Using dlg
+                dlg.Show()
+                Find(Of TextBox)(dlg, "txtText").Text = "ABC"
+                Dim size As ComboBox = Find(Of ComboBox)(dlg, "cboFont_Size")
+                size.Text = "0"
+                dlg.ValidateChildren()
+                Assert.Equal("3 px", size.Text)
+                Find(Of Button)(dlg, "btnOK").PerformClick()
+                Dim item As c_Item = CType(dlg.GetType().GetField("Item", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg), c_Item)
+                Assert.Equal(3.0F, item.TextInfo.Font_Size)
+            End Using
+        Next
     End Sub
 
 End Class
