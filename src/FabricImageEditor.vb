@@ -494,6 +494,7 @@ Partial Class FabricImageEditor
         ' If no adjustment produces an image, the preview brush stays as it was.
         If result Is Nothing Then Exit Sub
 
+        If ms_State.PreviewBrush IsNot Nothing Then ms_State.PreviewBrush.Dispose()
         ms_State.PreviewBrush = New TextureBrush(result, WrapMode.Clamp)
         Me.pic1.Refresh()
         ' The result is disposed only after the new brush has been built from it and the box has

@@ -19,8 +19,10 @@ Module GrayscaleFilter
             Dim attributes As ImageAttributes = New ImageAttributes()
             attributes.SetColorMatrix(matrix)
             g.DrawImage(image, New Rectangle(0, 0, image.Width, image.Height), 0, 0, image.Width, image.Height, GraphicsUnit.Pixel, attributes)
+            attributes.Dispose()
 
         Catch ex As Exception
+            If bmpEdited IsNot Nothing Then bmpEdited.Dispose() : bmpEdited = Nothing
         Finally
             If Not g Is Nothing Then
                 g.Dispose()
@@ -28,7 +30,7 @@ Module GrayscaleFilter
             End If
         End Try
 
-        ' After any caught error this is Nothing or an undrawn bitmap.
+        ' After any caught error this is Nothing.
         Return bmpEdited
 
     End Function

@@ -17,8 +17,10 @@ Module SepiaFilter
             Dim attributes As ImageAttributes = New ImageAttributes()
             attributes.SetColorMatrix(matrix)
             g.DrawImage(image, New Rectangle(0, 0, image.Width, image.Height), 0, 0, image.Width, image.Height, GraphicsUnit.Pixel, attributes)
+            attributes.Dispose()
 
         Catch ex As Exception
+            If bmpEdited IsNot Nothing Then bmpEdited.Dispose() : bmpEdited = Nothing
         Finally
             If Not g Is Nothing Then
                 g.Dispose()
@@ -26,7 +28,7 @@ Module SepiaFilter
             End If
         End Try
 
-        ' After any caught error this is Nothing or an undrawn bitmap.
+        ' After any caught error this is Nothing.
         Return bmpEdited
 
     End Function

@@ -152,8 +152,11 @@ Public Class UnitNumericUpDown
         End Get
         Set(ByVal value As Decimal)
             isUpdating = True
-            NumericUpDown1.Value = value
-            isUpdating = False
+            Try
+                NumericUpDown1.Value = value
+            Finally
+                isUpdating = False
+            End Try
             NumericUpDown1_ValueChanged(Nothing, Nothing)
             AdjustLayout()
         End Set
