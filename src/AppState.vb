@@ -19,42 +19,20 @@ Module AppState
     ''' </summary>
     Friend PenWeightDivision As Integer = 1
 
-    Friend ReadOnly Property UnitRate As Integer
-        Get
-            Return PenWeightDivision
-        End Get
-    End Property
-
-    Friend ReadOnly Property ScaleFactor As Integer
-        Get
-            Return PenWeightDivision
-        End Get
-    End Property
-
-    Friend ReadOnly Property PixelScale As Integer
-        Get
-            Return PenWeightDivision
-        End Get
-    End Property
-
     ''' <summary>
     ''' The images that c_Item refers to by index.
     ''' </summary>
-    Friend Context As New c_Images
-
-End Module
-
-Module AppState2
+    Friend ItemImages As New c_Images
 
     ''' <summary>
     ''' Stamp colours take their alpha from the transparency percent rather than the stored colour.
     ''' </summary>
-    Friend AutoRotate As Boolean = True
+    Friend AlphaFromTransparency As Boolean = True
 
     ''' <summary>
     ''' The stamp list entries of the Stamp menu are shown.
     ''' </summary>
-    Friend ShowRulers As Boolean = True
+    Friend ShowStampListInMenu As Boolean = True
 
     Friend ShowGrid As Boolean = False
 

@@ -14,7 +14,7 @@ Public Class c_Item
 
     ''' <summary>
     ''' MemberwiseClone is shallow. Structures are copied by value, but SourceImageBuf arrays are
-    ''' shared and the image index fields point both items at the same entries in AppState.Context.
+    ''' shared and the image index fields point both items at the same entries in AppState.ItemImages.
     ''' </summary>
     Private Function Clone() As Object Implements ICloneable.Clone
         Dim copy As c_Item = DirectCast(Me.MemberwiseClone(), c_Item)
@@ -353,19 +353,19 @@ Public Structure gs_Text
     Friend Property SourceImage As Image
         Get
             If mintItemSourceImageIndex = -1 Then Return Nothing
-            Return AppState.Context.ItemSourceImage(mintItemSourceImageIndex)
+            Return AppState.ItemImages.ItemSourceImage(mintItemSourceImageIndex)
         End Get
         Set(ByVal value As Image)
             If value Is Nothing Then
                 mintItemSourceImageIndex = -1
             Else
-                AppState.Context.ItemSourceImage.Add(value)
-                mintItemSourceImageIndex = AppState.Context.ItemSourceImage.Count - 1
+                AppState.ItemImages.ItemSourceImage.Add(value)
+                mintItemSourceImageIndex = AppState.ItemImages.ItemSourceImage.Count - 1
             End If
         End Set
     End Property
     ''' <summary>
-    ''' Only an index into AppState.Context.ItemSourceImage is kept. MemberwiseClone copies
+    ''' Only an index into AppState.ItemImages.ItemSourceImage is kept. MemberwiseClone copies
     ''' therefore share the same image, and serialization stores just the index, which means
     ''' something only against the same list. Each non-Nothing set appends a new entry that is never
     ''' removed; setting Nothing only clears the index.
@@ -375,15 +375,15 @@ Public Structure gs_Text
     Friend Property MetaImage As Image
         Get
             If mintItemMetaImage = -1 Then Return Nothing
-            Return AppState.Context.ItemViewMetaImage(mintItemMetaImage)
+            Return AppState.ItemImages.ItemViewMetaImage(mintItemMetaImage)
         End Get
         Set(ByVal value As Image)
             If value Is Nothing Then
                 mintItemMetaImage = -1
             Else
-                AppState.Context.ItemViewMetaImage.Add(value)
+                AppState.ItemImages.ItemViewMetaImage.Add(value)
                 ' Each render appends a new metafile here; earlier entries stay in the list.
-                mintItemMetaImage = AppState.Context.ItemViewMetaImage.Count - 1
+                mintItemMetaImage = AppState.ItemImages.ItemViewMetaImage.Count - 1
             End If
         End Set
     End Property
@@ -393,14 +393,14 @@ Public Structure gs_Text
     Friend Property MaskImage As Image
         Get
             If mintItemMaskImage = -1 Then Return Nothing
-            Return AppState.Context.ItemViewMaskImage(mintItemMaskImage)
+            Return AppState.ItemImages.ItemViewMaskImage(mintItemMaskImage)
         End Get
         Set(ByVal value As Image)
             If value Is Nothing Then
                 mintItemMaskImage = -1
             Else
-                AppState.Context.ItemViewMaskImage.Add(value)
-                mintItemMaskImage = AppState.Context.ItemViewMaskImage.Count - 1
+                AppState.ItemImages.ItemViewMaskImage.Add(value)
+                mintItemMaskImage = AppState.ItemImages.ItemViewMaskImage.Count - 1
             End If
         End Set
     End Property
@@ -415,14 +415,14 @@ Public Structure gs_Text
     Friend Property MetaStream As IO.MemoryStream
         Get
             If mintItemMetaMs = -1 Then Return Nothing
-            Return AppState.Context.ItemViewMetaMs(mintItemMetaMs)
+            Return AppState.ItemImages.ItemViewMetaMs(mintItemMetaMs)
         End Get
         Set(ByVal value As IO.MemoryStream)
             If value Is Nothing Then
                 mintItemMetaMs = -1
             Else
-                AppState.Context.ItemViewMetaMs.Add(value)
-                mintItemMetaMs = AppState.Context.ItemViewMetaMs.Count - 1
+                AppState.ItemImages.ItemViewMetaMs.Add(value)
+                mintItemMetaMs = AppState.ItemImages.ItemViewMetaMs.Count - 1
             End If
         End Set
     End Property
@@ -457,9 +457,9 @@ Public Structure gs_Text
         Dim resultPanelMetaMs As MemoryStream
 
         'brush
-        If AppState2.AutoRotate Then
+        If AppState.AlphaFromTransparency Then
             ' Alpha comes from a 0–100 percent, clamped to 0–255; 40% gives 255−102 = 153. Without
-            ' AutoRotate the colour's own stored alpha byte is used.
+            ' AlphaFromTransparency the colour's own stored alpha byte is used.
             Dim intAlpha As Integer = 255 - Math.Max(0, Math.Min(255, 255 * Me.BrushInfo.TransparencyPer / 100))
             FontBrush = New SolidBrush(Color.FromArgb(intAlpha, Color.FromArgb(Me.BrushInfo.Color)))
         Else
@@ -651,7 +651,7 @@ Public Structure gs_Text
                     End If
                 End If
 
-                If AppState2.AutoRotate Then
+                If AppState.AlphaFromTransparency Then
                     Dim intAlpha As Integer = 255 - Math.Max(0, Math.Min(255, 255 * Me.PenInfo.TransparencyPer / 100))
                     Using myPen As New Pen(System.Drawing.Color.FromArgb(intAlpha, System.Drawing.Color.FromArgb(Me.PenInfo.Color)), _
                                        Me.PenInfo.Weight * AppState.Zoom)

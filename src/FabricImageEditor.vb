@@ -752,7 +752,7 @@ Partial Class FabricImageEditor
     End Sub
 
     Private Sub UpdateGuidePoints(ByVal handleIndex As Integer, ByVal width As Single, ByVal height As Single, ByVal xValues() As Single, ByVal yValues() As Single, ByVal lefts() As Single, ByVal tops() As Single, ByVal rights() As Single, ByVal bottoms() As Single)
-        If AppState2.ShowGrid Then
+        If AppState.ShowGrid Then
             Exit Sub
         End If
     End Sub

@@ -18,7 +18,7 @@ Partial Public Class MainForm
         Me.MainSplitContainer = New System.Windows.Forms.SplitContainer
         Me.SwatchPicture22 = New System.Windows.Forms.PictureBox
         Me.SwatchPicture23 = New System.Windows.Forms.PictureBox
-        Me.DesignOwnerPanel = New ImageButtonPanel
+        Me.DesignOwnerPanel = New System.Windows.Forms.Panel
         Me.DesignEditor = New FabricImageEditor
         Me.SwatchPicture19 = New System.Windows.Forms.PictureBox
         Me.SwatchPicture20 = New System.Windows.Forms.PictureBox
@@ -1020,7 +1020,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' AutoScroll is on, so an editor larger than this panel scrolls instead of being clipped.
     ''' </summary>
-    Private DesignOwnerPanel As ImageButtonPanel
+    Private DesignOwnerPanel As System.Windows.Forms.Panel
     ''' <summary>
     ''' AllowDrop is set, so drag-and-drop events reach this control.
     ''' </summary>

@@ -67,16 +67,16 @@ Partial Public Class MainForm
         Get
             ' History counts as enabled whenever no document is loaded, whatever the override flag
             ' holds.
-            Return Not AppState.Document.IsLoaded OrElse _historyOverride
+            Return Not AppState.Document.HasImage OrElse _historyOverride
         End Get
         Set(value As Boolean)
             ' Every assignment records a snapshot, so setting False still pushes the current
             ' document onto the undo list.
             _historyOverride = value
-            AppState2.IsModified = Not value
+            AppState.IsModified = Not value
             ' Without a loaded document there is nothing to snapshot, so both lists are emptied
             ' and nothing is added.
-            If Not AppState.Document.IsLoaded Then
+            If Not AppState.Document.HasImage Then
                 _undoHistory.Clear()
                 _redoHistory.Clear()
                 UpdateHistoryButtons()

@@ -79,7 +79,7 @@ Partial Public Class MainForm
     ''' not stop the rest from being deleted.
     ''' </summary>
     Private Sub DeleteTempFiles(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-        For Each w1 As String In AppState2.PendingPaths
+        For Each w1 As String In AppState.PendingPaths
             Try
                 File.Delete(w1)
             Catch ex As Exception
@@ -108,8 +108,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' This walks the control tree and makes a click on almost any surface hide the menu. Types are
     ''' compared exactly, so a subclass of Button, Panel or another listed type is neither hooked
-    ''' nor descended into. ImageButtonPanel is the only exception because it is named explicitly.
-    ''' Children of unlisted container types are skipped as well.
+    ''' nor descended into. Children of unlisted container types are skipped as well.
     ''' </summary>
     Private Sub AttachClickHandlersRecursive(ByVal ctrol As Object)
         '------------------------------------------------------------------------------------------------------
@@ -136,7 +135,7 @@ Partial Public Class MainForm
                 ' MainMenu visible. A hide handler on the same click would cancel that out.
                 AddHandler CType(ctrol, PictureBox).Click, AddressOf HideMenuPanel    'HideMenuPanel 追加
             End If
-        ElseIf wType = GetType(Panel) OrElse wType = GetType(ImageButtonPanel) Then
+        ElseIf wType = GetType(Panel) Then
             '一般Panelコントロールの場合
             AddHandler CType(ctrol, Panel).Click, AddressOf HideMenuPanel    'HideMenuPanel 追加
             For Each cs As Object In CType(ctrol, Panel).Controls
@@ -259,7 +258,7 @@ Partial Public Class MainForm
             fEdit = True
         End If
 
-        If AppState2.IsModified AndAlso AppState.Document.HasImage AndAlso Not fEdit Then
+        If AppState.IsModified AndAlso AppState.Document.HasImage AndAlso Not fEdit Then
             Select Case MessageBox.Show("ドロップした画像の処理方法を選択してください。" & vbCrLf & vbCrLf & "　はい = 画像スタンプとして読み込む" & vbCrLf & "　いいえ = 新規データファイルの背景画像として開く", My.Application.Info.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Case Windows.Forms.DialogResult.Yes
                     '------------------------------------------------------------------------------------------------------
@@ -365,7 +364,7 @@ Partial Public Class MainForm
                 '画像データの場合で背景に読み込む
                 '------------------------------------------------------------------------------------------------------
                 Try
-                    AppState.Document.AutoRotatedImage = Bitmap.FromFile(filename)
+                    AppState.Document.LoadedImage = Bitmap.FromFile(filename)
                     AppState.Document.UpdateImage()
 
                     DesignEditor.RebuildBrush()

@@ -593,9 +593,9 @@ Partial Public Class MainForm
         StampInsertTextFromContextMenuItem.Visible = False
         StampPasteMenuItem.Visible = True
         StampPasteFromContextMenuItem.Visible = False
-        ' The separator and list-view entry come back only when rulers are shown. Otherwise they
+        ' The separator and list-view entry come back only when ShowStampListInMenu is set. Otherwise they
         ' stay hidden, as Opening left them.
-        If selroTia.AppState2.ShowRulers Then
+        If AppState.ShowStampListInMenu Then
             StampSeparator4.Visible = True
             StampListViewMenuItem.Visible = True
         End If

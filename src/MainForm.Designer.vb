@@ -69,7 +69,7 @@ Partial Class MainForm
 
     Private WithEvents picZoomPlus As System.Windows.Forms.PictureBox
 
-    Friend WithEvents pnlDesignOwner As ImageButtonPanel
+    Friend WithEvents pnlDesignOwner As System.Windows.Forms.Panel
 
     Private WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
 

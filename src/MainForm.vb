@@ -223,7 +223,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub NewFromImage(ByVal background As Image)
         InitializeData()
-        AppState.Document.AutoRotatedImage = background
+        AppState.Document.LoadedImage = background
         AppState.Document.UpdateImage()
         DesignEditor.RebuildBrush()
         SetViewScale(1, 0, 0)
@@ -450,7 +450,7 @@ Partial Public Class MainForm
             AppState.Document = CType(New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(stream), c_Data)
         End Using
         _historyOverride = False
-        AppState2.IsModified = True
+        AppState.IsModified = True
         DesignEditor.RebuildBrush()
         SetPaper(AppState.Document.PaperType, AppState.Document.PaperOrientation)
         UpdateHistoryButtons()
@@ -709,7 +709,7 @@ Partial Public Class MainForm
         Directory.CreateDirectory(_tempDirectory)
         Dim fileName As String = Path.Combine(_tempDirectory, "background.png")
         AppState.Document.CurrentImage.Save(fileName, System.Drawing.Imaging.ImageFormat.Png)
-        AppState2.PendingPaths.Add(fileName)
+        AppState.PendingPaths.Add(fileName)
 
         _folderWatcher = New FileSystemWatcher(_tempDirectory, Path.GetFileName(fileName))
         _folderWatcher.SynchronizingObject = Me
@@ -897,13 +897,13 @@ Partial Public Class MainForm
         Dim index As Integer = SelectedStampIndex()
         If index = 0 Then Exit Sub
         If sender Is StampOrderTopMenuItem Then
-            AppState.Document.Items.MoveTopToFore(index)
+            AppState.Document.Items.MoveToFront(index)
         ElseIf sender Is StampOrderFrontMenuItem Then
-            AppState.Document.Items.MoveBackToTop(index)
+            AppState.Document.Items.MoveForward(index)
         ElseIf sender Is StampOrderBackMenuItem Then
-            AppState.Document.Items.MoveForeToBack(index)
+            AppState.Document.Items.MoveBackward(index)
         Else
-            AppState.Document.Items.MoveBackToBottom(index)
+            AppState.Document.Items.MoveToBack(index)
         End If
         CommitStampChange()
     End Sub

@@ -149,13 +149,13 @@ Public Class StampImageForm
         ' handlers running during this update.
         m_changing = True
 
-        ' The smallest width is one unit at the current scale, e.g. ScaleFactor 4 gives 0.25; Max
+        ' The smallest width is one unit at the current scale, e.g. PenWeightDivision 4 gives 0.25; Max
         ' keeps an empty or zero entry (Val returns 0) at that minimum.
-        Dim penWidth_Min As Single = CSng(1 / AppState.ScaleFactor)
+        Dim penWidth_Min As Single = CSng(1 / AppState.PenWeightDivision)
         Dim penWidth As Single = CSng(Math.Max(penWidth_Min, GeometryHelper.RoundToStep(Val(cboPen_Weight.Text), penWidth_Min)))
 
         ' At scale 1 the minimum step is 1, so whole pixels are shown.
-        If AppState.ScaleFactor = 1 Then
+        If AppState.PenWeightDivision = 1 Then
             cboPen_Weight.Text = penWidth.ToString("0 px")
 
         ElseIf Val(penWidth.ToString("0.00").Substring(penWidth.ToString("0.00").Length - 1, 1)) <> 0 Then

@@ -175,7 +175,7 @@ Public Class StampListForm
         If Me.lsbStamp.SelectedIndex = 0 Then Return
 
         Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
-        AppState.Document.Items.MoveTopToFore(iPos1)
+        AppState.Document.Items.MoveToFront(iPos1)
 
         ' This is read before the rebuild. The count is unchanged by a move, so the stamp now sits
         ' in the last row, at the very front.
@@ -199,7 +199,7 @@ Public Class StampListForm
         If Me.lsbStamp.SelectedIndex = 0 Then Return
 
         Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
-        AppState.Document.Items.MoveBackToTop(iPos1)
+        AppState.Document.Items.MoveForward(iPos1)
 
         ' One step toward the front is one row down, e.g. row 3 becomes row 4; the last row stays.
         Dim iPos0 As Integer = Math.Min(Me.lsbStamp.SelectedIndex + 1, AppState.Document.Items.Count)
@@ -220,7 +220,7 @@ Public Class StampListForm
         If Me.lsbStamp.SelectedIndex = 0 Then Return
 
         Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
-        AppState.Document.Items.MoveForeToBack(iPos1)
+        AppState.Document.Items.MoveBackward(iPos1)
 
         ' One step toward the back is one row up, e.g. row 3 becomes row 2; row 1 stays.
         Dim iPos0 As Integer = Math.Max(Me.lsbStamp.SelectedIndex - 1, 1)
@@ -241,7 +241,7 @@ Public Class StampListForm
         If Me.lsbStamp.SelectedIndex = 0 Then Return
 
         Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
-        AppState.Document.Items.MoveBackToBottom(iPos1)
+        AppState.Document.Items.MoveToBack(iPos1)
 
         ' Row 1 is the back-most place a stamp can move to, since row 0 stays put.
         Dim iPos0 As Integer = 1

@@ -153,16 +153,16 @@ Partial Public Class StampTextDialog
 
         bSuppressEvents = True
 
-        ' The step is one device pixel in px units, so with PixelScale 4 the step is 0.25 and the
+        ' The step is one device pixel in px units, so with PenWeightDivision 4 the step is 0.25 and the
         ' weight never goes below 0.25.
-        Dim max_pw As Single = CSng(1 / AppState.PixelScale)
+        Dim max_pw As Single = CSng(1 / AppState.PenWeightDivision)
         ' Val reads only the leading number, so "1.5 px" gives 1.5 and text with no number gives
         ' 0, which Math.Max lifts to one step.
         Dim penWeight As Single = CSng(Math.Max(max_pw, GeometryHelper.RoundToStep(Val(Me.cboPen_Weight.Text), max_pw)))
 
         ' Only as many decimals as the value needs are shown: 0.25 gives "0.25 px", 0.5 gives "0.5
         ' px" and 2 gives "2 px".
-        If AppState.PixelScale = 1 Then
+        If AppState.PenWeightDivision = 1 Then
             cboPen_Weight.Text = penWeight.ToString("0 px")
         ElseIf Val(penWeight.ToString("0.00").Substring(penWeight.ToString("0.00").Length - 1, 1)) <> 0 Then
             cboPen_Weight.Text = penWeight.ToString("0.00 px")
@@ -330,9 +330,9 @@ Partial Public Class StampTextDialog
         s = ""
         s += vbCrLf & "フォント=" & useFont_Name.Text & "(" & cboFont_Size.Text & "px)"
         s += vbCrLf & IIf(chkFont_V.Checked, "縦書き(" & IIf(rdoAlignLeft_VAlignTop.Checked, "上", IIf(rdoAlignCenter_VAlignMiddle.Checked, "中央", "下").ToString()).ToString() & "揃え)", "横書き(" & IIf(rdoAlignLeft_VAlignTop.Checked, "左", IIf(rdoAlignCenter_VAlignMiddle.Checked, "中央", "右").ToString()).ToString() & "揃え)").ToString()
-        ' The alpha part is added to the summary only when AppState2.AutoRotate is set.
-        s += vbCrLf & "塗潰し" & IIf(chkBrush.Checked, " 色=RGB(" & btnBrush_Color.BackColor.R.ToString & "," & btnBrush_Color.BackColor.G.ToString & "," & btnBrush_Color.BackColor.B.ToString & IIf(AppState2.AutoRotate, ",Alpha=" & (255 - trbBrushTransparencyPer.Value).ToString(), "").ToString() & ")", "なし").ToString()
-        s += vbCrLf & "縁取り" & IIf(chkPen.Checked, " 色=RGB(" & btnPen_Color.BackColor.R.ToString & "," & btnPen_Color.BackColor.G.ToString & "," & btnPen_Color.BackColor.B.ToString & IIf(AppState2.AutoRotate, ",Alpha=" & (255 - trbPenTransparencyPer.Value).ToString(), "").ToString() & ")、太さ=" & cboPen_Weight.Text, "なし").ToString()
+        ' The alpha part is added to the summary only when AppState.AlphaFromTransparency is set.
+        s += vbCrLf & "塗潰し" & IIf(chkBrush.Checked, " 色=RGB(" & btnBrush_Color.BackColor.R.ToString & "," & btnBrush_Color.BackColor.G.ToString & "," & btnBrush_Color.BackColor.B.ToString & IIf(AppState.AlphaFromTransparency, ",Alpha=" & (255 - trbBrushTransparencyPer.Value).ToString(), "").ToString() & ")", "なし").ToString()
+        s += vbCrLf & "縁取り" & IIf(chkPen.Checked, " 色=RGB(" & btnPen_Color.BackColor.R.ToString & "," & btnPen_Color.BackColor.G.ToString & "," & btnPen_Color.BackColor.B.ToString & IIf(AppState.AlphaFromTransparency, ",Alpha=" & (255 - trbPenTransparencyPer.Value).ToString(), "").ToString() & ")、太さ=" & cboPen_Weight.Text, "なし").ToString()
 
         MessageBox.Show("以下の内容を既定の書式として設定しました。" & Chr(13) & Chr(10) & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Question)
 

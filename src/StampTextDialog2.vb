@@ -254,7 +254,7 @@ Partial Public Class StampTextDialog2
         strFontInfo &= vbCrLf & "塗潰し" & IIf(chkBrush.Checked, " 色=RGB(" & btnBrush_Color.BackColor.R.ToString & _
                         "," & btnBrush_Color.BackColor.G.ToString & _
                         "," & btnBrush_Color.BackColor.B.ToString & _
-                        IIf(AppState2.AutoRotate, _
+                        IIf(AppState.AlphaFromTransparency, _
                                 ",Alpha=" & (255 - trbBrushTransparencyPer.Value).ToString, _
                                 "").ToString & _
                         ")", "なし").ToString
@@ -262,7 +262,7 @@ Partial Public Class StampTextDialog2
         strFontInfo &= vbCrLf & "縁取り" & IIf(chkPen.Checked, " 色=RGB(" & btnPen_Color.BackColor.R.ToString & _
                         "," & btnPen_Color.BackColor.G.ToString & _
                         "," & btnPen_Color.BackColor.B.ToString & _
-                        IIf(AppState2.AutoRotate, _
+                        IIf(AppState.AlphaFromTransparency, _
                                 ",Alpha=" & (255 - trbPenTransparencyPer.Value).ToString, _
                                 "").ToString & _
                         ")、太さ=" & Me.PenWeightSpinner.Value & "%", "なし").ToString

@@ -294,14 +294,14 @@ Public Class StampTextDialog3
         EnableChanging_Current = m_EnableChanging
         m_EnableChanging = True
 
-        ' This is the smallest allowed weight and the rounding step. UnitRate 1 gives 1, and
-        ' UnitRate 10 gives 0.1.
-        Dim minNum As Single = CSng(1 / AppState.UnitRate)
+        ' This is the smallest allowed weight and the rounding step. PenWeightDivision 1 gives 1,
+        ' and PenWeightDivision 10 gives 0.1.
+        Dim minNum As Single = CSng(1 / AppState.PenWeightDivision)
 
         'stpImage用にテキストボックスの値を補正を行う
         Dim Num As Single = CSng(Math.Max(minNum, GeometryHelper.RoundToStep(Val(cboPen_Weight.Text), minNum)))
 
-        If AppState.UnitRate = 1 Then
+        If AppState.PenWeightDivision = 1 Then
             '単位がpxの場合
             cboPen_Weight.Text = Num.ToString("0 px")
         ElseIf Val(Num.ToString("0.00").Substring(Num.ToString("0.00").Length - 1, 1)) <> 0 Then
@@ -524,9 +524,9 @@ Public Class StampTextDialog3
                                                          "左",
                                                          IIf((rdoAlignCenter_VAlignMiddle.Checked = True), "中央", "右"))).ToString & "揃え)").ToString
         ' 塗潰し
-        _CreatingDefFormat += vbCrLf & "塗潰し" & IIf(chkBrush.Checked, " 色=RGB(" & btnBrush_Color.BackColor.R.ToString & "," & btnBrush_Color.BackColor.G.ToString & "," & btnBrush_Color.BackColor.B.ToString & IIf(AppState2.AutoRotate, ",Alpha=" & (255 - trbBrushTransparencyPer.Value).ToString, "").ToString & ")", "なし").ToString
+        _CreatingDefFormat += vbCrLf & "塗潰し" & IIf(chkBrush.Checked, " 色=RGB(" & btnBrush_Color.BackColor.R.ToString & "," & btnBrush_Color.BackColor.G.ToString & "," & btnBrush_Color.BackColor.B.ToString & IIf(AppState.AlphaFromTransparency, ",Alpha=" & (255 - trbBrushTransparencyPer.Value).ToString, "").ToString & ")", "なし").ToString
         ' 縁取り
-        _CreatingDefFormat += vbCrLf & "縁取り" & IIf(chkPen.Checked, " 色=RGB(" & btnPen_Color.BackColor.R.ToString & "," & btnPen_Color.BackColor.G.ToString & "," & btnPen_Color.BackColor.B.ToString & IIf(AppState2.AutoRotate, ",Alpha=" & (255 - trbPenTransparencyPer.Value).ToString, "").ToString & ")、太さ=" & cboPen_Weight.Text, "なし").ToString
+        _CreatingDefFormat += vbCrLf & "縁取り" & IIf(chkPen.Checked, " 色=RGB(" & btnPen_Color.BackColor.R.ToString & "," & btnPen_Color.BackColor.G.ToString & "," & btnPen_Color.BackColor.B.ToString & IIf(AppState.AlphaFromTransparency, ",Alpha=" & (255 - trbPenTransparencyPer.Value).ToString, "").ToString & ")、太さ=" & cboPen_Weight.Text, "なし").ToString
 
 
         MessageBox.Show("以下の内容を既定の書式として設定しました。" & vbCrLf & _CreatingDefFormat,

@@ -378,7 +378,7 @@ Partial Public Class StampTextForm
                " 色=RGB(" + btnBrush_Color.BackColor.R.ToString + "," + _
                             btnBrush_Color.BackColor.G.ToString + "," + _
                             btnBrush_Color.BackColor.B.ToString + _
-                            If(AppState2.AutoRotate, ",Alpha=" + (255 - trbBrushTransparencyPer.Value).ToString, "").ToString + _
+                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbBrushTransparencyPer.Value).ToString, "").ToString + _
                ")", _
                "なし").ToString
         InfoMessage += vbCrLf + "縁取り" + _
@@ -386,7 +386,7 @@ Partial Public Class StampTextForm
                " 色=RGB(" + btnPen_Color.BackColor.R.ToString + "," + _
                             btnPen_Color.BackColor.G.ToString + "," + _
                             btnPen_Color.BackColor.B.ToString + _
-                            If(AppState2.AutoRotate, ",Alpha=" + (255 - trbPenTransparencyPer.Value).ToString, "").ToString + _
+                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbPenTransparencyPer.Value).ToString, "").ToString + _
                ")、太さ=" + cboPen_Weight.Text, _
                "なし").ToString
 

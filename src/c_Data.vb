@@ -35,7 +35,7 @@ Public Class c_Data
     ''' The picture as loaded; UpdateImage makes CurrentImage from it.
     ''' </summary>
     <NonSerialized()>
-    Public AutoRotatedImage As Image
+    Public LoadedImage As Image
 
     ''' <summary>
     ''' The paper frame on the background, in picture pixels: top-left corner and size.
@@ -56,18 +56,12 @@ Public Class c_Data
         End Get
     End Property
 
-    Friend ReadOnly Property IsLoaded As Boolean
-        Get
-            Return HasImage
-        End Get
-    End Property
-
     ''' <summary>
     ''' Copies the loaded picture into CurrentImage, so the file it came from is no longer needed,
     ''' and places the paper frame on it.
     ''' </summary>
     Friend Sub UpdateImage()
-        CurrentImage = New Bitmap(AutoRotatedImage)
+        CurrentImage = New Bitmap(LoadedImage)
         IsReady = True
         FitPaperFrame()
     End Sub
@@ -142,7 +136,7 @@ Public Class c_Items
     ''' <summary>
     ''' To the very front.
     ''' </summary>
-    Friend Sub MoveTopToFore(ByVal index As Integer)
+    Friend Sub MoveToFront(ByVal index As Integer)
         Dim item As c_Item = Me(index)
         mList.RemoveAt(index - 1)
         mList.Add(item)
@@ -151,7 +145,7 @@ Public Class c_Items
     ''' <summary>
     ''' One step toward the front.
     ''' </summary>
-    Friend Sub MoveBackToTop(ByVal index As Integer)
+    Friend Sub MoveForward(ByVal index As Integer)
         If index >= Count Then Return
         Swap(index, index + 1)
     End Sub
@@ -159,7 +153,7 @@ Public Class c_Items
     ''' <summary>
     ''' One step toward the back.
     ''' </summary>
-    Friend Sub MoveForeToBack(ByVal index As Integer)
+    Friend Sub MoveBackward(ByVal index As Integer)
         If index <= 1 Then Return
         Swap(index, index - 1)
     End Sub
@@ -167,7 +161,7 @@ Public Class c_Items
     ''' <summary>
     ''' To the very back.
     ''' </summary>
-    Friend Sub MoveBackToBottom(ByVal index As Integer)
+    Friend Sub MoveToBack(ByVal index As Integer)
         Dim item As c_Item = Me(index)
         mList.RemoveAt(index - 1)
         mList.Insert(0, item)

@@ -16,7 +16,7 @@ Public Class DocumentTests
 
     Friend Shared Function NewDocument(ByVal width As Integer, ByVal height As Integer) As c_Data
         AppState.Document = New c_Data
-        AppState.Document.AutoRotatedImage = Flat(width, height, Color.White)
+        AppState.Document.LoadedImage = Flat(width, height, Color.White)
         AppState.Document.UpdateImage()
         Return AppState.Document
     End Function
@@ -61,7 +61,6 @@ Public Class DocumentTests
     Public Sub NewBackgroundPlacesTheFrameWithThePapersProportions()
         Dim doc As c_Data = NewDocument(1000, 500)
         Assert.True(doc.HasImage)
-        Assert.True(doc.IsLoaded)
         ' A4C is square: the frame is 500×500, centred.
         Assert.Equal(New Size(500, 500), doc.PaperSizePixel)
         Assert.Equal(New Point(250, 0), doc.PaperPosPixel)
@@ -85,17 +84,17 @@ Public Class DocumentTests
         ' Back is row 1, front is row Count.
         Assert.Same(names(0), items(1))
         Assert.Same(names(3), items(4))
-        items.MoveTopToFore(2)
+        items.MoveToFront(2)
         Assert.Equal({names(0), names(2), names(3), names(1)}, {items(1), items(2), items(3), items(4)})
-        items.MoveBackToBottom(3)
+        items.MoveToBack(3)
         Assert.Equal({names(3), names(0), names(2), names(1)}, {items(1), items(2), items(3), items(4)})
-        items.MoveBackToTop(1)
+        items.MoveForward(1)
         Assert.Equal({names(0), names(3), names(2), names(1)}, {items(1), items(2), items(3), items(4)})
-        items.MoveForeToBack(4)
+        items.MoveBackward(4)
         Assert.Equal({names(0), names(3), names(1), names(2)}, {items(1), items(2), items(3), items(4)})
         ' The ends stay put.
-        items.MoveBackToTop(4)
-        items.MoveForeToBack(1)
+        items.MoveForward(4)
+        items.MoveBackward(1)
         Assert.Same(names(0), items(1))
         Assert.Same(names(2), items(4))
         items.RemoveAt(2)

@@ -299,7 +299,7 @@ Public Class MainFormTests
         ' The stand-in closes after saving; then the watch stops and Paint can be started again.
         WaitFor(Function() Field(Of IO.FileSystemWatcher)(form, "_folderWatcher") Is Nothing, 10)
         Assert.Null(Field(Of IO.FileSystemWatcher)(form, "_folderWatcher"))
-        DocumentTests.Flat(400, 300, Color.Red).Save(AppState2.PendingPaths.Last())
+        DocumentTests.Flat(400, 300, Color.Red).Save(AppState.PendingPaths.Last())
         WaitFor(Function() corner() <> Color.Yellow.ToArgb, 2)
         Assert.Equal(Color.Yellow.ToArgb, corner())
     End Sub
