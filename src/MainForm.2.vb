@@ -16,51 +16,51 @@ Partial Public Class MainForm
         Me.OpenImageDialog = New System.Windows.Forms.OpenFileDialog
         Me.SaveImageDialog = New System.Windows.Forms.SaveFileDialog
         Me.MainSplitContainer = New System.Windows.Forms.SplitContainer
-        Me.SwatchPicture22 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture23 = New System.Windows.Forms.PictureBox
+        Me.ZoomResetPictureBox = New System.Windows.Forms.PictureBox
+        Me.ZoomPlusPictureBox = New System.Windows.Forms.PictureBox
         Me.DesignOwnerPanel = New System.Windows.Forms.Panel
         Me.DesignEditor = New FabricImageEditor
-        Me.SwatchPicture19 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture20 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture21 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture17 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture15 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture14 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture11 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture18 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture12 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture13 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture01 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture02 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture03 = New System.Windows.Forms.PictureBox
-        Me.SwatchContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.BackgroundStampPictureBox = New System.Windows.Forms.PictureBox
+        Me.BackgroundSizePictureBox = New System.Windows.Forms.PictureBox
+        Me.BackgroundTypePictureBox = New System.Windows.Forms.PictureBox
+        Me.InsertTextPictureBox = New System.Windows.Forms.PictureBox
+        Me.SizeA2NPictureBox = New System.Windows.Forms.PictureBox
+        Me.SizeA2PictureBox = New System.Windows.Forms.PictureBox
+        Me.SizeA3PictureBox = New System.Windows.Forms.PictureBox
+        Me.HintPictureBox = New System.Windows.Forms.PictureBox
+        Me.SizeB4PictureBox = New System.Windows.Forms.PictureBox
+        Me.SizeA4PictureBox = New System.Windows.Forms.PictureBox
+        Me.LayoutLandscapePictureBox = New System.Windows.Forms.PictureBox
+        Me.LayoutPortraitPictureBox = New System.Windows.Forms.PictureBox
+        Me.LayoutCPictureBox = New System.Windows.Forms.PictureBox
+        Me.FileNewContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
         Me.MainMenu = New System.Windows.Forms.MenuStrip
-        Me.ToolMenuItem07 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem08 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem01 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem02 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem03 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem09 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolSeparator01 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolMenuItem10 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem11 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolSeparator02 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolMenuItem12 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolSeparator03 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolMenuItem13 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolSeparator04 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolMenuItem14 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem04 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem05 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem06 = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileNewMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileNewClearMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileNewOpenMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileNewClipboardMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileOpenMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.FileSaveAsMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileSaveMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.FileExportMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileSeparator3 = New System.Windows.Forms.ToolStripSeparator
+        Me.FilePrintMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FileSeparator4 = New System.Windows.Forms.ToolStripSeparator
+        Me.FileExitMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditUndoMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.EditRedoMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ImageEditMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ImageEditPaintMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ImageEditSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.ImageEditBrowseMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ImageDropPanel = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem16 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem18 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem17 = New System.Windows.Forms.ToolStripMenuItem
+        Me.SizeMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SizeA4MenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SizeA4LandscapeMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SizeA4PortraitMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SizeSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.SizeB4MenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SizeB4LandscapeMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -74,7 +74,7 @@ Partial Public Class MainForm
         Me.SizeA2LandscapeMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SizeA2PortraitMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SizeSeparator4 = New System.Windows.Forms.ToolStripSeparator
-        Me.SizeA2NoColorMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.SizeA2NMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SizeA2NLandscapeMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SizeA2NPortraitMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StampMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -96,21 +96,21 @@ Partial Public Class MainForm
         Me.StampDeleteMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.StampSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.StampListViewMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem19 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolMenuItem20 = New System.Windows.Forms.ToolStripMenuItem
+        Me.HelpMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.HelpContentsMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.HelpOnePointMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolSeparator05 = New System.Windows.Forms.ToolStripSeparator
+        Me.HelpSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.HelpAboutMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SwatchPicture09 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture08 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture07 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture06 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture05 = New System.Windows.Forms.PictureBox
-        Me.SwatchPicture04 = New System.Windows.Forms.PictureBox
+        Me.HelpPictureBox = New System.Windows.Forms.PictureBox
+        Me.ExportPictureBox = New System.Windows.Forms.PictureBox
+        Me.SavePictureBox = New System.Windows.Forms.PictureBox
+        Me.OpenPictureBox = New System.Windows.Forms.PictureBox
+        Me.NewPictureBox = New System.Windows.Forms.PictureBox
+        Me.PrintPictureBox = New System.Windows.Forms.PictureBox
         Me.ImageLoadWorker = New System.ComponentModel.BackgroundWorker
-        Me.SwatchPicture10 = New System.Windows.Forms.PictureBox
+        Me.OnePointPictureBox = New System.Windows.Forms.PictureBox
         Me.HintToolTip = New System.Windows.Forms.ToolTip(Me._components)
-        Me.SwatchPicture16 = New System.Windows.Forms.PictureBox
+        Me.ImageEditPictureBox = New System.Windows.Forms.PictureBox
         Me.RedoPictureBox = New System.Windows.Forms.PictureBox
         Me.UndoPictureBox = New System.Windows.Forms.PictureBox
         Me.ImageEditContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
@@ -120,31 +120,31 @@ Partial Public Class MainForm
         Me.MainSplitContainer.Panel1.SuspendLayout()
         Me.MainSplitContainer.Panel2.SuspendLayout()
         Me.MainSplitContainer.SuspendLayout()
-        CType(Me.SwatchPicture22, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture23, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ZoomResetPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ZoomPlusPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.DesignOwnerPanel.SuspendLayout()
-        CType(Me.SwatchPicture19, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture20, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture21, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture17, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture15, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture14, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture11, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture18, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture12, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture13, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture01, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture02, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture03, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BackgroundStampPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BackgroundSizePictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BackgroundTypePictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.InsertTextPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SizeA2NPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SizeA2PictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SizeA3PictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.HintPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SizeB4PictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SizeA4PictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutLandscapePictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutPortraitPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutCPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.MainMenu.SuspendLayout()
-        CType(Me.SwatchPicture09, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture08, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture07, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture06, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture05, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture04, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture10, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SwatchPicture16, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.HelpPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ExportPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SavePictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.OpenPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.NewPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PrintPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.OnePointPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ImageEditPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RedoPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.UndoPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.MenuShowPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -169,55 +169,55 @@ Partial Public Class MainForm
         'MainSplitContainer.Panel1
         '
         Me.MainSplitContainer.Panel1.BackColor = System.Drawing.Color.Silver
-        Me.MainSplitContainer.Panel1.Controls.Add(Me.SwatchPicture22)
-        Me.MainSplitContainer.Panel1.Controls.Add(Me.SwatchPicture23)
+        Me.MainSplitContainer.Panel1.Controls.Add(Me.ZoomResetPictureBox)
+        Me.MainSplitContainer.Panel1.Controls.Add(Me.ZoomPlusPictureBox)
         Me.MainSplitContainer.Panel1.Controls.Add(Me.DesignOwnerPanel)
         '
         'MainSplitContainer.Panel2
         '
         Me.MainSplitContainer.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(227, Byte), Integer))
         Me.MainSplitContainer.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture19)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture20)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture21)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture17)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture15)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture14)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture11)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture18)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture12)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture13)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture01)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture02)
-        Me.MainSplitContainer.Panel2.Controls.Add(Me.SwatchPicture03)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.BackgroundStampPictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.BackgroundSizePictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.BackgroundTypePictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.InsertTextPictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.SizeA2NPictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.SizeA2PictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.SizeA3PictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.HintPictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.SizeB4PictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.SizeA4PictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.LayoutLandscapePictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.LayoutPortraitPictureBox)
+        Me.MainSplitContainer.Panel2.Controls.Add(Me.LayoutCPictureBox)
         Me.MainSplitContainer.Size = New System.Drawing.Size(1007, 637)
         Me.MainSplitContainer.SplitterDistance = 838
         Me.MainSplitContainer.SplitterWidth = 1
         Me.MainSplitContainer.TabIndex = 2
         '
-        'SwatchPicture22
+        'ZoomResetPictureBox
         '
-        Me.SwatchPicture22.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SwatchPicture22.Image = Global.PanelImages.ImageResources.ZoomMinusNormal
-        Me.SwatchPicture22.Location = New System.Drawing.Point(796, 6)
-        Me.SwatchPicture22.Name = "picZoomReset"
-        Me.SwatchPicture22.Size = New System.Drawing.Size(15, 15)
-        Me.SwatchPicture22.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture22.TabIndex = 6
-        Me.SwatchPicture22.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture22, "画面のズームをリセットします")
+        Me.ZoomResetPictureBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ZoomResetPictureBox.Image = Global.PanelImages.ImageResources.ZoomMinusNormal
+        Me.ZoomResetPictureBox.Location = New System.Drawing.Point(796, 6)
+        Me.ZoomResetPictureBox.Name = "picZoomReset"
+        Me.ZoomResetPictureBox.Size = New System.Drawing.Size(15, 15)
+        Me.ZoomResetPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.ZoomResetPictureBox.TabIndex = 6
+        Me.ZoomResetPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.ZoomResetPictureBox, "画面のズームをリセットします")
         '
-        'SwatchPicture23
+        'ZoomPlusPictureBox
         '
-        Me.SwatchPicture23.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SwatchPicture23.Image = Global.PanelImages.ImageResources.ZoomPlusNormal
-        Me.SwatchPicture23.Location = New System.Drawing.Point(778, 6)
-        Me.SwatchPicture23.Name = "picZoomPlus"
-        Me.SwatchPicture23.Size = New System.Drawing.Size(15, 15)
-        Me.SwatchPicture23.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture23.TabIndex = 4
-        Me.SwatchPicture23.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture23, "画面をズームします")
+        Me.ZoomPlusPictureBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ZoomPlusPictureBox.Image = Global.PanelImages.ImageResources.ZoomPlusNormal
+        Me.ZoomPlusPictureBox.Location = New System.Drawing.Point(778, 6)
+        Me.ZoomPlusPictureBox.Name = "picZoomPlus"
+        Me.ZoomPlusPictureBox.Size = New System.Drawing.Size(15, 15)
+        Me.ZoomPlusPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.ZoomPlusPictureBox.TabIndex = 4
+        Me.ZoomPlusPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.ZoomPlusPictureBox, "画面をズームします")
         '
         'DesignOwnerPanel
         '
@@ -237,154 +237,154 @@ Partial Public Class MainForm
         Me.DesignEditor.Size = New System.Drawing.Size(166, 169)
         Me.DesignEditor.TabIndex = 3
         '
-        'SwatchPicture19
+        'BackgroundStampPictureBox
         '
-        Me.SwatchPicture19.Image = CType(resources.GetObject("picBackground_Stamp.Image"), System.Drawing.Image)
-        Me.SwatchPicture19.Location = New System.Drawing.Point(0, 464)
-        Me.SwatchPicture19.Name = "picBackground_Stamp"
-        Me.SwatchPicture19.Size = New System.Drawing.Size(145, 43)
-        Me.SwatchPicture19.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture19.TabIndex = 12
-        Me.SwatchPicture19.TabStop = False
+        Me.BackgroundStampPictureBox.Image = CType(resources.GetObject("picBackground_Stamp.Image"), System.Drawing.Image)
+        Me.BackgroundStampPictureBox.Location = New System.Drawing.Point(0, 464)
+        Me.BackgroundStampPictureBox.Name = "picBackground_Stamp"
+        Me.BackgroundStampPictureBox.Size = New System.Drawing.Size(145, 43)
+        Me.BackgroundStampPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.BackgroundStampPictureBox.TabIndex = 12
+        Me.BackgroundStampPictureBox.TabStop = False
         '
-        'SwatchPicture20
+        'BackgroundSizePictureBox
         '
-        Me.SwatchPicture20.Image = CType(resources.GetObject("picBackground_Size.Image"), System.Drawing.Image)
-        Me.SwatchPicture20.Location = New System.Drawing.Point(0, 0)
-        Me.SwatchPicture20.Name = "picBackground_Size"
-        Me.SwatchPicture20.Size = New System.Drawing.Size(145, 43)
-        Me.SwatchPicture20.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture20.TabIndex = 12
-        Me.SwatchPicture20.TabStop = False
+        Me.BackgroundSizePictureBox.Image = CType(resources.GetObject("picBackground_Size.Image"), System.Drawing.Image)
+        Me.BackgroundSizePictureBox.Location = New System.Drawing.Point(0, 0)
+        Me.BackgroundSizePictureBox.Name = "picBackground_Size"
+        Me.BackgroundSizePictureBox.Size = New System.Drawing.Size(145, 43)
+        Me.BackgroundSizePictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.BackgroundSizePictureBox.TabIndex = 12
+        Me.BackgroundSizePictureBox.TabStop = False
         '
-        'SwatchPicture21
+        'BackgroundTypePictureBox
         '
-        Me.SwatchPicture21.Image = CType(resources.GetObject("picBackground_Type.Image"), System.Drawing.Image)
-        Me.SwatchPicture21.Location = New System.Drawing.Point(0, 155)
-        Me.SwatchPicture21.Name = "picBackground_Type"
-        Me.SwatchPicture21.Size = New System.Drawing.Size(145, 43)
-        Me.SwatchPicture21.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture21.TabIndex = 12
-        Me.SwatchPicture21.TabStop = False
+        Me.BackgroundTypePictureBox.Image = CType(resources.GetObject("picBackground_Type.Image"), System.Drawing.Image)
+        Me.BackgroundTypePictureBox.Location = New System.Drawing.Point(0, 155)
+        Me.BackgroundTypePictureBox.Name = "picBackground_Type"
+        Me.BackgroundTypePictureBox.Size = New System.Drawing.Size(145, 43)
+        Me.BackgroundTypePictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.BackgroundTypePictureBox.TabIndex = 12
+        Me.BackgroundTypePictureBox.TabStop = False
         '
-        'SwatchPicture17
+        'InsertTextPictureBox
         '
-        Me.SwatchPicture17.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(227, Byte), Integer))
-        Me.SwatchPicture17.Image = Global.PanelImages.ImageResources.AddTextNormal
-        Me.SwatchPicture17.Location = New System.Drawing.Point(5, 507)
-        Me.SwatchPicture17.Name = "picStamp_Insert_Text"
-        Me.SwatchPicture17.Size = New System.Drawing.Size(131, 76)
-        Me.SwatchPicture17.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture17.TabIndex = 11
-        Me.SwatchPicture17.TabStop = False
+        Me.InsertTextPictureBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(227, Byte), Integer))
+        Me.InsertTextPictureBox.Image = Global.PanelImages.ImageResources.AddTextNormal
+        Me.InsertTextPictureBox.Location = New System.Drawing.Point(5, 507)
+        Me.InsertTextPictureBox.Name = "picStamp_Insert_Text"
+        Me.InsertTextPictureBox.Size = New System.Drawing.Size(131, 76)
+        Me.InsertTextPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.InsertTextPictureBox.TabIndex = 11
+        Me.InsertTextPictureBox.TabStop = False
         '
-        'SwatchPicture15
+        'SizeA2NPictureBox
         '
-        Me.SwatchPicture15.Image = Global.PanelImages.ImageResources.Size3LNormal
-        Me.SwatchPicture15.Location = New System.Drawing.Point(112, 131)
-        Me.SwatchPicture15.Name = "picPaperSize3L"
-        Me.SwatchPicture15.Size = New System.Drawing.Size(56, 56)
-        Me.SwatchPicture15.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture15.TabIndex = 9
-        Me.SwatchPicture15.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture15, "A2ノビ用紙に対応したサイズ")
+        Me.SizeA2NPictureBox.Image = Global.PanelImages.ImageResources.Size3LNormal
+        Me.SizeA2NPictureBox.Location = New System.Drawing.Point(112, 131)
+        Me.SizeA2NPictureBox.Name = "picPaperSize3L"
+        Me.SizeA2NPictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.SizeA2NPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.SizeA2NPictureBox.TabIndex = 9
+        Me.SizeA2NPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.SizeA2NPictureBox, "A2ノビ用紙に対応したサイズ")
         '
-        'SwatchPicture14
+        'SizeA2PictureBox
         '
-        Me.SwatchPicture14.Image = Global.PanelImages.ImageResources.Size2LNormal
-        Me.SwatchPicture14.Location = New System.Drawing.Point(74, 99)
-        Me.SwatchPicture14.Name = "picPaperSize2L"
-        Me.SwatchPicture14.Size = New System.Drawing.Size(56, 56)
-        Me.SwatchPicture14.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture14.TabIndex = 8
-        Me.SwatchPicture14.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture14, "A2用紙に対応したサイズ")
+        Me.SizeA2PictureBox.Image = Global.PanelImages.ImageResources.Size2LNormal
+        Me.SizeA2PictureBox.Location = New System.Drawing.Point(74, 99)
+        Me.SizeA2PictureBox.Name = "picPaperSize2L"
+        Me.SizeA2PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.SizeA2PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.SizeA2PictureBox.TabIndex = 8
+        Me.SizeA2PictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.SizeA2PictureBox, "A2用紙に対応したサイズ")
         '
-        'SwatchPicture11
+        'SizeA3PictureBox
         '
-        Me.SwatchPicture11.BackColor = System.Drawing.Color.White
-        Me.SwatchPicture11.Image = Global.PanelImages.ImageResources.SizeLNormal
-        Me.SwatchPicture11.Location = New System.Drawing.Point(17, 99)
-        Me.SwatchPicture11.Name = "picPaperSizeL"
-        Me.SwatchPicture11.Size = New System.Drawing.Size(56, 56)
-        Me.SwatchPicture11.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture11.TabIndex = 7
-        Me.SwatchPicture11.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture11, "A3用紙に対応したサイズ")
+        Me.SizeA3PictureBox.BackColor = System.Drawing.Color.White
+        Me.SizeA3PictureBox.Image = Global.PanelImages.ImageResources.SizeLNormal
+        Me.SizeA3PictureBox.Location = New System.Drawing.Point(17, 99)
+        Me.SizeA3PictureBox.Name = "picPaperSizeL"
+        Me.SizeA3PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.SizeA3PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.SizeA3PictureBox.TabIndex = 7
+        Me.SizeA3PictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.SizeA3PictureBox, "A3用紙に対応したサイズ")
         '
-        'SwatchPicture18
+        'HintPictureBox
         '
-        Me.SwatchPicture18.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SwatchPicture18.Image = CType(resources.GetObject("picHint.Image"), System.Drawing.Image)
-        Me.SwatchPicture18.Location = New System.Drawing.Point(68, 598)
-        Me.SwatchPicture18.Name = "picHint"
-        Me.SwatchPicture18.Size = New System.Drawing.Size(77, 36)
-        Me.SwatchPicture18.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture18.TabIndex = 5
-        Me.SwatchPicture18.TabStop = False
+        Me.HintPictureBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.HintPictureBox.Image = CType(resources.GetObject("picHint.Image"), System.Drawing.Image)
+        Me.HintPictureBox.Location = New System.Drawing.Point(68, 598)
+        Me.HintPictureBox.Name = "picHint"
+        Me.HintPictureBox.Size = New System.Drawing.Size(77, 36)
+        Me.HintPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.HintPictureBox.TabIndex = 5
+        Me.HintPictureBox.TabStop = False
         '
-        'SwatchPicture12
+        'SizeB4PictureBox
         '
-        Me.SwatchPicture12.BackColor = System.Drawing.Color.White
-        Me.SwatchPicture12.Image = Global.PanelImages.ImageResources.SizeMNormal
-        Me.SwatchPicture12.Location = New System.Drawing.Point(74, 43)
-        Me.SwatchPicture12.Name = "picPaperSizeM"
-        Me.SwatchPicture12.Size = New System.Drawing.Size(56, 56)
-        Me.SwatchPicture12.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture12.TabIndex = 6
-        Me.SwatchPicture12.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture12, "B4用紙に対応したサイズ")
+        Me.SizeB4PictureBox.BackColor = System.Drawing.Color.White
+        Me.SizeB4PictureBox.Image = Global.PanelImages.ImageResources.SizeMNormal
+        Me.SizeB4PictureBox.Location = New System.Drawing.Point(74, 43)
+        Me.SizeB4PictureBox.Name = "picPaperSizeM"
+        Me.SizeB4PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.SizeB4PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.SizeB4PictureBox.TabIndex = 6
+        Me.SizeB4PictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.SizeB4PictureBox, "B4用紙に対応したサイズ")
         '
-        'SwatchPicture13
+        'SizeA4PictureBox
         '
-        Me.SwatchPicture13.BackColor = System.Drawing.Color.White
-        Me.SwatchPicture13.Image = Global.PanelImages.ImageResources.SizeSNormal
-        Me.SwatchPicture13.Location = New System.Drawing.Point(17, 43)
-        Me.SwatchPicture13.Name = "picPaperSizeS"
-        Me.SwatchPicture13.Size = New System.Drawing.Size(56, 56)
-        Me.SwatchPicture13.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture13.TabIndex = 5
-        Me.SwatchPicture13.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture13, "A4用紙に対応したサイズ")
+        Me.SizeA4PictureBox.BackColor = System.Drawing.Color.White
+        Me.SizeA4PictureBox.Image = Global.PanelImages.ImageResources.SizeSNormal
+        Me.SizeA4PictureBox.Location = New System.Drawing.Point(17, 43)
+        Me.SizeA4PictureBox.Name = "picPaperSizeS"
+        Me.SizeA4PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.SizeA4PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.SizeA4PictureBox.TabIndex = 5
+        Me.SizeA4PictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.SizeA4PictureBox, "A4用紙に対応したサイズ")
         '
-        'SwatchPicture01
+        'LayoutLandscapePictureBox
         '
-        Me.SwatchPicture01.Image = Global.PanelImages.ImageResources.LayoutA4LandscapeNormal
-        Me.SwatchPicture01.Location = New System.Drawing.Point(5, 279)
-        Me.SwatchPicture01.Name = "picPaperLandscape"
-        Me.SwatchPicture01.Size = New System.Drawing.Size(131, 76)
-        Me.SwatchPicture01.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture01.TabIndex = 4
-        Me.SwatchPicture01.TabStop = False
+        Me.LayoutLandscapePictureBox.Image = Global.PanelImages.ImageResources.LayoutA4LandscapeNormal
+        Me.LayoutLandscapePictureBox.Location = New System.Drawing.Point(5, 279)
+        Me.LayoutLandscapePictureBox.Name = "picPaperLandscape"
+        Me.LayoutLandscapePictureBox.Size = New System.Drawing.Size(131, 76)
+        Me.LayoutLandscapePictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.LayoutLandscapePictureBox.TabIndex = 4
+        Me.LayoutLandscapePictureBox.TabStop = False
         '
-        'SwatchPicture02
+        'LayoutPortraitPictureBox
         '
-        Me.SwatchPicture02.Image = Global.PanelImages.ImageResources.LayoutA4PortraitNormal
-        Me.SwatchPicture02.Location = New System.Drawing.Point(5, 360)
-        Me.SwatchPicture02.Name = "picPaperPortrait"
-        Me.SwatchPicture02.Size = New System.Drawing.Size(131, 104)
-        Me.SwatchPicture02.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture02.TabIndex = 4
-        Me.SwatchPicture02.TabStop = False
+        Me.LayoutPortraitPictureBox.Image = Global.PanelImages.ImageResources.LayoutA4PortraitNormal
+        Me.LayoutPortraitPictureBox.Location = New System.Drawing.Point(5, 360)
+        Me.LayoutPortraitPictureBox.Name = "picPaperPortrait"
+        Me.LayoutPortraitPictureBox.Size = New System.Drawing.Size(131, 104)
+        Me.LayoutPortraitPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.LayoutPortraitPictureBox.TabIndex = 4
+        Me.LayoutPortraitPictureBox.TabStop = False
         '
-        'SwatchPicture03
+        'LayoutCPictureBox
         '
-        Me.SwatchPicture03.Image = Global.PanelImages.ImageResources.LayoutA4CNormal
-        Me.SwatchPicture03.Location = New System.Drawing.Point(5, 198)
-        Me.SwatchPicture03.Name = "picPaperC"
-        Me.SwatchPicture03.Size = New System.Drawing.Size(131, 76)
-        Me.SwatchPicture03.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture03.TabIndex = 4
-        Me.SwatchPicture03.TabStop = False
+        Me.LayoutCPictureBox.Image = Global.PanelImages.ImageResources.LayoutA4CNormal
+        Me.LayoutCPictureBox.Location = New System.Drawing.Point(5, 198)
+        Me.LayoutCPictureBox.Name = "picPaperC"
+        Me.LayoutCPictureBox.Size = New System.Drawing.Size(131, 76)
+        Me.LayoutCPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.LayoutCPictureBox.TabIndex = 4
+        Me.LayoutCPictureBox.TabStop = False
         '
-        'SwatchContextMenu
+        'FileNewContextMenu
         '
-        Me.SwatchContextMenu.Name = "cmsImage"
-        Me.SwatchContextMenu.Size = New System.Drawing.Size(61, 4)
+        Me.FileNewContextMenu.Name = "cmsImage"
+        Me.FileNewContextMenu.Size = New System.Drawing.Size(61, 4)
         '
         'MainMenu
         '
-        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolMenuItem07, Me.ToolMenuItem04, Me.ImageEditMenuItem, Me.ImageDropPanel, Me.StampMenuItem, Me.ToolMenuItem19})
+        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenuItem, Me.EditMenuItem, Me.ImageEditMenuItem, Me.SizeMenuItem, Me.StampMenuItem, Me.HelpMenuItem})
         Me.MainMenu.Location = New System.Drawing.Point(0, 0)
         Me.MainMenu.Name = "MenuStrip1"
         Me.MainMenu.Size = New System.Drawing.Size(1008, 26)
@@ -392,125 +392,125 @@ Partial Public Class MainForm
         Me.MainMenu.Text = "MenuStrip1"
         Me.MainMenu.Visible = False
         '
-        'ToolMenuItem07
+        'FileMenuItem
         '
-        Me.ToolMenuItem07.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolMenuItem08, Me.ToolMenuItem09, Me.ToolSeparator01, Me.ToolMenuItem10, Me.ToolMenuItem11, Me.ToolSeparator02, Me.ToolMenuItem12, Me.ToolSeparator03, Me.ToolMenuItem13, Me.ToolSeparator04, Me.ToolMenuItem14})
-        Me.ToolMenuItem07.Name = "mnuFile"
-        Me.ToolMenuItem07.Size = New System.Drawing.Size(85, 22)
-        Me.ToolMenuItem07.Text = "ファイル(&F)"
+        Me.FileMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileNewMenuItem, Me.FileOpenMenuItem, Me.FileSeparator1, Me.FileSaveAsMenuItem, Me.FileSaveMenuItem, Me.FileSeparator2, Me.FileExportMenuItem, Me.FileSeparator3, Me.FilePrintMenuItem, Me.FileSeparator4, Me.FileExitMenuItem})
+        Me.FileMenuItem.Name = "mnuFile"
+        Me.FileMenuItem.Size = New System.Drawing.Size(85, 22)
+        Me.FileMenuItem.Text = "ファイル(&F)"
         '
-        'ToolMenuItem08
+        'FileNewMenuItem
         '
-        Me.ToolMenuItem08.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolMenuItem01, Me.ToolMenuItem02, Me.ToolMenuItem03})
-        Me.ToolMenuItem08.Name = "mnuFile_New"
-        Me.ToolMenuItem08.Size = New System.Drawing.Size(201, 22)
-        Me.ToolMenuItem08.Text = "新規作成(&N)"
+        Me.FileNewMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileNewClearMenuItem, Me.FileNewOpenMenuItem, Me.FileNewClipboardMenuItem})
+        Me.FileNewMenuItem.Name = "mnuFile_New"
+        Me.FileNewMenuItem.Size = New System.Drawing.Size(201, 22)
+        Me.FileNewMenuItem.Text = "新規作成(&N)"
         '
-        'ToolMenuItem01
+        'FileNewClearMenuItem
         '
-        Me.ToolMenuItem01.Name = "mnuFile_New_Clear"
-        Me.ToolMenuItem01.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.ToolMenuItem01.Size = New System.Drawing.Size(346, 22)
-        Me.ToolMenuItem01.Text = "クリア(&N)"
+        Me.FileNewClearMenuItem.Name = "mnuFile_New_Clear"
+        Me.FileNewClearMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.FileNewClearMenuItem.Size = New System.Drawing.Size(346, 22)
+        Me.FileNewClearMenuItem.Text = "クリア(&N)"
         '
-        'ToolMenuItem02
+        'FileNewOpenMenuItem
         '
-        Me.ToolMenuItem02.Name = "mnuFile_New_Open"
-        Me.ToolMenuItem02.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+        Me.FileNewOpenMenuItem.Name = "mnuFile_New_Open"
+        Me.FileNewOpenMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
                     Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
-        Me.ToolMenuItem02.Size = New System.Drawing.Size(346, 22)
-        Me.ToolMenuItem02.Text = "新しい画像を開く(&I)"
+        Me.FileNewOpenMenuItem.Size = New System.Drawing.Size(346, 22)
+        Me.FileNewOpenMenuItem.Text = "新しい画像を開く(&I)"
         '
-        'ToolMenuItem03
+        'FileNewClipboardMenuItem
         '
-        Me.ToolMenuItem03.Name = "mnuFile_New_Clipboard"
-        Me.ToolMenuItem03.ShortcutKeyDisplayString = ""
-        Me.ToolMenuItem03.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+        Me.FileNewClipboardMenuItem.Name = "mnuFile_New_Clipboard"
+        Me.FileNewClipboardMenuItem.ShortcutKeyDisplayString = ""
+        Me.FileNewClipboardMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
                     Or System.Windows.Forms.Keys.V), System.Windows.Forms.Keys)
-        Me.ToolMenuItem03.Size = New System.Drawing.Size(346, 22)
-        Me.ToolMenuItem03.Text = "クリップボードから画像を開く(&V)"
+        Me.FileNewClipboardMenuItem.Size = New System.Drawing.Size(346, 22)
+        Me.FileNewClipboardMenuItem.Text = "クリップボードから画像を開く(&V)"
         '
-        'ToolMenuItem09
+        'FileOpenMenuItem
         '
-        Me.ToolMenuItem09.Name = "mnuFile_Open"
-        Me.ToolMenuItem09.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
-        Me.ToolMenuItem09.Size = New System.Drawing.Size(201, 22)
-        Me.ToolMenuItem09.Text = "開く(&O)"
+        Me.FileOpenMenuItem.Name = "mnuFile_Open"
+        Me.FileOpenMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.FileOpenMenuItem.Size = New System.Drawing.Size(201, 22)
+        Me.FileOpenMenuItem.Text = "開く(&O)"
         '
-        'ToolSeparator01
+        'FileSeparator1
         '
-        Me.ToolSeparator01.Name = "mnuFile_Split1"
-        Me.ToolSeparator01.Size = New System.Drawing.Size(198, 6)
+        Me.FileSeparator1.Name = "mnuFile_Split1"
+        Me.FileSeparator1.Size = New System.Drawing.Size(198, 6)
         '
-        'ToolMenuItem10
+        'FileSaveAsMenuItem
         '
-        Me.ToolMenuItem10.Name = "mnuFile_SaveAs"
-        Me.ToolMenuItem10.Size = New System.Drawing.Size(201, 22)
-        Me.ToolMenuItem10.Text = "名前を付けて保存(&A)"
+        Me.FileSaveAsMenuItem.Name = "mnuFile_SaveAs"
+        Me.FileSaveAsMenuItem.Size = New System.Drawing.Size(201, 22)
+        Me.FileSaveAsMenuItem.Text = "名前を付けて保存(&A)"
         '
-        'ToolMenuItem11
+        'FileSaveMenuItem
         '
-        Me.ToolMenuItem11.Name = "mnuFile_Save"
-        Me.ToolMenuItem11.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
-        Me.ToolMenuItem11.Size = New System.Drawing.Size(201, 22)
-        Me.ToolMenuItem11.Text = "上書き保存(&S)"
+        Me.FileSaveMenuItem.Name = "mnuFile_Save"
+        Me.FileSaveMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.FileSaveMenuItem.Size = New System.Drawing.Size(201, 22)
+        Me.FileSaveMenuItem.Text = "上書き保存(&S)"
         '
-        'ToolSeparator02
+        'FileSeparator2
         '
-        Me.ToolSeparator02.Name = "mnuFile_Split2"
-        Me.ToolSeparator02.Size = New System.Drawing.Size(198, 6)
+        Me.FileSeparator2.Name = "mnuFile_Split2"
+        Me.FileSeparator2.Size = New System.Drawing.Size(198, 6)
         '
-        'ToolMenuItem12
+        'FileExportMenuItem
         '
-        Me.ToolMenuItem12.Name = "mnuFile_Export"
-        Me.ToolMenuItem12.Size = New System.Drawing.Size(201, 22)
-        Me.ToolMenuItem12.Text = "エクスポート(&E)"
+        Me.FileExportMenuItem.Name = "mnuFile_Export"
+        Me.FileExportMenuItem.Size = New System.Drawing.Size(201, 22)
+        Me.FileExportMenuItem.Text = "エクスポート(&E)"
         '
-        'ToolSeparator03
+        'FileSeparator3
         '
-        Me.ToolSeparator03.Name = "mnuFile_Split3"
-        Me.ToolSeparator03.Size = New System.Drawing.Size(198, 6)
+        Me.FileSeparator3.Name = "mnuFile_Split3"
+        Me.FileSeparator3.Size = New System.Drawing.Size(198, 6)
         '
-        'ToolMenuItem13
+        'FilePrintMenuItem
         '
-        Me.ToolMenuItem13.Name = "mnuFile_Print"
-        Me.ToolMenuItem13.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
-        Me.ToolMenuItem13.Size = New System.Drawing.Size(201, 22)
-        Me.ToolMenuItem13.Text = "印刷(&P)"
+        Me.FilePrintMenuItem.Name = "mnuFile_Print"
+        Me.FilePrintMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.FilePrintMenuItem.Size = New System.Drawing.Size(201, 22)
+        Me.FilePrintMenuItem.Text = "印刷(&P)"
         '
-        'ToolSeparator04
+        'FileSeparator4
         '
-        Me.ToolSeparator04.Name = "mnuFile_Split4"
-        Me.ToolSeparator04.Size = New System.Drawing.Size(198, 6)
+        Me.FileSeparator4.Name = "mnuFile_Split4"
+        Me.FileSeparator4.Size = New System.Drawing.Size(198, 6)
         '
-        'ToolMenuItem14
+        'FileExitMenuItem
         '
-        Me.ToolMenuItem14.Name = "mnuFile_Exit"
-        Me.ToolMenuItem14.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
-        Me.ToolMenuItem14.ShowShortcutKeys = False
-        Me.ToolMenuItem14.Size = New System.Drawing.Size(201, 22)
-        Me.ToolMenuItem14.Text = "終了(&X)"
+        Me.FileExitMenuItem.Name = "mnuFile_Exit"
+        Me.FileExitMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.FileExitMenuItem.ShowShortcutKeys = False
+        Me.FileExitMenuItem.Size = New System.Drawing.Size(201, 22)
+        Me.FileExitMenuItem.Text = "終了(&X)"
         '
-        'ToolMenuItem04
+        'EditMenuItem
         '
-        Me.ToolMenuItem04.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolMenuItem05, Me.ToolMenuItem06})
-        Me.ToolMenuItem04.Name = "mnuEdit"
-        Me.ToolMenuItem04.Size = New System.Drawing.Size(61, 22)
-        Me.ToolMenuItem04.Text = "編集(&E)"
+        Me.EditMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditUndoMenuItem, Me.EditRedoMenuItem})
+        Me.EditMenuItem.Name = "mnuEdit"
+        Me.EditMenuItem.Size = New System.Drawing.Size(61, 22)
+        Me.EditMenuItem.Text = "編集(&E)"
         '
-        'ToolMenuItem05
+        'EditUndoMenuItem
         '
-        Me.ToolMenuItem05.Name = "mnuEdit_Undo"
-        Me.ToolMenuItem05.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
-        Me.ToolMenuItem05.Size = New System.Drawing.Size(190, 22)
-        Me.ToolMenuItem05.Text = "元に戻す(&U)"
+        Me.EditUndoMenuItem.Name = "mnuEdit_Undo"
+        Me.EditUndoMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.EditUndoMenuItem.Size = New System.Drawing.Size(190, 22)
+        Me.EditUndoMenuItem.Text = "元に戻す(&U)"
         '
-        'ToolMenuItem06
+        'EditRedoMenuItem
         '
-        Me.ToolMenuItem06.Name = "mnuEdit_Redo"
-        Me.ToolMenuItem06.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.ToolMenuItem06.Size = New System.Drawing.Size(190, 22)
-        Me.ToolMenuItem06.Text = "やり直し(&R)"
+        Me.EditRedoMenuItem.Name = "mnuEdit_Redo"
+        Me.EditRedoMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.EditRedoMenuItem.Size = New System.Drawing.Size(190, 22)
+        Me.EditRedoMenuItem.Text = "やり直し(&R)"
         '
         'ImageEditMenuItem
         '
@@ -536,32 +536,32 @@ Partial Public Class MainForm
         Me.ImageEditBrowseMenuItem.Size = New System.Drawing.Size(213, 22)
         Me.ImageEditBrowseMenuItem.Text = "プログラムを参照する(&P)"
         '
-        'ImageDropPanel
+        'SizeMenuItem
         '
-        Me.ImageDropPanel.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolMenuItem16, Me.ToolMenuItem18, Me.ToolMenuItem17, Me.SizeSeparator1, Me.SizeB4MenuItem, Me.SizeB4LandscapeMenuItem, Me.SizeB4PortraitMenuItem, Me.SizeSeparator2, Me.SizeA3MenuItem, Me.SizeA3LandscapeMenuItem, Me.SizeA3PortraitMenuItem, Me.SizeSeparator3, Me.SizeA2MenuItem, Me.SizeA2LandscapeMenuItem, Me.SizeA2PortraitMenuItem, Me.SizeSeparator4, Me.SizeA2NoColorMenuItem, Me.SizeA2NLandscapeMenuItem, Me.SizeA2NPortraitMenuItem})
-        Me.ImageDropPanel.Name = "mnuSize"
-        Me.ImageDropPanel.Size = New System.Drawing.Size(98, 22)
-        Me.ImageDropPanel.Text = "サイズ切替(&S)"
+        Me.SizeMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SizeA4MenuItem, Me.SizeA4LandscapeMenuItem, Me.SizeA4PortraitMenuItem, Me.SizeSeparator1, Me.SizeB4MenuItem, Me.SizeB4LandscapeMenuItem, Me.SizeB4PortraitMenuItem, Me.SizeSeparator2, Me.SizeA3MenuItem, Me.SizeA3LandscapeMenuItem, Me.SizeA3PortraitMenuItem, Me.SizeSeparator3, Me.SizeA2MenuItem, Me.SizeA2LandscapeMenuItem, Me.SizeA2PortraitMenuItem, Me.SizeSeparator4, Me.SizeA2NMenuItem, Me.SizeA2NLandscapeMenuItem, Me.SizeA2NPortraitMenuItem})
+        Me.SizeMenuItem.Name = "mnuSize"
+        Me.SizeMenuItem.Size = New System.Drawing.Size(98, 22)
+        Me.SizeMenuItem.Text = "サイズ切替(&S)"
         '
-        'ToolMenuItem16
+        'SizeA4MenuItem
         '
-        Me.ToolMenuItem16.Checked = True
-        Me.ToolMenuItem16.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ToolMenuItem16.Name = "mnuSize_A4C"
-        Me.ToolMenuItem16.Size = New System.Drawing.Size(264, 22)
-        Me.ToolMenuItem16.Text = "正方形 210×210 (ユーザー定義)"
+        Me.SizeA4MenuItem.Checked = True
+        Me.SizeA4MenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.SizeA4MenuItem.Name = "mnuSize_A4C"
+        Me.SizeA4MenuItem.Size = New System.Drawing.Size(264, 22)
+        Me.SizeA4MenuItem.Text = "正方形 210×210 (ユーザー定義)"
         '
-        'ToolMenuItem18
+        'SizeA4LandscapeMenuItem
         '
-        Me.ToolMenuItem18.Name = "mnuSize_A4Landscape"
-        Me.ToolMenuItem18.Size = New System.Drawing.Size(264, 22)
-        Me.ToolMenuItem18.Text = "A4 210×297 (横置き)"
+        Me.SizeA4LandscapeMenuItem.Name = "mnuSize_A4Landscape"
+        Me.SizeA4LandscapeMenuItem.Size = New System.Drawing.Size(264, 22)
+        Me.SizeA4LandscapeMenuItem.Text = "A4 210×297 (横置き)"
         '
-        'ToolMenuItem17
+        'SizeA4PortraitMenuItem
         '
-        Me.ToolMenuItem17.Name = "mnuSize_A4Portrait"
-        Me.ToolMenuItem17.Size = New System.Drawing.Size(264, 22)
-        Me.ToolMenuItem17.Text = "A4 297×210 (縦置き)"
+        Me.SizeA4PortraitMenuItem.Name = "mnuSize_A4Portrait"
+        Me.SizeA4PortraitMenuItem.Size = New System.Drawing.Size(264, 22)
+        Me.SizeA4PortraitMenuItem.Text = "A4 297×210 (縦置き)"
         '
         'SizeSeparator1
         '
@@ -637,11 +637,11 @@ Partial Public Class MainForm
         Me.SizeSeparator4.Name = "mnuSize_Spe4"
         Me.SizeSeparator4.Size = New System.Drawing.Size(261, 6)
         '
-        'SizeA2NoColorMenuItem
+        'SizeA2NMenuItem
         '
-        Me.SizeA2NoColorMenuItem.Name = "mnuSize_A2NC"
-        Me.SizeA2NoColorMenuItem.Size = New System.Drawing.Size(264, 22)
-        Me.SizeA2NoColorMenuItem.Text = "正方形 432×432（ユーザー定義）"
+        Me.SizeA2NMenuItem.Name = "mnuSize_A2NC"
+        Me.SizeA2NMenuItem.Size = New System.Drawing.Size(264, 22)
+        Me.SizeA2NMenuItem.Text = "正方形 432×432（ユーザー定義）"
         '
         'SizeA2NLandscapeMenuItem
         '
@@ -775,19 +775,19 @@ Partial Public Class MainForm
         Me.StampListViewMenuItem.Size = New System.Drawing.Size(259, 22)
         Me.StampListViewMenuItem.Text = "文字スタンプの一覧を表示(&L)"
         '
-        'ToolMenuItem19
+        'HelpMenuItem
         '
-        Me.ToolMenuItem19.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolMenuItem20, Me.HelpOnePointMenuItem, Me.ToolSeparator05, Me.HelpAboutMenuItem})
-        Me.ToolMenuItem19.Name = "mnuHelp"
-        Me.ToolMenuItem19.Size = New System.Drawing.Size(75, 22)
-        Me.ToolMenuItem19.Text = "ヘルプ(&H)"
+        Me.HelpMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpContentsMenuItem, Me.HelpOnePointMenuItem, Me.HelpSeparator, Me.HelpAboutMenuItem})
+        Me.HelpMenuItem.Name = "mnuHelp"
+        Me.HelpMenuItem.Size = New System.Drawing.Size(75, 22)
+        Me.HelpMenuItem.Text = "ヘルプ(&H)"
         '
-        'ToolMenuItem20
+        'HelpContentsMenuItem
         '
-        Me.ToolMenuItem20.Name = "mnuHelp_Help"
-        Me.ToolMenuItem20.ShortcutKeys = System.Windows.Forms.Keys.F1
-        Me.ToolMenuItem20.Size = New System.Drawing.Size(227, 22)
-        Me.ToolMenuItem20.Text = "ヘルプ(&H)"
+        Me.HelpContentsMenuItem.Name = "mnuHelp_Help"
+        Me.HelpContentsMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.HelpContentsMenuItem.Size = New System.Drawing.Size(227, 22)
+        Me.HelpContentsMenuItem.Text = "ヘルプ(&H)"
         '
         'HelpOnePointMenuItem
         '
@@ -795,10 +795,10 @@ Partial Public Class MainForm
         Me.HelpOnePointMenuItem.Size = New System.Drawing.Size(227, 22)
         Me.HelpOnePointMenuItem.Text = "ワンポイントアドバイス(&N)"
         '
-        'ToolSeparator05
+        'HelpSeparator
         '
-        Me.ToolSeparator05.Name = "ToolStripMenuItem6"
-        Me.ToolSeparator05.Size = New System.Drawing.Size(224, 6)
+        Me.HelpSeparator.Name = "ToolStripMenuItem6"
+        Me.HelpSeparator.Size = New System.Drawing.Size(224, 6)
         '
         'HelpAboutMenuItem
         '
@@ -806,94 +806,94 @@ Partial Public Class MainForm
         Me.HelpAboutMenuItem.Size = New System.Drawing.Size(227, 22)
         Me.HelpAboutMenuItem.Text = "バージョン情報(&A)"
         '
-        'SwatchPicture09
+        'HelpPictureBox
         '
-        Me.SwatchPicture09.Image = Global.PanelImages.ImageResources.SousaHelpNormal
-        Me.SwatchPicture09.Location = New System.Drawing.Point(485, 0)
-        Me.SwatchPicture09.Name = "picSousa_Help"
-        Me.SwatchPicture09.Size = New System.Drawing.Size(80, 78)
-        Me.SwatchPicture09.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture09.TabIndex = 10
-        Me.SwatchPicture09.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture09, "本ソフトのヘルプを表示します")
+        Me.HelpPictureBox.Image = Global.PanelImages.ImageResources.SousaHelpNormal
+        Me.HelpPictureBox.Location = New System.Drawing.Point(485, 0)
+        Me.HelpPictureBox.Name = "picSousa_Help"
+        Me.HelpPictureBox.Size = New System.Drawing.Size(80, 78)
+        Me.HelpPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.HelpPictureBox.TabIndex = 10
+        Me.HelpPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.HelpPictureBox, "本ソフトのヘルプを表示します")
         '
-        'SwatchPicture08
+        'ExportPictureBox
         '
-        Me.SwatchPicture08.Image = Global.PanelImages.ImageResources.SousaExportNormal
-        Me.SwatchPicture08.Location = New System.Drawing.Point(366, 0)
-        Me.SwatchPicture08.Name = "picSousa_Export"
-        Me.SwatchPicture08.Size = New System.Drawing.Size(113, 78)
-        Me.SwatchPicture08.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture08.TabIndex = 10
-        Me.SwatchPicture08.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture08, "現在編集中の内容を画像ファイルとして保存します")
+        Me.ExportPictureBox.Image = Global.PanelImages.ImageResources.SousaExportNormal
+        Me.ExportPictureBox.Location = New System.Drawing.Point(366, 0)
+        Me.ExportPictureBox.Name = "picSousa_Export"
+        Me.ExportPictureBox.Size = New System.Drawing.Size(113, 78)
+        Me.ExportPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.ExportPictureBox.TabIndex = 10
+        Me.ExportPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.ExportPictureBox, "現在編集中の内容を画像ファイルとして保存します")
         '
-        'SwatchPicture07
+        'SavePictureBox
         '
-        Me.SwatchPicture07.Image = Global.PanelImages.ImageResources.SousaSaveNormal
-        Me.SwatchPicture07.Location = New System.Drawing.Point(247, 0)
-        Me.SwatchPicture07.Name = "picSousa_SaveAs"
-        Me.SwatchPicture07.Size = New System.Drawing.Size(113, 78)
-        Me.SwatchPicture07.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture07.TabIndex = 10
-        Me.SwatchPicture07.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture07, "現在編集中の内容をデータファイルとして保存します")
+        Me.SavePictureBox.Image = Global.PanelImages.ImageResources.SousaSaveNormal
+        Me.SavePictureBox.Location = New System.Drawing.Point(247, 0)
+        Me.SavePictureBox.Name = "picSousa_SaveAs"
+        Me.SavePictureBox.Size = New System.Drawing.Size(113, 78)
+        Me.SavePictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.SavePictureBox.TabIndex = 10
+        Me.SavePictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.SavePictureBox, "現在編集中の内容をデータファイルとして保存します")
         '
-        'SwatchPicture06
+        'OpenPictureBox
         '
-        Me.SwatchPicture06.Image = Global.PanelImages.ImageResources.SousaOpenNormal
-        Me.SwatchPicture06.Location = New System.Drawing.Point(128, 0)
-        Me.SwatchPicture06.Name = "picSousa_Open"
-        Me.SwatchPicture06.Size = New System.Drawing.Size(113, 78)
-        Me.SwatchPicture06.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture06.TabIndex = 10
-        Me.SwatchPicture06.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture06, "保存済みのデータファイルを開きます")
+        Me.OpenPictureBox.Image = Global.PanelImages.ImageResources.SousaOpenNormal
+        Me.OpenPictureBox.Location = New System.Drawing.Point(128, 0)
+        Me.OpenPictureBox.Name = "picSousa_Open"
+        Me.OpenPictureBox.Size = New System.Drawing.Size(113, 78)
+        Me.OpenPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.OpenPictureBox.TabIndex = 10
+        Me.OpenPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.OpenPictureBox, "保存済みのデータファイルを開きます")
         '
-        'SwatchPicture05
+        'NewPictureBox
         '
-        Me.SwatchPicture05.Image = Global.PanelImages.ImageResources.SousaNewNormal
-        Me.SwatchPicture05.Location = New System.Drawing.Point(9, 0)
-        Me.SwatchPicture05.Name = "picSousa_New_Open"
-        Me.SwatchPicture05.Size = New System.Drawing.Size(113, 78)
-        Me.SwatchPicture05.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture05.TabIndex = 10
-        Me.SwatchPicture05.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture05, "新たなデータを作成します")
+        Me.NewPictureBox.Image = Global.PanelImages.ImageResources.SousaNewNormal
+        Me.NewPictureBox.Location = New System.Drawing.Point(9, 0)
+        Me.NewPictureBox.Name = "picSousa_New_Open"
+        Me.NewPictureBox.Size = New System.Drawing.Size(113, 78)
+        Me.NewPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.NewPictureBox.TabIndex = 10
+        Me.NewPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.NewPictureBox, "新たなデータを作成します")
         '
-        'SwatchPicture04
+        'PrintPictureBox
         '
-        Me.SwatchPicture04.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SwatchPicture04.Image = Global.PanelImages.ImageResources.SousaPrintNormal
-        Me.SwatchPicture04.Location = New System.Drawing.Point(905, 0)
-        Me.SwatchPicture04.Name = "picSousa_Print"
-        Me.SwatchPicture04.Size = New System.Drawing.Size(80, 78)
-        Me.SwatchPicture04.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture04.TabIndex = 2
-        Me.SwatchPicture04.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture04, "現在編集中の内容を印刷します")
+        Me.PrintPictureBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PrintPictureBox.Image = Global.PanelImages.ImageResources.SousaPrintNormal
+        Me.PrintPictureBox.Location = New System.Drawing.Point(905, 0)
+        Me.PrintPictureBox.Name = "picSousa_Print"
+        Me.PrintPictureBox.Size = New System.Drawing.Size(80, 78)
+        Me.PrintPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PrintPictureBox.TabIndex = 2
+        Me.PrintPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.PrintPictureBox, "現在編集中の内容を印刷します")
         '
-        'SwatchPicture10
+        'OnePointPictureBox
         '
-        Me.SwatchPicture10.Image = CType(resources.GetObject("picSousa_OnePoint.Image"), System.Drawing.Image)
-        Me.SwatchPicture10.Location = New System.Drawing.Point(571, 0)
-        Me.SwatchPicture10.Name = "picSousa_OnePoint"
-        Me.SwatchPicture10.Size = New System.Drawing.Size(80, 78)
-        Me.SwatchPicture10.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.SwatchPicture10.TabIndex = 12
-        Me.SwatchPicture10.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture10, "ワンポイントヘルプを表示します")
+        Me.OnePointPictureBox.Image = CType(resources.GetObject("picSousa_OnePoint.Image"), System.Drawing.Image)
+        Me.OnePointPictureBox.Location = New System.Drawing.Point(571, 0)
+        Me.OnePointPictureBox.Name = "picSousa_OnePoint"
+        Me.OnePointPictureBox.Size = New System.Drawing.Size(80, 78)
+        Me.OnePointPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.OnePointPictureBox.TabIndex = 12
+        Me.OnePointPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.OnePointPictureBox, "ワンポイントヘルプを表示します")
         '
-        'SwatchPicture16
+        'ImageEditPictureBox
         '
-        Me.SwatchPicture16.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SwatchPicture16.Image = Global.PanelImages.ImageResources.SousaEditNormal
-        Me.SwatchPicture16.Location = New System.Drawing.Point(819, 0)
-        Me.SwatchPicture16.Name = "picSousa_ImageEdit"
-        Me.SwatchPicture16.Size = New System.Drawing.Size(80, 78)
-        Me.SwatchPicture16.TabIndex = 13
-        Me.SwatchPicture16.TabStop = False
-        Me.HintToolTip.SetToolTip(Me.SwatchPicture16, "外部ソフトウェアを利用して、画像を編集します")
+        Me.ImageEditPictureBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ImageEditPictureBox.Image = Global.PanelImages.ImageResources.SousaEditNormal
+        Me.ImageEditPictureBox.Location = New System.Drawing.Point(819, 0)
+        Me.ImageEditPictureBox.Name = "picSousa_ImageEdit"
+        Me.ImageEditPictureBox.Size = New System.Drawing.Size(80, 78)
+        Me.ImageEditPictureBox.TabIndex = 13
+        Me.ImageEditPictureBox.TabStop = False
+        Me.HintToolTip.SetToolTip(Me.ImageEditPictureBox, "外部ソフトウェアを利用して、画像を編集します")
         '
         'RedoPictureBox
         '
@@ -950,14 +950,14 @@ Partial Public Class MainForm
         Me.Controls.Add(Me.UndoPictureBox)
         Me.Controls.Add(Me.MainMenu)
         Me.Controls.Add(Me.MenuShowPictureBox)
-        Me.Controls.Add(Me.SwatchPicture16)
-        Me.Controls.Add(Me.SwatchPicture10)
-        Me.Controls.Add(Me.SwatchPicture09)
-        Me.Controls.Add(Me.SwatchPicture08)
-        Me.Controls.Add(Me.SwatchPicture07)
-        Me.Controls.Add(Me.SwatchPicture06)
-        Me.Controls.Add(Me.SwatchPicture05)
-        Me.Controls.Add(Me.SwatchPicture04)
+        Me.Controls.Add(Me.ImageEditPictureBox)
+        Me.Controls.Add(Me.OnePointPictureBox)
+        Me.Controls.Add(Me.HelpPictureBox)
+        Me.Controls.Add(Me.ExportPictureBox)
+        Me.Controls.Add(Me.SavePictureBox)
+        Me.Controls.Add(Me.OpenPictureBox)
+        Me.Controls.Add(Me.NewPictureBox)
+        Me.Controls.Add(Me.PrintPictureBox)
         Me.Controls.Add(Me.MainSplitContainer)
         Me.DoubleBuffered = True
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -973,32 +973,32 @@ Partial Public Class MainForm
         Me.MainSplitContainer.Panel2.PerformLayout()
         CType(Me.MainSplitContainer, System.ComponentModel.ISupportInitialize).EndInit()
         Me.MainSplitContainer.ResumeLayout(False)
-        CType(Me.SwatchPicture22, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture23, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ZoomResetPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ZoomPlusPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
         Me.DesignOwnerPanel.ResumeLayout(False)
-        CType(Me.SwatchPicture19, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture20, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture21, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture17, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture15, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture14, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture11, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture18, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture12, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture13, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture01, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture02, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture03, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BackgroundStampPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BackgroundSizePictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BackgroundTypePictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.InsertTextPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SizeA2NPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SizeA2PictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SizeA3PictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.HintPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SizeB4PictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SizeA4PictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutLandscapePictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutPortraitPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutCPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
         Me.MainMenu.ResumeLayout(False)
         Me.MainMenu.PerformLayout()
-        CType(Me.SwatchPicture09, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture08, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture07, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture06, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture05, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture04, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture10, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SwatchPicture16, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.HelpPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ExportPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SavePictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.OpenPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NewPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PrintPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.OnePointPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ImageEditPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RedoPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.UndoPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.MenuShowPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1015,8 +1015,8 @@ Partial Public Class MainForm
     ''' - 1 = 168 px wide, the right edge of its widest picture (picPaperSize3L at 112 + 56).
     ''' </summary>
     Public WithEvents MainSplitContainer As System.Windows.Forms.SplitContainer
-    Private WithEvents SwatchPicture22 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture23 As System.Windows.Forms.PictureBox
+    Private WithEvents ZoomResetPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents ZoomPlusPictureBox As System.Windows.Forms.PictureBox
     ''' <summary>
     ''' AutoScroll is on, so an editor larger than this panel scrolls instead of being clipped.
     ''' </summary>
@@ -1025,75 +1025,75 @@ Partial Public Class MainForm
     ''' AllowDrop is set, so drag-and-drop events reach this control.
     ''' </summary>
     Private WithEvents DesignEditor As FabricImageEditor
-    Private WithEvents SwatchPicture19 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture20 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture21 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture17 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture15 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture14 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture11 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture18 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture12 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture13 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture01 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture02 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture03 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchContextMenu As System.Windows.Forms.ContextMenuStrip
+    Private WithEvents BackgroundStampPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents BackgroundSizePictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents BackgroundTypePictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents InsertTextPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents SizeA2NPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents SizeA2PictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents SizeA3PictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents HintPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents SizeB4PictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents SizeA4PictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents LayoutLandscapePictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents LayoutPortraitPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents LayoutCPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents FileNewContextMenu As System.Windows.Forms.ContextMenuStrip
     ''' <summary>
     ''' Starts hidden but is still the form's MainMenuStrip. Its items carry the keyboard shortcuts.
     ''' </summary>
     Private MainMenu As System.Windows.Forms.MenuStrip
-    Private ToolMenuItem07 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem08 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem01 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem02 As System.Windows.Forms.ToolStripMenuItem
+    Private FileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents FileNewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents FileNewClearMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents FileNewOpenMenuItem As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' Bound to Ctrl+Shift+V, so it does not clash with the stamp paste on Ctrl+V.
     ''' </summary>
-    Private WithEvents ToolMenuItem03 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem09 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolSeparator01 As System.Windows.Forms.ToolStripSeparator
-    Private WithEvents ToolMenuItem10 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem11 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolSeparator02 As System.Windows.Forms.ToolStripSeparator
-    Private WithEvents ToolMenuItem12 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolSeparator03 As System.Windows.Forms.ToolStripSeparator
-    Private WithEvents ToolMenuItem13 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolSeparator04 As System.Windows.Forms.ToolStripSeparator
-    Private WithEvents ToolMenuItem14 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolMenuItem04 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem05 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem06 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents FileNewClipboardMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents FileOpenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private FileSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents FileSaveAsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents FileSaveMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private FileSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents FileExportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private FileSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents FilePrintMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private FileSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents FileExitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private EditMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents EditUndoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents EditRedoMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ImageEditBrowseMenuItem As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' This is the size-switch menu, named "mnuSize". It holds four groups of square, landscape and
     ''' portrait items.
     ''' </summary>
-    Private ImageDropPanel As System.Windows.Forms.ToolStripMenuItem
+    Private SizeMenuItem As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' Starts checked, so the 210×210 square is the initial size.
     ''' </summary>
-    Private WithEvents ToolMenuItem16 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem18 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents SizeA4MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents SizeA4LandscapeMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents SizeA4PortraitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents SizeA2MenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents SizeA2LandscapeMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem19 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents ToolMenuItem20 As System.Windows.Forms.ToolStripMenuItem
-    Private ToolSeparator05 As System.Windows.Forms.ToolStripSeparator
-    Private WithEvents SwatchPicture09 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture08 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture07 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture06 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture05 As System.Windows.Forms.PictureBox
-    Private WithEvents SwatchPicture04 As System.Windows.Forms.PictureBox
+    Private WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents HelpContentsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private HelpSeparator As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents HelpPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents ExportPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents SavePictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents OpenPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents NewPictureBox As System.Windows.Forms.PictureBox
+    Private WithEvents PrintPictureBox As System.Windows.Forms.PictureBox
     ''' <summary>
     ''' DoWork runs off the UI thread, so its handler must not touch controls. Results belong in
     ''' RunWorkerCompleted.
     ''' </summary>
     Private WithEvents ImageLoadWorker As System.ComponentModel.BackgroundWorker
-    Private WithEvents SwatchPicture10 As System.Windows.Forms.PictureBox
+    Private WithEvents OnePointPictureBox As System.Windows.Forms.PictureBox
     Private HintToolTip As System.Windows.Forms.ToolTip
-    Private WithEvents SwatchPicture16 As System.Windows.Forms.PictureBox
+    Private WithEvents ImageEditPictureBox As System.Windows.Forms.PictureBox
 
 End Class

@@ -17,7 +17,7 @@ Partial Public Class MainForm
     Private WithEvents SizeSeparator3 As System.Windows.Forms.ToolStripSeparator
     Private WithEvents SizeA2PortraitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents SizeSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Private WithEvents SizeA2NoColorMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents SizeA2NMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents SizeA2NLandscapeMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents SizeA2NPortraitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ImageEditMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -63,16 +63,15 @@ Partial Public Class MainForm
         MyBase.WndProc(m)
     End Sub
 
-    Private Property HistoryEnabled As Boolean
+    Private Property IsSaved As Boolean
         Get
-            ' History counts as enabled whenever no document is loaded, whatever the override flag
-            ' holds.
-            Return Not AppState.Document.HasImage OrElse _historyOverride
+            ' Without a loaded document there is nothing to save, whatever _isSaved holds.
+            Return Not AppState.Document.HasImage OrElse _isSaved
         End Get
         Set(value As Boolean)
             ' Every assignment records a snapshot, so setting False still pushes the current
             ' document onto the undo list.
-            _historyOverride = value
+            _isSaved = value
             AppState.IsModified = Not value
             ' Without a loaded document there is nothing to snapshot, so both lists are emptied
             ' and nothing is added.

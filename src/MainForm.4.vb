@@ -16,10 +16,10 @@ Partial Public Class MainForm
         '終了の確認
         '------------------------------------------------------------------------------------------------------
         Dim r As DialogResult
-        ' HistoryEnabled is False whenever the content has changed since the last save, because
+        ' IsSaved is False whenever the content has changed since the last save, because
         ' ClearSaveFlag clears it on every ContentChanged. The save prompt appears only in that
         ' case.
-        If HistoryEnabled = False Then
+        If IsSaved = False Then
             r = MessageBox.Show("現在のデータを保存しますか？", My.Application.Info.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If r = DialogResult.Cancel Then
                 e.Cancel = True
@@ -29,7 +29,7 @@ Partial Public Class MainForm
                 ' If the flag is still False after SaveData, the save did not complete, for
                 ' example because the user cancelled it or it failed. Closing is then cancelled so
                 ' the unsaved work stays open.
-                If HistoryEnabled = False Then
+                If IsSaved = False Then
                     e.Cancel = True
                     Exit Sub
                 End If
@@ -58,7 +58,7 @@ Partial Public Class MainForm
 
         'OpenFileDialog・SaveFileDialogのカレントディレクトリー（データ・画像・エクスポート）を設定ファイルに保存する
         My.Settings.FolderPath_Data = _dataFolder
-        My.Settings.FolderPath_Pic = _lastExportPath
+        My.Settings.FolderPath_Pic = _pictureFolder
         My.Settings.FolderPath_Export = _exportFolder
         My.Settings.Save()
 
@@ -169,7 +169,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' _isDirty is used here as a key-held latch. The first KeyDown sets it, and auto-repeat
+    ''' _isKeyHeld is used here as a key-held latch. The first KeyDown sets it, and auto-repeat
     ''' KeyDowns return early until a KeyUp clears it, so Alt+Shift toggles the menu only once per
     ''' press. Shift is ignored on both down and up. To toggle, Shift must already be held when Alt
     ''' goes down. Alt pressed without Shift hides the menu.
@@ -180,10 +180,10 @@ Partial Public Class MainForm
             Exit Sub
         End If
 
-        If _isDirty = True Then
+        If _isKeyHeld = True Then
             Exit Sub
         End If
-        _isDirty = True
+        _isKeyHeld = True
 
         ' The latch is set before this check, so a key pressed while a handle is active still
         ' counts as held until it is released.
@@ -218,7 +218,7 @@ Partial Public Class MainForm
             Exit Sub
         End If
         ' Releasing any key except Shift clears the latch, even if it is not the key that set it.
-        _isDirty = False
+        _isKeyHeld = False
     End Sub
 
     Private Sub HideMenuPanel(ByVal sender As Object, ByVal e As EventArgs)
@@ -230,7 +230,7 @@ Partial Public Class MainForm
     ''' Every content change marks the data as unsaved. The closing and drop prompts read this flag.
     ''' </summary>
     Private Sub ClearSaveFlag(ByVal sender As Object) Handles DesignEditor.ContentChanged
-        HistoryEnabled = False
+        IsSaved = False
     End Sub
 
     ''' <summary>
@@ -308,7 +308,7 @@ Partial Public Class MainForm
                     'Refresh
                     DesignEditor.Refresh()
                     ' Adding a stamp counts as an unsaved change.
-                    HistoryEnabled = False
+                    IsSaved = False
                     EnableEditMenu()
                     EnableToolButtons()
                     UpdateFormTitle()
@@ -328,11 +328,11 @@ Partial Public Class MainForm
 
         ' The same rule applies as on closing: if the save did not clear the flag, the drop is
         ' abandoned and the current data is kept.
-        If HistoryEnabled = False Then
+        If IsSaved = False Then
             Select Case MessageBox.Show("現在のデータを保存しますか？", My.Application.Info.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Case Windows.Forms.DialogResult.Yes
                     SaveData(Nothing, Nothing)
-                    If HistoryEnabled = False Then
+                    If IsSaved = False Then
                         Exit Sub
                     End If
                 Case Windows.Forms.DialogResult.Cancel
@@ -369,7 +369,7 @@ Partial Public Class MainForm
 
                     DesignEditor.RebuildBrush()
                     SetViewScale(1, 0, 0)
-                    HistoryEnabled = False
+                    IsSaved = False
                 Catch ex As Exception
                     MessageBox.Show("処理が失敗しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
@@ -433,34 +433,34 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub HandleToolClick(ByVal sender As Object, ByVal e As EventArgs) Handles DesignEditor.ToolClick
-        ProcessToolClick(sender, e)
+    Private Sub HandleStampDoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles DesignEditor.ToolClick
+        EditSelectedStamp(sender, e)
     End Sub
 
-    Private Sub ShowContextMenuAtPicture(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture05.Click
-        Dim wP As Point = SwatchPicture05.PointToScreen(New Point(0, 0))
+    Private Sub ShowContextMenuAtPicture(ByVal sender As Object, ByVal e As EventArgs) Handles NewPictureBox.Click
+        Dim wP As Point = NewPictureBox.PointToScreen(New Point(0, 0))
         ' The menu opens from the icon's left edge, 10 px above its bottom, and extends to the
         ' right. For example, an icon at screen (100,50) with height 40 puts the menu at (100,80).
-        Me.SwatchContextMenu.Show(New Point(wP.X, SwatchPicture05.PointToScreen(New Point(0, 0)).Y + (SwatchPicture05.Height - 10)), ToolStripDropDownDirection.BelowRight)
+        Me.FileNewContextMenu.Show(New Point(wP.X, NewPictureBox.PointToScreen(New Point(0, 0)).Y + (NewPictureBox.Height - 10)), ToolStripDropDownDirection.BelowRight)
     End Sub
 
-    Private Sub RelayFileOpen(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture06.Click
+    Private Sub RelayFileOpen(ByVal sender As Object, ByVal e As EventArgs) Handles OpenPictureBox.Click
         Me.OpenDataFile(Nothing, Nothing)
     End Sub
 
-    Private Sub RelaySaveAction(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture07.Click
+    Private Sub RelaySaveAction(ByVal sender As Object, ByVal e As EventArgs) Handles SavePictureBox.Click
         SaveButtonAction(Nothing, Nothing)
     End Sub
 
-    Private Sub RelayExportClick(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture08.Click
+    Private Sub RelayExportClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExportPictureBox.Click
         ExportData(Nothing, Nothing)
     End Sub
 
-    Private Sub RelayHelpButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture09.Click
+    Private Sub RelayHelpButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles HelpPictureBox.Click
         OpenHelp(Nothing, Nothing)
     End Sub
 
-    Private Sub RelayPrintClick(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture04.Click
+    Private Sub RelayPrintClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintPictureBox.Click
         PrintData(Nothing, Nothing)
     End Sub
 
@@ -468,7 +468,7 @@ Partial Public Class MainForm
         MainMenu.Visible = True
     End Sub
 
-    Private Sub ShowHelpFile(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture10.Click, SwatchPicture18.Click, HelpOnePointMenuItem.Click
+    Private Sub ShowHelpFile(ByVal sender As Object, ByVal e As EventArgs) Handles OnePointPictureBox.Click, HintPictureBox.Click, HelpOnePointMenuItem.Click
         Dim W_ProcessStartInfo As ProcessStartInfo
         ' The help file is expected in the application directory.
         Dim w_helpFilePath = My.Application.Info.DirectoryPath & "\" & "FabricPanelMaker_help.chm"
@@ -491,22 +491,22 @@ Partial Public Class MainForm
         MainMenu.Visible = False
     End Sub
 
-    Private Sub RelayPrintAction(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture22.Click
-        PrintAction(Nothing, Nothing)
+    Private Sub RelayZoomReset(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomResetPictureBox.Click
+        ResetZoom(Nothing, Nothing)
     End Sub
 
-    Private Sub RelayHelpAction(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture23.Click
-        HelpAction(Nothing, Nothing)
+    Private Sub RelayZoomIn(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomPlusPictureBox.Click
+        ZoomIn(Nothing, Nothing)
     End Sub
 
-    Private Sub ShowSubMenuBelowLeft(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture16.Click
-        Dim wP As Point = SwatchPicture16.PointToScreen(New Point(0, 0))
+    Private Sub ShowSubMenuBelowLeft(ByVal sender As Object, ByVal e As EventArgs) Handles ImageEditPictureBox.Click
+        Dim wP As Point = ImageEditPictureBox.PointToScreen(New Point(0, 0))
         ' The anchor is the icon's right edge, and BelowLeft makes the menu extend leftward from
         ' it, so the menu stays under the icon.
-        Me.ImageEditContextMenu.Show(New Point(wP.X + SwatchPicture16.Width, SwatchPicture16.PointToScreen(New Point(0, 0)).Y + (SwatchPicture16.Height - 10)), ToolStripDropDownDirection.BelowLeft)
+        Me.ImageEditContextMenu.Show(New Point(wP.X + ImageEditPictureBox.Width, ImageEditPictureBox.PointToScreen(New Point(0, 0)).Y + (ImageEditPictureBox.Height - 10)), ToolStripDropDownDirection.BelowLeft)
     End Sub
 
-    Private Sub RelayEditAction(ByVal sender As Object, ByVal e As EventArgs) Handles UndoPictureBox.Click
+    Private Sub RelayUndoAction(ByVal sender As Object, ByVal e As EventArgs) Handles UndoPictureBox.Click
         Me.PerformUndo(Nothing, Nothing)
     End Sub
 
@@ -514,157 +514,153 @@ Partial Public Class MainForm
         Me.PerformRedo(Nothing, Nothing)
     End Sub
 
-    Private Sub SetToolbarIconTwo(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture05.MouseEnter
-        SwatchPicture05.Image = ImageResources.SousaNewHover
+    Private Sub NewPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles NewPictureBox.MouseEnter
+        NewPictureBox.Image = ImageResources.SousaNewHover
     End Sub
 
-    Private Sub SetToolbarIconThree(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture05.MouseLeave
-        SwatchPicture05.Image = ImageResources.SousaNewNormal
+    Private Sub NewPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles NewPictureBox.MouseLeave
+        NewPictureBox.Image = ImageResources.SousaNewNormal
     End Sub
 
-    Private Sub SetSideIconOne(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture06.MouseEnter
-        SwatchPicture06.Image = ImageResources.SousaOpenHover
+    Private Sub OpenPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles OpenPictureBox.MouseEnter
+        OpenPictureBox.Image = ImageResources.SousaOpenHover
     End Sub
 
-    Private Sub SetSideIconTwo(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture06.MouseLeave
-        SwatchPicture06.Image = ImageResources.SousaOpenNormal
+    Private Sub OpenPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles OpenPictureBox.MouseLeave
+        OpenPictureBox.Image = ImageResources.SousaOpenNormal
     End Sub
 
-    Private Sub SetViewIconA(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture07.MouseEnter
+    Private Sub SavePictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles SavePictureBox.MouseEnter
         ' Save, Export, Print and Edit show their disabled image whenever no image is loaded,
         ' whether or not the pointer is over them.
         If AppState.Document.HasImage = False Then
-            SwatchPicture07.Image = ImageResources.SousaSaveDisable
+            SavePictureBox.Image = ImageResources.SousaSaveDisable
         Else
-            SwatchPicture07.Image = ImageResources.SousaSaveHover
+            SavePictureBox.Image = ImageResources.SousaSaveHover
         End If
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this only restores the Save icon when the pointer leaves it.
-    ''' </summary>
-    Private Sub RelayExportAction(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture07.MouseLeave
+    Private Sub SavePictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles SavePictureBox.MouseLeave
         If AppState.Document.HasImage = False Then
-            SwatchPicture07.Image = ImageResources.SousaSaveDisable
+            SavePictureBox.Image = ImageResources.SousaSaveDisable
         Else
-            SwatchPicture07.Image = ImageResources.SousaSaveNormal
+            SavePictureBox.Image = ImageResources.SousaSaveNormal
         End If
     End Sub
 
-    Private Sub SetMeasureIconA(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture08.MouseEnter
+    Private Sub ExportPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ExportPictureBox.MouseEnter
         If AppState.Document.HasImage = False Then
-            SwatchPicture08.Image = ImageResources.SousaExportDisable
+            ExportPictureBox.Image = ImageResources.SousaExportDisable
         Else
-            SwatchPicture08.Image = ImageResources.SousaExportHover
+            ExportPictureBox.Image = ImageResources.SousaExportHover
         End If
     End Sub
 
-    Private Sub SetMeasureIconB(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture08.MouseLeave
+    Private Sub ExportPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ExportPictureBox.MouseLeave
         If AppState.Document.HasImage = False Then
-            SwatchPicture08.Image = ImageResources.SousaExportDisable
+            ExportPictureBox.Image = ImageResources.SousaExportDisable
         Else
-            SwatchPicture08.Image = ImageResources.SousaExportNormal
+            ExportPictureBox.Image = ImageResources.SousaExportNormal
         End If
     End Sub
 
-    Private Sub SetSideIconThree(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture09.MouseEnter
-        SwatchPicture09.Image = ImageResources.SousaHelpHover
+    Private Sub HelpPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles HelpPictureBox.MouseEnter
+        HelpPictureBox.Image = ImageResources.SousaHelpHover
     End Sub
 
-    Private Sub SetSideIconFour(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture09.MouseLeave
-        SwatchPicture09.Image = ImageResources.SousaHelpNormal
+    Private Sub HelpPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles HelpPictureBox.MouseLeave
+        HelpPictureBox.Image = ImageResources.SousaHelpNormal
     End Sub
 
-    Private Sub SetLayoutIconA(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture04.MouseEnter
+    Private Sub PrintPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PrintPictureBox.MouseEnter
         If AppState.Document.HasImage = False Then
-            SwatchPicture04.Image = ImageResources.SousaPrintDisable
+            PrintPictureBox.Image = ImageResources.SousaPrintDisable
         Else
-            SwatchPicture04.Image = ImageResources.SousaPrintHover
+            PrintPictureBox.Image = ImageResources.SousaPrintHover
         End If
     End Sub
 
-    Private Sub SetLayoutIconB(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture04.MouseLeave
+    Private Sub PrintPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles PrintPictureBox.MouseLeave
         If AppState.Document.HasImage = False Then
-            SwatchPicture04.Image = ImageResources.SousaPrintDisable
+            PrintPictureBox.Image = ImageResources.SousaPrintDisable
         Else
-            SwatchPicture04.Image = ImageResources.SousaPrintNormal
+            PrintPictureBox.Image = ImageResources.SousaPrintNormal
         End If
     End Sub
 
-    Private Sub SetGridIconA(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture16.MouseEnter
+    Private Sub ImageEditPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ImageEditPictureBox.MouseEnter
         ' While _folderWatcher exists, the Edit icon keeps its editing image on both enter and
         ' leave.
         If AppState.Document.HasImage = False Then
-            SwatchPicture16.Image = ImageResources.SousaEditDisable
+            ImageEditPictureBox.Image = ImageResources.SousaEditDisable
         ElseIf _folderWatcher Is Nothing Then
-            SwatchPicture16.Image = ImageResources.SousaEditHover
+            ImageEditPictureBox.Image = ImageResources.SousaEditHover
         Else
-            SwatchPicture16.Image = ImageResources.SousaEditEditing
+            ImageEditPictureBox.Image = ImageResources.SousaEditEditing
         End If
     End Sub
 
-    Private Sub RelayClearPage(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture16.MouseLeave
+    Private Sub ImageEditPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ImageEditPictureBox.MouseLeave
         If AppState.Document.HasImage = False Then
-            SwatchPicture16.Image = ImageResources.SousaEditDisable
+            ImageEditPictureBox.Image = ImageResources.SousaEditDisable
         ElseIf _folderWatcher Is Nothing Then
-            SwatchPicture16.Image = ImageResources.SousaEditNormal
+            ImageEditPictureBox.Image = ImageResources.SousaEditNormal
         Else
-            SwatchPicture16.Image = ImageResources.SousaEditEditing
+            ImageEditPictureBox.Image = ImageResources.SousaEditEditing
         End If
     End Sub
 
-    Private Sub SetStampIconA(ByVal sender As Object, ByVal e As EventArgs) Handles MenuShowPictureBox.MouseEnter
+    Private Sub MenuShowPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles MenuShowPictureBox.MouseEnter
         MenuShowPictureBox.Image = ImageResources.SousaMenushowHover
     End Sub
 
-    Private Sub SetStampIconB(ByVal sender As Object, ByVal e As EventArgs) Handles MenuShowPictureBox.MouseLeave
+    Private Sub MenuShowPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles MenuShowPictureBox.MouseLeave
         MenuShowPictureBox.Image = ImageResources.SousaMenushowNormal
     End Sub
 
-    Private Sub SetSecondToggleOn(ByVal sender As Object, ByVal e As EventArgs) Handles UndoPictureBox.MouseEnter
-        ' The method name says Second, but it sets _isFirstToggleOn, which tracks the pointer over
-        ' Undo. The Redo handlers set _isSecondToggleOn. Keep this pairing when renaming.
-        _isFirstToggleOn = True
+    Private Sub UndoPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles UndoPictureBox.MouseEnter
+        _isPointerOnUndo = True
 
-        ' The Undo icon follows ToolMenuItem05.Enabled, and Redo follows ToolMenuItem06.Enabled.
-        If ToolMenuItem05.Enabled = True Then
+        ' The Undo icon follows EditUndoMenuItem.Enabled, and Redo follows
+        ' EditRedoMenuItem.Enabled.
+        If EditUndoMenuItem.Enabled = True Then
             UndoPictureBox.Image = ImageResources.SousaUndoHover
         Else
             UndoPictureBox.Image = ImageResources.SousaUndoDisable
         End If
     End Sub
 
-    Private Sub SetSecondToggleOff(ByVal sender As Object, ByVal e As EventArgs) Handles UndoPictureBox.MouseLeave
-        _isFirstToggleOn = False
+    Private Sub UndoPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles UndoPictureBox.MouseLeave
+        _isPointerOnUndo = False
 
-        If ToolMenuItem05.Enabled = True Then
+        If EditUndoMenuItem.Enabled = True Then
             UndoPictureBox.Image = ImageResources.SousaUndoNormal
         Else
             UndoPictureBox.Image = ImageResources.SousaUndoDisable
         End If
     End Sub
 
-    Private Sub SetFirstToggleOn(ByVal sender As Object, ByVal e As EventArgs) Handles RedoPictureBox.MouseEnter
-        _isSecondToggleOn = True
+    Private Sub RedoPictureBox_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles RedoPictureBox.MouseEnter
+        _isPointerOnRedo = True
 
-        If ToolMenuItem06.Enabled = True Then
+        If EditRedoMenuItem.Enabled = True Then
             RedoPictureBox.Image = ImageResources.SousaRedoHover
         Else
             RedoPictureBox.Image = ImageResources.SousaRedoDisable
         End If
     End Sub
 
-    Private Sub SetFirstToggleOff(ByVal sender As Object, ByVal e As EventArgs) Handles RedoPictureBox.MouseLeave
-        _isSecondToggleOn = False
+    Private Sub RedoPictureBox_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles RedoPictureBox.MouseLeave
+        _isPointerOnRedo = False
 
-        If ToolMenuItem06.Enabled = True Then
+        If EditRedoMenuItem.Enabled = True Then
             RedoPictureBox.Image = ImageResources.SousaRedoNormal
         Else
             RedoPictureBox.Image = ImageResources.SousaRedoDisable
         End If
     End Sub
 
-    Private Sub RunPaperTypeActionA(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture13.Click
+    Private Sub SizeA4PictureBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA4PictureBox.Click
         ' The C-suffixed paper sizes use one action whatever the orientation, while the plain
         ' sizes choose by orientation. Any other PaperType does nothing. The B to E buttons follow
         ' the same rule.
@@ -689,7 +685,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub RunPaperTypeActionB(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture12.Click
+    Private Sub SizeB4PictureBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SizeB4PictureBox.Click
         Select Case AppState.Document.PaperType
             Case c_Data.PaperSize.A4C, _
                 c_Data.PaperSize.B4C, _
@@ -711,10 +707,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    ''' <summary>
-    ''' SwatchPicture11 acts as the C paper button.
-    ''' </summary>
-    Private Sub RunPaperTypeActionC(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture11.Click
+    Private Sub SizeA3PictureBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA3PictureBox.Click
         Select Case AppState.Document.PaperType
             Case c_Data.PaperSize.A4C, _
                 c_Data.PaperSize.B4C, _
@@ -736,7 +729,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub RunPaperTypeActionD(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture14.Click
+    Private Sub SizeA2PictureBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA2PictureBox.Click
         Select Case AppState.Document.PaperType
             Case c_Data.PaperSize.A4C, _
                 c_Data.PaperSize.B4C, _
@@ -758,7 +751,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub RunPaperTypeActionE(ByVal sender As Object, ByVal e As EventArgs) Handles SwatchPicture15.Click
+    Private Sub SizeA2NPictureBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA2NPictureBox.Click
         Select Case AppState.Document.PaperType
             Case c_Data.PaperSize.A4C, _
                 c_Data.PaperSize.B4C, _

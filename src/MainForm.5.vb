@@ -9,7 +9,7 @@ Partial Public Class MainForm
     ''' Each paper has a plain and a C variant. Both go to the same C-layout action for that paper.
     ''' A paper type outside these ten cases does nothing.
     ''' </summary>
-    Private Sub RouteStageOneByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture03.Click
+    Private Sub LayoutCPictureBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutCPictureBox.Click
         Select Case AppState.Document.PaperType
             Case A4, A4C
                 SelectA4CLayout(Nothing, Nothing)
@@ -25,9 +25,9 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Same paper grouping as RouteStageOneByPaper, but goes to the portrait action.
+    ''' Same paper grouping as LayoutCPictureBox_Click, but goes to the portrait action.
     ''' </summary>
-    Private Sub RouteStageTwoByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture02.Click
+    Private Sub LayoutPortraitPictureBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutPortraitPictureBox.Click
         Select Case AppState.Document.PaperType
             Case A4, A4C
                 SelectA4PortraitLayout(Nothing, Nothing)
@@ -45,7 +45,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Same paper grouping, but goes to the landscape action.
     ''' </summary>
-    Private Sub RouteStageThreeByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture01.Click
+    Private Sub LayoutLandscapePictureBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutLandscapePictureBox.Click
         Select Case AppState.Document.PaperType
             Case A4, A4C
                 SelectA4LandscapeLayout(Nothing, Nothing)
@@ -63,151 +63,151 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Runs on MouseUp. It shows the selected picture whatever the current paper is.
     ''' </summary>
-    Private Sub SetFirstPreviewImageOnHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture13.MouseUp
-        SwatchPicture13.Image = ImageResources.SizeSSelected
+    Private Sub SizeA4PictureBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeA4PictureBox.MouseUp
+        SizeA4PictureBox.Image = ImageResources.SizeSSelected
     End Sub
 
     ''' <summary>
     ''' Runs on MouseDown and always shows the pressed picture.
     ''' </summary>
-    Private Sub ResetFirstPreviewImageOnLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture13.MouseDown
-        SwatchPicture13.Image = ImageResources.SizeSDown
+    Private Sub SizeA4PictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeA4PictureBox.MouseDown
+        SizeA4PictureBox.Image = ImageResources.SizeSDown
     End Sub
 
     ''' <summary>
     ''' Runs on MouseEnter. When A4 or A4C is already the current paper, the selected picture is
     ''' kept instead of the hover one.
     ''' </summary>
-    Private Sub UpdateFirstPreviewForNonA4(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture13.MouseEnter
+    Private Sub SizeA4PictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeA4PictureBox.MouseEnter
         Select Case AppState.Document.PaperType
             ' Left empty on purpose, so the current paper keeps its selected look.
             Case A4, A4C
             Case Else
-                SwatchPicture13.Image = ImageResources.SizeSHover
+                SizeA4PictureBox.Image = ImageResources.SizeSHover
         End Select
     End Sub
 
     ''' <summary>
     ''' Runs on MouseLeave. It shows selected for the current paper and normal for any other.
     ''' </summary>
-    Private Sub UpdateFirstPreviewByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture13.MouseLeave
+    Private Sub SizeA4PictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeA4PictureBox.MouseLeave
         Select Case AppState.Document.PaperType
             Case A4, A4C
-                SwatchPicture13.Image = ImageResources.SizeSSelected
+                SizeA4PictureBox.Image = ImageResources.SizeSSelected
             Case Else
-                SwatchPicture13.Image = ImageResources.SizeSNormal
+                SizeA4PictureBox.Image = ImageResources.SizeSNormal
         End Select
     End Sub
 
     ''' <summary>
-    ''' Same four-event pattern as SwatchPicture13, for B4 and B4C.
+    ''' Same four-event pattern as SizeA4PictureBox, for B4 and B4C.
     ''' </summary>
-    Private Sub SetSecondPreviewImageOnHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture12.MouseUp
-        SwatchPicture12.Image = ImageResources.SizeMSelected
+    Private Sub SizeB4PictureBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeB4PictureBox.MouseUp
+        SizeB4PictureBox.Image = ImageResources.SizeMSelected
     End Sub
 
-    Private Sub ResetSecondPreviewImageOnLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture12.MouseDown
-        SwatchPicture12.Image = ImageResources.SizeMDown
+    Private Sub SizeB4PictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeB4PictureBox.MouseDown
+        SizeB4PictureBox.Image = ImageResources.SizeMDown
     End Sub
 
-    Private Sub UpdateSecondPreviewForNonB4(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture12.MouseEnter
+    Private Sub SizeB4PictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeB4PictureBox.MouseEnter
         Select Case AppState.Document.PaperType
             Case B4, B4C
             Case Else
-                SwatchPicture12.Image = ImageResources.SizeMHover
+                SizeB4PictureBox.Image = ImageResources.SizeMHover
         End Select
     End Sub
 
-    Private Sub UpdateSecondPreviewByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture12.MouseLeave
+    Private Sub SizeB4PictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeB4PictureBox.MouseLeave
         Select Case AppState.Document.PaperType
             Case B4, B4C
-                SwatchPicture12.Image = ImageResources.SizeMSelected
+                SizeB4PictureBox.Image = ImageResources.SizeMSelected
             Case Else
-                SwatchPicture12.Image = ImageResources.SizeMNormal
+                SizeB4PictureBox.Image = ImageResources.SizeMNormal
         End Select
     End Sub
 
     ''' <summary>
-    ''' Same four-event pattern as SwatchPicture13, for A3 and A3C.
+    ''' Same four-event pattern as SizeA4PictureBox, for A3 and A3C.
     ''' </summary>
-    Private Sub SetThirdPreviewImageOnHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture11.MouseUp
-        SwatchPicture11.Image = ImageResources.SizeLSelected
+    Private Sub SizeA3PictureBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeA3PictureBox.MouseUp
+        SizeA3PictureBox.Image = ImageResources.SizeLSelected
     End Sub
 
-    Private Sub ResetThirdPreviewImageOnLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture11.MouseDown
-        SwatchPicture11.Image = ImageResources.SizeLDown
+    Private Sub SizeA3PictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeA3PictureBox.MouseDown
+        SizeA3PictureBox.Image = ImageResources.SizeLDown
     End Sub
 
-    Private Sub UpdateThirdPreviewForNonA3(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture11.MouseEnter
+    Private Sub SizeA3PictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeA3PictureBox.MouseEnter
         Select Case AppState.Document.PaperType
             Case A3, A3C
             Case Else
-                SwatchPicture11.Image = ImageResources.SizeLHover
+                SizeA3PictureBox.Image = ImageResources.SizeLHover
         End Select
     End Sub
 
-    Private Sub UpdateThirdPreviewByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture11.MouseLeave
+    Private Sub SizeA3PictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeA3PictureBox.MouseLeave
         Select Case AppState.Document.PaperType
             Case A3, A3C
-                SwatchPicture11.Image = ImageResources.SizeLSelected
+                SizeA3PictureBox.Image = ImageResources.SizeLSelected
             Case Else
-                SwatchPicture11.Image = ImageResources.SizeLNormal
+                SizeA3PictureBox.Image = ImageResources.SizeLNormal
         End Select
     End Sub
 
     ''' <summary>
-    ''' Same four-event pattern as SwatchPicture13, for A2 and A2C.
+    ''' Same four-event pattern as SizeA4PictureBox, for A2 and A2C.
     ''' </summary>
-    Private Sub SetFourthPreviewImageOnHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture14.MouseUp
-        SwatchPicture14.Image = ImageResources.Size2LSelected
+    Private Sub SizeA2PictureBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeA2PictureBox.MouseUp
+        SizeA2PictureBox.Image = ImageResources.Size2LSelected
     End Sub
 
-    Private Sub ResetFourthPreviewImageOnLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture14.MouseDown
-        SwatchPicture14.Image = ImageResources.Size2LDown
+    Private Sub SizeA2PictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeA2PictureBox.MouseDown
+        SizeA2PictureBox.Image = ImageResources.Size2LDown
     End Sub
 
-    Private Sub UpdateFourthPreviewForNonA2(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture14.MouseEnter
+    Private Sub SizeA2PictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeA2PictureBox.MouseEnter
         Select Case AppState.Document.PaperType
             Case A2, A2C
             Case Else
-                SwatchPicture14.Image = ImageResources.Size2LHover
+                SizeA2PictureBox.Image = ImageResources.Size2LHover
         End Select
     End Sub
 
-    Private Sub UpdateFourthPreviewByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture14.MouseLeave
+    Private Sub SizeA2PictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeA2PictureBox.MouseLeave
         Select Case AppState.Document.PaperType
             Case A2, A2C
-                SwatchPicture14.Image = ImageResources.Size2LSelected
+                SizeA2PictureBox.Image = ImageResources.Size2LSelected
             Case Else
-                SwatchPicture14.Image = ImageResources.Size2LNormal
+                SizeA2PictureBox.Image = ImageResources.Size2LNormal
         End Select
     End Sub
 
     ''' <summary>
-    ''' Same four-event pattern as SwatchPicture13, for A2N and A2NC.
+    ''' Same four-event pattern as SizeA4PictureBox, for A2N and A2NC.
     ''' </summary>
-    Private Sub SetFifthPreviewImageOnHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture15.MouseUp
-        SwatchPicture15.Image = ImageResources.Size3LSelected
+    Private Sub SizeA2NPictureBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeA2NPictureBox.MouseUp
+        SizeA2NPictureBox.Image = ImageResources.Size3LSelected
     End Sub
 
-    Private Sub ResetFifthPreviewImageOnLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture15.MouseDown
-        SwatchPicture15.Image = ImageResources.Size3LDown
+    Private Sub SizeA2NPictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SizeA2NPictureBox.MouseDown
+        SizeA2NPictureBox.Image = ImageResources.Size3LDown
     End Sub
 
-    Private Sub UpdateFifthPreviewForNonA2N(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture15.MouseEnter
+    Private Sub SizeA2NPictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeA2NPictureBox.MouseEnter
         Select Case AppState.Document.PaperType
             Case A2N, A2NC
             Case Else
-                SwatchPicture15.Image = ImageResources.Size3LHover
+                SizeA2NPictureBox.Image = ImageResources.Size3LHover
         End Select
     End Sub
 
-    Private Sub UpdateFifthPreviewByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture15.MouseLeave
+    Private Sub SizeA2NPictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeA2NPictureBox.MouseLeave
         Select Case AppState.Document.PaperType
             Case A2N, A2NC
-                SwatchPicture15.Image = ImageResources.Size3LSelected
+                SizeA2NPictureBox.Image = ImageResources.Size3LSelected
             Case Else
-                SwatchPicture15.Image = ImageResources.Size3LNormal
+                SizeA2NPictureBox.Image = ImageResources.Size3LNormal
         End Select
     End Sub
 
@@ -216,27 +216,27 @@ Partial Public Class MainForm
     ''' case, and the inner test skips the C variant so its selected picture stays. Example: A3
     ''' shows LayoutA3CDown, while A3C leaves the image unchanged.
     ''' </summary>
-    Private Sub ShowOrientedPreviewOnHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture03.MouseDown
+    Private Sub LayoutCPictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LayoutCPictureBox.MouseDown
         Select Case AppState.Document.PaperType
             Case A4, A4C
                 If AppState.Document.PaperType <> A4C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA4CDown
+                    LayoutCPictureBox.Image = ImageResources.LayoutA4CDown
                 End If
             Case B4, B4C
                 If AppState.Document.PaperType <> B4C Then
-                    SwatchPicture03.Image = ImageResources.LayoutB4CDown
+                    LayoutCPictureBox.Image = ImageResources.LayoutB4CDown
                 End If
             Case A3, A3C
                 If AppState.Document.PaperType <> A3C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA3CDown
+                    LayoutCPictureBox.Image = ImageResources.LayoutA3CDown
                 End If
             Case A2, A2C
                 If AppState.Document.PaperType <> A2C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA2CDown
+                    LayoutCPictureBox.Image = ImageResources.LayoutA2CDown
                 End If
             Case A2N, A2NC
                 If AppState.Document.PaperType <> A2NC Then
-                    SwatchPicture03.Image = ImageResources.LayoutA2NcDown
+                    LayoutCPictureBox.Image = ImageResources.LayoutA2NcDown
                 End If
         End Select
     End Sub
@@ -245,27 +245,27 @@ Partial Public Class MainForm
     ''' Hover picture for the C-layout button, with the same rule: nothing changes while the C
     ''' variant is current.
     ''' </summary>
-    Private Sub UpdateOrientedPreviewFallback(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture03.MouseEnter
+    Private Sub LayoutCPictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutCPictureBox.MouseEnter
         Select Case AppState.Document.PaperType
             Case A4, A4C
                 If AppState.Document.PaperType <> A4C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA4CHover
+                    LayoutCPictureBox.Image = ImageResources.LayoutA4CHover
                 End If
             Case B4, B4C
                 If AppState.Document.PaperType <> B4C Then
-                    SwatchPicture03.Image = ImageResources.LayoutB4CHover
+                    LayoutCPictureBox.Image = ImageResources.LayoutB4CHover
                 End If
             Case A3, A3C
                 If AppState.Document.PaperType <> A3C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA3CHover
+                    LayoutCPictureBox.Image = ImageResources.LayoutA3CHover
                 End If
             Case A2, A2C
                 If AppState.Document.PaperType <> A2C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA2CHover
+                    LayoutCPictureBox.Image = ImageResources.LayoutA2CHover
                 End If
             Case A2N, A2NC
                 If AppState.Document.PaperType <> A2NC Then
-                    SwatchPicture03.Image = ImageResources.LayoutA2NcHover
+                    LayoutCPictureBox.Image = ImageResources.LayoutA2NcHover
                 End If
         End Select
     End Sub
@@ -273,37 +273,37 @@ Partial Public Class MainForm
     ''' <summary>
     ''' On leave, the C variant shows selected and the plain paper shows normal.
     ''' </summary>
-    Private Sub UpdateOrientedPreviewByColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture03.MouseLeave
+    Private Sub LayoutCPictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutCPictureBox.MouseLeave
         Select Case AppState.Document.PaperType
             Case A4, A4C
                 If AppState.Document.PaperType = A4C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA4CSelected
+                    LayoutCPictureBox.Image = ImageResources.LayoutA4CSelected
                 Else
-                    SwatchPicture03.Image = ImageResources.LayoutA4CNormal
+                    LayoutCPictureBox.Image = ImageResources.LayoutA4CNormal
                 End If
             Case B4, B4C
                 If AppState.Document.PaperType = B4C Then
-                    SwatchPicture03.Image = ImageResources.LayoutB4CSelected
+                    LayoutCPictureBox.Image = ImageResources.LayoutB4CSelected
                 Else
-                    SwatchPicture03.Image = ImageResources.LayoutB4CNormal
+                    LayoutCPictureBox.Image = ImageResources.LayoutB4CNormal
                 End If
             Case A3, A3C
                 If AppState.Document.PaperType = A3C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA3CSelected
+                    LayoutCPictureBox.Image = ImageResources.LayoutA3CSelected
                 Else
-                    SwatchPicture03.Image = ImageResources.LayoutA3CNormal
+                    LayoutCPictureBox.Image = ImageResources.LayoutA3CNormal
                 End If
             Case A2, A2C
                 If AppState.Document.PaperType = A2C Then
-                    SwatchPicture03.Image = ImageResources.LayoutA2CSelected
+                    LayoutCPictureBox.Image = ImageResources.LayoutA2CSelected
                 Else
-                    SwatchPicture03.Image = ImageResources.LayoutA2CNormal
+                    LayoutCPictureBox.Image = ImageResources.LayoutA2CNormal
                 End If
             Case A2N, A2NC
                 If AppState.Document.PaperType = A2NC Then
-                    SwatchPicture03.Image = ImageResources.LayoutA2NcSelected
+                    LayoutCPictureBox.Image = ImageResources.LayoutA2NcSelected
                 Else
-                    SwatchPicture03.Image = ImageResources.LayoutA2NcNormal
+                    LayoutCPictureBox.Image = ImageResources.LayoutA2NcNormal
                 End If
         End Select
     End Sub
@@ -313,21 +313,21 @@ Partial Public Class MainForm
     ''' already in portrait, the only state in which this button counts as selected. Any C variant
     ''' always counts as not selected here, whatever the orientation.
     ''' </summary>
-    Private Sub ShowNonPortraitPreviewOnHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture02.MouseDown
+    Private Sub LayoutPortraitPictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LayoutPortraitPictureBox.MouseDown
         If (AppState.Document.PaperType = A4C) Or (AppState.Document.PaperType = B4C) Or (AppState.Document.PaperType = A3C) Or (AppState.Document.PaperType = A2C) Or (AppState.Document.PaperType = A2NC) Or _
             ((AppState.Document.PaperType = A4 Or AppState.Document.PaperType = B4 Or AppState.Document.PaperType = A3 Or AppState.Document.PaperType = A2 Or AppState.Document.PaperType = A2N) And _
             Not AppState.Document.PaperOrientation = ge_PaperOrientation.Portrait) Then
             Select Case AppState.Document.PaperType
                 Case A4, A4C
-                    SwatchPicture02.Image = ImageResources.LayoutA4PortraitDown
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA4PortraitDown
                 Case B4, B4C
-                    SwatchPicture02.Image = ImageResources.LayoutB4PortraitDown
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutB4PortraitDown
                 Case A3, A3C
-                    SwatchPicture02.Image = ImageResources.LayoutA3PortraitDown
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA3PortraitDown
                 Case A2, A2C
-                    SwatchPicture02.Image = ImageResources.LayoutA2PortraitDown
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA2PortraitDown
                 Case A2N, A2NC
-                    SwatchPicture02.Image = ImageResources.LayoutA2NPortraitDown
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA2NPortraitDown
             End Select
         End If
     End Sub
@@ -335,21 +335,21 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Hover picture for the portrait button, using the same condition as the MouseDown handler.
     ''' </summary>
-    Private Sub UpdateNonPortraitPreview(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture02.MouseEnter
+    Private Sub LayoutPortraitPictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutPortraitPictureBox.MouseEnter
         If (AppState.Document.PaperType = A4C) Or (AppState.Document.PaperType = B4C) Or (AppState.Document.PaperType = A3C) Or (AppState.Document.PaperType = A2C) Or (AppState.Document.PaperType = A2NC) Or _
             ((AppState.Document.PaperType = A4 Or AppState.Document.PaperType = B4 Or AppState.Document.PaperType = A3 Or AppState.Document.PaperType = A2 Or AppState.Document.PaperType = A2N) And _
             Not AppState.Document.PaperOrientation = ge_PaperOrientation.Portrait) Then
             Select Case AppState.Document.PaperType
                 Case A4, A4C
-                    SwatchPicture02.Image = ImageResources.LayoutA4PortraitHover
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA4PortraitHover
                 Case B4, B4C
-                    SwatchPicture02.Image = ImageResources.LayoutB4PortraitHover
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutB4PortraitHover
                 Case A3, A3C
-                    SwatchPicture02.Image = ImageResources.LayoutA3PortraitHover
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA3PortraitHover
                 Case A2, A2C
-                    SwatchPicture02.Image = ImageResources.LayoutA2PortraitHover
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA2PortraitHover
                 Case A2N, A2NC
-                    SwatchPicture02.Image = ImageResources.LayoutA2NPortraitHover
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA2NPortraitHover
             End Select
         End If
     End Sub
@@ -357,50 +357,50 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Plain papers show selected only in portrait orientation.
     ''' </summary>
-    Private Sub UpdatePortraitPreviewByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture02.MouseLeave
+    Private Sub LayoutPortraitPictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutPortraitPictureBox.MouseLeave
         Select Case AppState.Document.PaperType
             Case A4
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Portrait Then
-                    SwatchPicture02.Image = ImageResources.LayoutA4PortraitSelected
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA4PortraitSelected
                 Else
-                    SwatchPicture02.Image = ImageResources.LayoutA4PortraitNormal
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA4PortraitNormal
                 End If
             ' The C variants always show normal, even when the orientation is portrait, because
             ' the C-layout button holds the selection then.
             Case A4C
-                SwatchPicture02.Image = ImageResources.LayoutA4PortraitNormal
+                LayoutPortraitPictureBox.Image = ImageResources.LayoutA4PortraitNormal
             Case B4
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Portrait Then
-                    SwatchPicture02.Image = ImageResources.LayoutB4PortraitSelected
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutB4PortraitSelected
                 Else
-                    SwatchPicture02.Image = ImageResources.LayoutB4PortraitNormal
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutB4PortraitNormal
                 End If
             Case B4C
-                SwatchPicture02.Image = ImageResources.LayoutB4PortraitNormal
+                LayoutPortraitPictureBox.Image = ImageResources.LayoutB4PortraitNormal
             Case A3
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Portrait Then
-                    SwatchPicture02.Image = ImageResources.LayoutA3PortraitSelected
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA3PortraitSelected
                 Else
-                    SwatchPicture02.Image = ImageResources.LayoutA3PortraitNormal
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA3PortraitNormal
                 End If
             Case A3C
-                SwatchPicture02.Image = ImageResources.LayoutA3PortraitNormal
+                LayoutPortraitPictureBox.Image = ImageResources.LayoutA3PortraitNormal
             Case A2
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Portrait Then
-                    SwatchPicture02.Image = ImageResources.LayoutA2PortraitSelected
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA2PortraitSelected
                 Else
-                    SwatchPicture02.Image = ImageResources.LayoutA2PortraitNormal
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA2PortraitNormal
                 End If
             Case A2C
-                SwatchPicture02.Image = ImageResources.LayoutA2PortraitNormal
+                LayoutPortraitPictureBox.Image = ImageResources.LayoutA2PortraitNormal
             Case A2N
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Portrait Then
-                    SwatchPicture02.Image = ImageResources.LayoutA2NPortraitSelected
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA2NPortraitSelected
                 Else
-                    SwatchPicture02.Image = ImageResources.LayoutA2NPortraitNormal
+                    LayoutPortraitPictureBox.Image = ImageResources.LayoutA2NPortraitNormal
                 End If
             Case A2NC
-                SwatchPicture02.Image = ImageResources.LayoutA2NPortraitNormal
+                LayoutPortraitPictureBox.Image = ImageResources.LayoutA2NPortraitNormal
         End Select
     End Sub
 
@@ -408,21 +408,21 @@ Partial Public Class MainForm
     ''' Pressed picture for the landscape button. This mirrors the portrait rule: no change only for
     ''' a plain paper already in landscape.
     ''' </summary>
-    Private Sub ShowNonLandscapePreviewOnHover(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SwatchPicture01.MouseDown
+    Private Sub LayoutLandscapePictureBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LayoutLandscapePictureBox.MouseDown
         If (AppState.Document.PaperType = A4C) Or (AppState.Document.PaperType = B4C) Or (AppState.Document.PaperType = A3C) Or (AppState.Document.PaperType = A2C) Or (AppState.Document.PaperType = A2NC) Or _
             ((AppState.Document.PaperType = A4 Or AppState.Document.PaperType = B4 Or AppState.Document.PaperType = A3 Or AppState.Document.PaperType = A2 Or AppState.Document.PaperType = A2N) And _
             Not AppState.Document.PaperOrientation = ge_PaperOrientation.Landscape) Then
             Select Case AppState.Document.PaperType
                 Case A4, A4C
-                    SwatchPicture01.Image = ImageResources.LayoutA4LandscapeDown
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA4LandscapeDown
                 Case B4, B4C
-                    SwatchPicture01.Image = ImageResources.LayoutB4LandscapeDown
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutB4LandscapeDown
                 Case A3, A3C
-                    SwatchPicture01.Image = ImageResources.LayoutA3LandscapeDown
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA3LandscapeDown
                 Case A2, A2C
-                    SwatchPicture01.Image = ImageResources.LayoutA2LandscapeDown
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA2LandscapeDown
                 Case A2N, A2NC
-                    SwatchPicture01.Image = ImageResources.LayoutA2NLandscapeDown
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA2NLandscapeDown
             End Select
         End If
     End Sub
@@ -430,21 +430,21 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Hover picture for the landscape button, using the same condition as the MouseDown handler.
     ''' </summary>
-    Private Sub UpdateNonLandscapePreview(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture01.MouseEnter
+    Private Sub LayoutLandscapePictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutLandscapePictureBox.MouseEnter
         If (AppState.Document.PaperType = A4C) Or (AppState.Document.PaperType = B4C) Or (AppState.Document.PaperType = A3C) Or (AppState.Document.PaperType = A2C) Or (AppState.Document.PaperType = A2NC) Or _
             ((AppState.Document.PaperType = A4 Or AppState.Document.PaperType = B4 Or AppState.Document.PaperType = A3 Or AppState.Document.PaperType = A2 Or AppState.Document.PaperType = A2N) And _
             Not AppState.Document.PaperOrientation = ge_PaperOrientation.Landscape) Then
             Select Case AppState.Document.PaperType
                 Case A4, A4C
-                    SwatchPicture01.Image = ImageResources.LayoutA4LandscapeHover
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA4LandscapeHover
                 Case B4, B4C
-                    SwatchPicture01.Image = ImageResources.LayoutB4LandscapeHover
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutB4LandscapeHover
                 Case A3, A3C
-                    SwatchPicture01.Image = ImageResources.LayoutA3LandscapeHover
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA3LandscapeHover
                 Case A2, A2C
-                    SwatchPicture01.Image = ImageResources.LayoutA2LandscapeHover
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA2LandscapeHover
                 Case A2N, A2NC
-                    SwatchPicture01.Image = ImageResources.LayoutA2NLandscapeHover
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA2NLandscapeHover
             End Select
         End If
     End Sub
@@ -452,48 +452,48 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Plain papers show selected only in landscape orientation. The C variants always show normal.
     ''' </summary>
-    Private Sub UpdateLandscapePreviewByPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture01.MouseLeave
+    Private Sub LayoutLandscapePictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LayoutLandscapePictureBox.MouseLeave
         Select Case AppState.Document.PaperType
             Case A4
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Landscape Then
-                    SwatchPicture01.Image = ImageResources.LayoutA4LandscapeSelected
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA4LandscapeSelected
                 Else
-                    SwatchPicture01.Image = ImageResources.LayoutA4LandscapeNormal
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA4LandscapeNormal
                 End If
             Case A4C
-                SwatchPicture01.Image = ImageResources.LayoutA4LandscapeNormal
+                LayoutLandscapePictureBox.Image = ImageResources.LayoutA4LandscapeNormal
             Case B4
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Landscape Then
-                    SwatchPicture01.Image = ImageResources.LayoutB4LandscapeSelected
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutB4LandscapeSelected
                 Else
-                    SwatchPicture01.Image = ImageResources.LayoutB4LandscapeNormal
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutB4LandscapeNormal
                 End If
             Case B4C
-                SwatchPicture01.Image = ImageResources.LayoutB4LandscapeNormal
+                LayoutLandscapePictureBox.Image = ImageResources.LayoutB4LandscapeNormal
             Case A3
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Landscape Then
-                    SwatchPicture01.Image = ImageResources.LayoutA3LandscapeSelected
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA3LandscapeSelected
                 Else
-                    SwatchPicture01.Image = ImageResources.LayoutA3LandscapeNormal
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA3LandscapeNormal
                 End If
             Case A3C
-                SwatchPicture01.Image = ImageResources.LayoutA3LandscapeNormal
+                LayoutLandscapePictureBox.Image = ImageResources.LayoutA3LandscapeNormal
             Case A2
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Landscape Then
-                    SwatchPicture01.Image = ImageResources.LayoutA2LandscapeSelected
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA2LandscapeSelected
                 Else
-                    SwatchPicture01.Image = ImageResources.LayoutA2LandscapeNormal
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA2LandscapeNormal
                 End If
             Case A2C
-                SwatchPicture01.Image = ImageResources.LayoutA2LandscapeNormal
+                LayoutLandscapePictureBox.Image = ImageResources.LayoutA2LandscapeNormal
             Case A2N
                 If AppState.Document.PaperOrientation = ge_PaperOrientation.Landscape Then
-                    SwatchPicture01.Image = ImageResources.LayoutA2NLandscapeSelected
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA2NLandscapeSelected
                 Else
-                    SwatchPicture01.Image = ImageResources.LayoutA2NLandscapeNormal
+                    LayoutLandscapePictureBox.Image = ImageResources.LayoutA2NLandscapeNormal
                 End If
             Case A2NC
-                SwatchPicture01.Image = ImageResources.LayoutA2NLandscapeNormal
+                LayoutLandscapePictureBox.Image = ImageResources.LayoutA2NLandscapeNormal
         End Select
     End Sub
 
@@ -501,11 +501,11 @@ Partial Public Class MainForm
     ''' Without an image in the document, the add-text button keeps its disabled picture through
     ''' hover, leave and press.
     ''' </summary>
-    Private Sub UpdateThirdPreviewByFlagA(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture17.MouseEnter
+    Private Sub InsertTextPictureBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles InsertTextPictureBox.MouseEnter
         If AppState.Document.HasImage = False Then
-            SwatchPicture17.Image = ImageResources.AddTextDisable
+            InsertTextPictureBox.Image = ImageResources.AddTextDisable
         Else
-            SwatchPicture17.Image = ImageResources.AddTextHover
+            InsertTextPictureBox.Image = ImageResources.AddTextHover
         End If
     End Sub
 
@@ -513,11 +513,11 @@ Partial Public Class MainForm
     ''' On leave it shows the disabled picture when there is no image, and the normal picture
     ''' otherwise.
     ''' </summary>
-    Private Sub UpdateThirdPreviewByFlagB(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture17.MouseLeave
+    Private Sub InsertTextPictureBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles InsertTextPictureBox.MouseLeave
         If AppState.Document.HasImage = False Then
-            SwatchPicture17.Image = ImageResources.AddTextDisable
+            InsertTextPictureBox.Image = ImageResources.AddTextDisable
         Else
-            SwatchPicture17.Image = ImageResources.AddTextNormal
+            InsertTextPictureBox.Image = ImageResources.AddTextNormal
         End If
     End Sub
 
@@ -525,21 +525,21 @@ Partial Public Class MainForm
     ''' On press it shows the disabled picture when there is no image, and the pressed picture
     ''' otherwise.
     ''' </summary>
-    Private Sub UpdateThirdPreviewByFlagC(ByVal sender As Object, ByVal e As System.EventArgs) Handles SwatchPicture17.MouseDown
+    Private Sub InsertTextPictureBox_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles InsertTextPictureBox.MouseDown
         If AppState.Document.HasImage = False Then
-            SwatchPicture17.Image = ImageResources.AddTextDisable
+            InsertTextPictureBox.Image = ImageResources.AddTextDisable
         Else
-            SwatchPicture17.Image = ImageResources.AddTextDown
+            InsertTextPictureBox.Image = ImageResources.AddTextDown
         End If
     End Sub
 
     ''' <summary>
-    ''' The context menu has no items of its own. They are taken from ToolMenuItem08's drop-down
-    ''' just before it opens, and handed back in CloseFirstDropDown.
+    ''' The context menu has no items of its own. They are taken from FileNewMenuItem's drop-down
+    ''' just before it opens, and handed back in FileNewContextMenu_Closing.
     ''' </summary>
-    Private Sub ValidateFirstDropDownOpening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SwatchContextMenu.Opening
-        Me.UpdateSwatchMenuState(Nothing, Nothing)
-        If Me.AssignDropDownOwner(Me.SwatchContextMenu, ToolMenuItem08.DropDown) Then
+    Private Sub FileNewContextMenu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles FileNewContextMenu.Opening
+        Me.UpdateFileNewMenuState(Nothing, Nothing)
+        If Me.AssignDropDownOwner(Me.FileNewContextMenu, FileNewMenuItem.DropDown) Then
             ' Windows Forms sets Cancel to True when a context menu is empty as Opening is raised.
             ' Clearing it lets the menu show the items that were just moved in.
             e.Cancel = False
@@ -548,10 +548,10 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Borrows the items of StampMenuItem's drop-down and swaps in the context-menu variants of the
-    ''' insert-text and paste entries. CloseSecondDropDownAndRestoreMenus undoes every change made
+    ''' insert-text and paste entries. StampContextMenu_Closing undoes every change made
     ''' here.
     ''' </summary>
-    Private Sub ShowMainMenuAndHideDropDown(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles StampContextMenu.Opening
+    Private Sub StampContextMenu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles StampContextMenu.Opening
         UpdateStampMenuState(Nothing, Nothing)
         If Me.AssignDropDownOwner(StampContextMenu, StampMenuItem.DropDown) Then
             e.Cancel = False
@@ -566,7 +566,7 @@ Partial Public Class MainForm
         StampListViewMenuItem.Visible = False
     End Sub
 
-    Private Sub ValidateSecondDropDownOpening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ImageEditContextMenu.Opening
+    Private Sub ImageEditContextMenu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ImageEditContextMenu.Opening
         UpdateImageEditMenuState(Nothing, Nothing)
         If Me.AssignDropDownOwner(Me.ImageEditContextMenu, ImageEditMenuItem.DropDown) Then
             e.Cancel = False
@@ -574,19 +574,19 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Gives the borrowed items back to ToolMenuItem08. Without this the main menu item would be
+    ''' Gives the borrowed items back to FileNewMenuItem. Without this the main menu item would be
     ''' left empty after the context menu closes.
     ''' </summary>
-    Private Sub CloseFirstDropDown(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs) Handles SwatchContextMenu.Closing
-        Me.AssignDropDownOwner(ToolMenuItem08.DropDown, Me.SwatchContextMenu)
-        ResetMenuItemDropDown(ToolMenuItem08, Nothing)
+    Private Sub FileNewContextMenu_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs) Handles FileNewContextMenu.Closing
+        Me.AssignDropDownOwner(FileNewMenuItem.DropDown, Me.FileNewContextMenu)
+        ResetMenuItemDropDown(FileNewMenuItem, Nothing)
     End Sub
 
     ''' <summary>
     ''' Returns the items to StampMenuItem's drop-down and restores the main-menu entries that the
     ''' Opening handler swapped out.
     ''' </summary>
-    Private Sub CloseSecondDropDownAndRestoreMenus(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs) Handles StampContextMenu.Closing
+    Private Sub StampContextMenu_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs) Handles StampContextMenu.Closing
         Me.AssignDropDownOwner(StampMenuItem.DropDown, StampContextMenu)
         ResetMenuItemDropDown(StampMenuItem, Nothing)
         StampInsertTextMenuItem.Visible = True
@@ -604,7 +604,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Gives the borrowed items back to ImageEditMenuItem's drop-down.
     ''' </summary>
-    Private Sub CloseThirdDropDown(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs) Handles ImageEditContextMenu.Closing
+    Private Sub ImageEditContextMenu_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosingEventArgs) Handles ImageEditContextMenu.Closing
         Me.AssignDropDownOwner(ImageEditMenuItem.DropDown, Me.ImageEditContextMenu)
         ResetMenuItemDropDown(ImageEditMenuItem, Nothing)
     End Sub

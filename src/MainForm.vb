@@ -57,21 +57,21 @@ Partial Public Class MainForm
 
     Private _dataFolder As String = ""
 
-    Private _lastExportPath As String = ""
+    Private _pictureFolder As String = ""
 
     Private _exportFolder As String = ""
 
-    Private _isDirty As Boolean = False
+    Private _isKeyHeld As Boolean = False
 
     ''' <summary>
     ''' Starting at 1.0 means a scale applied before any zoom change leaves sizes unchanged.
     ''' </summary>
     Private _scaleFactor As Single = 1.0F
 
-    Private _historyOverride As Boolean = True
+    Private _isSaved As Boolean = True
     Private _isDrawing As Boolean = False
-    Private _isFirstToggleOn As Boolean = False
-    Private _isSecondToggleOn As Boolean = False
+    Private _isPointerOnUndo As Boolean = False
+    Private _isPointerOnRedo As Boolean = False
     Private _isUpdatingMenu As Boolean = False
     Private _isFileWatching As Boolean = False
 
@@ -142,11 +142,11 @@ Partial Public Class MainForm
         Me.SetBounds(My.Settings.left, My.Settings.top, My.Settings.width, My.Settings.height)
         Me.WindowState = CType(My.Settings.windowstate, FormWindowState)
         _dataFolder = My.Settings.FolderPath_Data
-        _lastExportPath = My.Settings.FolderPath_Pic
+        _pictureFolder = My.Settings.FolderPath_Pic
         _exportFolder = My.Settings.FolderPath_Export
 
         ' The canvas panel takes the left pane below the zoom pictures.
-        Dim top As Integer = SwatchPicture23.Bottom + 6
+        Dim top As Integer = ZoomPlusPictureBox.Bottom + 6
         DesignOwnerPanel.SetBounds(0, top, MainSplitContainer.Panel1.ClientSize.Width, MainSplitContainer.Panel1.ClientSize.Height - top)
         DesignOwnerPanel.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         DesignEditor.Location = Point.Empty
@@ -174,7 +174,7 @@ Partial Public Class MainForm
             AppState.Document = data
             _currentFilePath = ""
             DesignEditor.RebuildBrush()
-            HistoryEnabled = True
+            IsSaved = True
             SetPaper(data.PaperType, data.PaperOrientation)
             Return True
         Catch ex As Exception
@@ -186,33 +186,33 @@ Partial Public Class MainForm
     ''' Asks to save changed data. False means the user cancelled or the save did not complete.
     ''' </summary>
     Private Function ConfirmSave() As Boolean
-        If HistoryEnabled Then Return True
+        If IsSaved Then Return True
         Select Case MessageBox.Show("現在のデータを保存しますか？", My.Application.Info.Title, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case DialogResult.Yes
                 SaveButtonAction(Nothing, Nothing)
-                Return HistoryEnabled
+                Return IsSaved
             Case DialogResult.No
                 Return True
         End Select
         Return False
     End Function
 
-    Private Sub NewClear(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem01.Click
+    Private Sub NewClear(ByVal sender As Object, ByVal e As EventArgs) Handles FileNewClearMenuItem.Click
         If Not ConfirmSave() Then Exit Sub
         InitializeData()
         RefreshAll()
     End Sub
 
-    Private Sub NewFromImageFile(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem02.Click
+    Private Sub NewFromImageFile(ByVal sender As Object, ByVal e As EventArgs) Handles FileNewOpenMenuItem.Click
         OpenImageDialog.Filter = _fileFilter
         OpenImageDialog.FileName = ""
-        OpenImageDialog.InitialDirectory = _lastExportPath
+        OpenImageDialog.InitialDirectory = _pictureFolder
         If OpenImageDialog.ShowDialog(Me) <> DialogResult.OK OrElse Not ConfirmSave() Then Exit Sub
-        _lastExportPath = Path.GetDirectoryName(OpenImageDialog.FileName)
+        _pictureFolder = Path.GetDirectoryName(OpenImageDialog.FileName)
         NewFromImage(Bitmap.FromFile(OpenImageDialog.FileName))
     End Sub
 
-    Private Sub NewFromClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem03.Click
+    Private Sub NewFromClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles FileNewClipboardMenuItem.Click
         Dim picture As Image = Clipboard.GetImage()
         If picture Is Nothing OrElse Not ConfirmSave() Then Exit Sub
         NewFromImage(picture)
@@ -227,11 +227,11 @@ Partial Public Class MainForm
         AppState.Document.UpdateImage()
         DesignEditor.RebuildBrush()
         SetViewScale(1, 0, 0)
-        HistoryEnabled = False
+        IsSaved = False
         RefreshAll()
     End Sub
 
-    Private Sub OpenDataFile(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem09.Click
+    Private Sub OpenDataFile(ByVal sender As Object, ByVal e As EventArgs) Handles FileOpenMenuItem.Click
         Using dialog As New OpenFileDialog
             dialog.Filter = "Data File (*.fab)|*.fab"
             dialog.InitialDirectory = _dataFolder
@@ -266,7 +266,7 @@ Partial Public Class MainForm
             _currentFilePath = fileName
             _dataFolder = Path.GetDirectoryName(fileName)
             DesignEditor.RebuildBrush()
-            HistoryEnabled = True
+            IsSaved = True
             SetPaper(AppState.Document.PaperType, AppState.Document.PaperOrientation)
             Return True
         Catch ex As Exception
@@ -277,7 +277,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Save As.
     ''' </summary>
-    Private Sub SaveData(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem10.Click
+    Private Sub SaveData(ByVal sender As Object, ByVal e As EventArgs) Handles FileSaveAsMenuItem.Click
         If Not AppState.Document.HasImage Then Exit Sub
         Using dialog As New SaveFileDialog
             dialog.Filter = "Data File (*.fab)|*.fab"
@@ -290,7 +290,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Save, asking for a name the first time.
     ''' </summary>
-    Private Sub SaveButtonAction(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem11.Click
+    Private Sub SaveButtonAction(ByVal sender As Object, ByVal e As EventArgs) Handles FileSaveMenuItem.Click
         If _currentFilePath = "" Then
             SaveData(sender, e)
         ElseIf AppState.Document.HasImage Then
@@ -299,7 +299,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Writes the document with each stamp's picture in SourceImageBuf. HistoryEnabled turns True.
+    ''' Writes the document with each stamp's picture in SourceImageBuf. IsSaved turns True.
     ''' </summary>
     Private Function SaveDataFile(ByVal fileName As String) As Boolean
         Try
@@ -319,7 +319,7 @@ Partial Public Class MainForm
             End Using
             _currentFilePath = fileName
             _dataFolder = Path.GetDirectoryName(fileName)
-            HistoryEnabled = True
+            IsSaved = True
             UpdateFormTitle()
             Return True
         Catch ex As Exception
@@ -340,7 +340,7 @@ Partial Public Class MainForm
         Return result
     End Function
 
-    Private Sub ExportData(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem12.Click
+    Private Sub ExportData(ByVal sender As Object, ByVal e As EventArgs) Handles FileExportMenuItem.Click
         If Not AppState.Document.HasImage Then Exit Sub
         SaveImageDialog.Filter = "PNG (*.png)|*.png|JPEG (*.jpg;*.jpeg)|*.jpg;*.jpeg|BMP (*.bmp)|*.bmp"
         SaveImageDialog.InitialDirectory = _exportFolder
@@ -374,7 +374,7 @@ Partial Public Class MainForm
     Private WithEvents _printProgress As PrintProgressForm
     Private _printCancelled As Boolean
 
-    Private Sub PrintData(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem13.Click
+    Private Sub PrintData(ByVal sender As Object, ByVal e As EventArgs) Handles FilePrintMenuItem.Click
         If Not AppState.Document.HasImage Then Exit Sub
         Using document As New System.Drawing.Printing.PrintDocument, dialog As New PrintDialog
             dialog.Document = document
@@ -431,14 +431,14 @@ Partial Public Class MainForm
     ''' The last undo entry is the current document; undo moves it to the redo list and restores
     ''' the one before.
     ''' </summary>
-    Private Sub PerformUndo(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem05.Click
+    Private Sub PerformUndo(ByVal sender As Object, ByVal e As EventArgs) Handles EditUndoMenuItem.Click
         If _undoHistory.Count < 2 Then Exit Sub
         _redoHistory.Add(_undoHistory(_undoHistory.Count - 1))
         _undoHistory.RemoveAt(_undoHistory.Count - 1)
         RestoreSnapshot(_undoHistory(_undoHistory.Count - 1))
     End Sub
 
-    Private Sub PerformRedo(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem06.Click
+    Private Sub PerformRedo(ByVal sender As Object, ByVal e As EventArgs) Handles EditRedoMenuItem.Click
         If _redoHistory.Count = 0 Then Exit Sub
         _undoHistory.Add(_redoHistory(_redoHistory.Count - 1))
         _redoHistory.RemoveAt(_redoHistory.Count - 1)
@@ -449,7 +449,7 @@ Partial Public Class MainForm
         Using stream As New MemoryStream(snapshot)
             AppState.Document = CType(New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(stream), c_Data)
         End Using
-        _historyOverride = False
+        _isSaved = False
         AppState.IsModified = True
         DesignEditor.RebuildBrush()
         SetPaper(AppState.Document.PaperType, AppState.Document.PaperOrientation)
@@ -458,10 +458,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub UpdateHistoryButtons()
-        ToolMenuItem05.Enabled = _undoHistory.Count > 1
-        ToolMenuItem06.Enabled = _redoHistory.Count > 0
-        If _isFirstToggleOn Then SetSecondToggleOn(Nothing, Nothing) Else SetSecondToggleOff(Nothing, Nothing)
-        If _isSecondToggleOn Then SetFirstToggleOn(Nothing, Nothing) Else SetFirstToggleOff(Nothing, Nothing)
+        EditUndoMenuItem.Enabled = _undoHistory.Count > 1
+        EditRedoMenuItem.Enabled = _redoHistory.Count > 0
+        If _isPointerOnUndo Then UndoPictureBox_MouseEnter(Nothing, Nothing) Else UndoPictureBox_MouseLeave(Nothing, Nothing)
+        If _isPointerOnRedo Then RedoPictureBox_MouseEnter(Nothing, Nothing) Else RedoPictureBox_MouseLeave(Nothing, Nothing)
     End Sub
 
 #End Region
@@ -483,7 +483,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' 画面のズームをリセットします (the zoom reset picture).
     ''' </summary>
-    Private Sub PrintAction(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetZoom(ByVal sender As Object, ByVal e As EventArgs)
         SetViewScale(1, 0, 0)
     End Sub
 
@@ -491,7 +491,7 @@ Partial Public Class MainForm
     ''' 画面をズームします (the zoom picture): each step is 1.5 times the last, up to four steps,
     ''' keeping the centre of the view.
     ''' </summary>
-    Private Sub HelpAction(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ZoomIn(ByVal sender As Object, ByVal e As EventArgs)
         If _zoomLevel >= 4 Then Exit Sub
         _zoomLevel += 1
         Dim scale As Single = CSng(1.5 ^ _zoomLevel)
@@ -510,10 +510,10 @@ Partial Public Class MainForm
 
     Private Sub EnableEditMenu()
         Dim enable As Boolean = AppState.Document.HasImage
-        ToolMenuItem10.Enabled = enable
-        ToolMenuItem11.Enabled = enable
-        ToolMenuItem12.Enabled = enable
-        ToolMenuItem13.Enabled = enable
+        FileSaveAsMenuItem.Enabled = enable
+        FileSaveMenuItem.Enabled = enable
+        FileExportMenuItem.Enabled = enable
+        FilePrintMenuItem.Enabled = enable
         ImageEditMenuItem.Enabled = enable
         StampMenuItem.Enabled = enable
     End Sub
@@ -522,11 +522,11 @@ Partial Public Class MainForm
     ''' The leave handlers show the disabled or the normal picture by HasImage.
     ''' </summary>
     Private Sub EnableToolButtons()
-        RelayExportAction(Nothing, Nothing)
-        SetMeasureIconB(Nothing, Nothing)
-        SetLayoutIconB(Nothing, Nothing)
-        RelayClearPage(Nothing, Nothing)
-        UpdateThirdPreviewByFlagB(Nothing, Nothing)
+        SavePictureBox_MouseLeave(Nothing, Nothing)
+        ExportPictureBox_MouseLeave(Nothing, Nothing)
+        PrintPictureBox_MouseLeave(Nothing, Nothing)
+        ImageEditPictureBox_MouseLeave(Nothing, Nothing)
+        InsertTextPictureBox_MouseLeave(Nothing, Nothing)
     End Sub
 
     Private Sub UpdateFormTitle()
@@ -537,15 +537,15 @@ Partial Public Class MainForm
 
 #Region "用紙"
 
-    Private Sub SelectA4CLayout(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem16.Click
+    Private Sub SelectA4CLayout(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA4MenuItem.Click
         ChangePaper(c_Data.PaperSize.A4C, c_Data.ge_PaperOrientation.Portrait)
     End Sub
 
-    Private Sub SelectA4LandscapeLayout(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem18.Click
+    Private Sub SelectA4LandscapeLayout(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA4LandscapeMenuItem.Click
         ChangePaper(c_Data.PaperSize.A4, c_Data.ge_PaperOrientation.Landscape)
     End Sub
 
-    Private Sub SelectA4PortraitLayout(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem17.Click
+    Private Sub SelectA4PortraitLayout(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA4PortraitMenuItem.Click
         ChangePaper(c_Data.PaperSize.A4, c_Data.ge_PaperOrientation.Portrait)
     End Sub
 
@@ -585,7 +585,7 @@ Partial Public Class MainForm
         ChangePaper(c_Data.PaperSize.A2, c_Data.ge_PaperOrientation.Portrait)
     End Sub
 
-    Private Sub SelectA2NCLayout(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA2NoColorMenuItem.Click
+    Private Sub SelectA2NCLayout(ByVal sender As Object, ByVal e As EventArgs) Handles SizeA2NMenuItem.Click
         ChangePaper(c_Data.PaperSize.A2NC, c_Data.ge_PaperOrientation.Portrait)
     End Sub
 
@@ -605,7 +605,7 @@ Partial Public Class MainForm
         If AppState.Document.HasImage Then
             AppState.Document.IsReady = True
             AppState.Document.FitPaperFrame()
-            HistoryEnabled = False
+            IsSaved = False
         End If
         DesignEditor.Refresh()
     End Sub
@@ -616,7 +616,7 @@ Partial Public Class MainForm
     Private Sub SetPaper(ByVal paperType As c_Data.PaperSize, ByVal orientation As c_Data.ge_PaperOrientation)
         AppState.Document.PaperType = paperType
         AppState.Document.PaperOrientation = orientation
-        Dim items() As ToolStripMenuItem = {ToolMenuItem16, ToolMenuItem18, ToolMenuItem17, SizeB4MenuItem, SizeB4LandscapeMenuItem, SizeB4PortraitMenuItem, SizeA3MenuItem, SizeA3LandscapeMenuItem, SizeA3PortraitMenuItem, SizeA2MenuItem, SizeA2LandscapeMenuItem, SizeA2PortraitMenuItem, SizeA2NoColorMenuItem, SizeA2NLandscapeMenuItem, SizeA2NPortraitMenuItem}
+        Dim items() As ToolStripMenuItem = {SizeA4MenuItem, SizeA4LandscapeMenuItem, SizeA4PortraitMenuItem, SizeB4MenuItem, SizeB4LandscapeMenuItem, SizeB4PortraitMenuItem, SizeA3MenuItem, SizeA3LandscapeMenuItem, SizeA3PortraitMenuItem, SizeA2MenuItem, SizeA2LandscapeMenuItem, SizeA2PortraitMenuItem, SizeA2NMenuItem, SizeA2NLandscapeMenuItem, SizeA2NPortraitMenuItem}
         ' Three items a paper in PaperSize order: the square C, then the plain size landscape and
         ' portrait.
         Dim index As Integer = (paperType \ 2) * 3
@@ -624,22 +624,22 @@ Partial Public Class MainForm
         For i As Integer = 0 To items.Length - 1
             items(i).Checked = (i = index)
         Next
-        UpdateFirstPreviewByPaper(Nothing, Nothing)
-        UpdateSecondPreviewByPaper(Nothing, Nothing)
-        UpdateThirdPreviewByPaper(Nothing, Nothing)
-        UpdateFourthPreviewByPaper(Nothing, Nothing)
-        UpdateFifthPreviewByPaper(Nothing, Nothing)
-        UpdateOrientedPreviewByColor(Nothing, Nothing)
-        UpdatePortraitPreviewByPaper(Nothing, Nothing)
-        UpdateLandscapePreviewByPaper(Nothing, Nothing)
+        SizeA4PictureBox_MouseLeave(Nothing, Nothing)
+        SizeB4PictureBox_MouseLeave(Nothing, Nothing)
+        SizeA3PictureBox_MouseLeave(Nothing, Nothing)
+        SizeA2PictureBox_MouseLeave(Nothing, Nothing)
+        SizeA2NPictureBox_MouseLeave(Nothing, Nothing)
+        LayoutCPictureBox_MouseLeave(Nothing, Nothing)
+        LayoutPortraitPictureBox_MouseLeave(Nothing, Nothing)
+        LayoutLandscapePictureBox_MouseLeave(Nothing, Nothing)
     End Sub
 
 #End Region
 
 #Region "メニュー"
 
-    Private Sub UpdateSwatchMenuState(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem08.DropDownOpening
-        ToolMenuItem03.Enabled = Clipboard.ContainsImage()
+    Private Sub UpdateFileNewMenuState(ByVal sender As Object, ByVal e As EventArgs) Handles FileNewMenuItem.DropDownOpening
+        FileNewClipboardMenuItem.Enabled = Clipboard.ContainsImage()
     End Sub
 
     Private Sub UpdateImageEditMenuState(ByVal sender As Object, ByVal e As EventArgs) Handles ImageEditMenuItem.DropDownOpening
@@ -658,7 +658,7 @@ Partial Public Class MainForm
 
 #Region "ヘルプ"
 
-    Private Sub OpenHelp(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem20.Click
+    Private Sub OpenHelp(ByVal sender As Object, ByVal e As EventArgs) Handles HelpContentsMenuItem.Click
         Dim helpFile As String = My.Application.Info.DirectoryPath & "\" & "FabricPanelMaker_help.chm"
         If File.Exists(helpFile) Then
             Process.Start("hh.exe", """" & helpFile & """")
@@ -672,7 +672,7 @@ Partial Public Class MainForm
         MessageBox.Show(My.Application.Info.Title & vbCrLf & "Version " & My.Application.Info.Version.ToString, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Private Sub ExitApplication(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem14.Click
+    Private Sub ExitApplication(ByVal sender As Object, ByVal e As EventArgs) Handles FileExitMenuItem.Click
         Me.Close()
     End Sub
 
@@ -716,7 +716,7 @@ Partial Public Class MainForm
         AddHandler _folderWatcher.Changed, AddressOf ReadBackBackground
         _folderWatcher.EnableRaisingEvents = True
         _isFileWatching = True
-        RelayClearPage(Nothing, Nothing)
+        ImageEditPictureBox_MouseLeave(Nothing, Nothing)
         Try
             Dim startInfo As New ProcessStartInfo(program, """" & fileName & """")
             startInfo.UseShellExecute = False
@@ -743,7 +743,7 @@ Partial Public Class MainForm
             Exit Sub
         End Try
         DesignEditor.RebuildBrush()
-        HistoryEnabled = False
+        IsSaved = False
         DesignEditor.Refresh()
     End Sub
 
@@ -766,7 +766,7 @@ Partial Public Class MainForm
         End If
         If closeEditor AndAlso _externalProcess IsNot Nothing AndAlso Not _externalProcess.HasExited Then _externalProcess.CloseMainWindow()
         _externalProcess = Nothing
-        RelayClearPage(Nothing, Nothing)
+        ImageEditPictureBox_MouseLeave(Nothing, Nothing)
     End Sub
 
 #End Region
@@ -808,7 +808,7 @@ Partial Public Class MainForm
         StampPasteFromContextMenuItem.Enabled = StampPasteMenuItem.Enabled
     End Sub
 
-    Private Sub InsertTextStampAtCentre(ByVal sender As Object, ByVal e As EventArgs) Handles StampInsertTextMenuItem.Click, SwatchPicture17.Click
+    Private Sub InsertTextStampAtCentre(ByVal sender As Object, ByVal e As EventArgs) Handles StampInsertTextMenuItem.Click, InsertTextPictureBox.Click
         If AppState.Document.HasImage Then InsertTextStamp(PaperCentre())
     End Sub
 
@@ -838,20 +838,20 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub CommitStampChange()
-        HistoryEnabled = False
+        IsSaved = False
         If _stampList IsNot Nothing AndAlso Not _stampList.IsDisposed Then _stampList.fe_UpdateList()
         DesignEditor.Refresh()
     End Sub
 
     Private Sub EditStamp(ByVal sender As Object, ByVal e As EventArgs) Handles StampEditTextMenuItem.Click
-        ProcessToolClick(sender, e)
+        EditSelectedStamp(sender, e)
     End Sub
 
     ''' <summary>
     ''' Opens the editor of the selected stamp: the text dialog for a text stamp, StampImageForm for
     ''' an image stamp.
     ''' </summary>
-    Private Sub ProcessToolClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub EditSelectedStamp(ByVal sender As Object, ByVal e As EventArgs)
         Dim index As Integer = SelectedStampIndex()
         If index = 0 Then Exit Sub
         Dim item As c_Item = AppState.Document.Items(index)
@@ -927,7 +927,7 @@ Partial Public Class MainForm
     ''' follows the canvas.
     ''' </summary>
     Private Sub RecordStampListChange(ByVal sender As Object, ByVal e As EventArgs) Handles _stampList.OrderChanged, _stampList.StampChanged
-        HistoryEnabled = False
+        IsSaved = False
     End Sub
 
     Private Sub UpdateStampList(ByVal sender As Object) Handles DesignEditor.ContentChanged

@@ -20,7 +20,7 @@ Public Class MainFormTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         IO.Directory.Delete(folder, True)
-        form.GetType().GetProperty("HistoryEnabled", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(form, True)
+        form.GetType().GetProperty("IsSaved", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(form, True)
         form.Close()
         Application.DoEvents()
         form.Dispose()
@@ -89,7 +89,7 @@ Public Class MainFormTests
         Assert.True(doc.HasImage)
         Assert.True(New Rectangle(Point.Empty, doc.CurrentImage.Size).Contains(New Rectangle(doc.PaperPosPixel, doc.PaperSizePixel)))
         Assert.Equal(300, doc.PaperSizePixel.Height)
-        For Each name In {"ToolMenuItem10", "ToolMenuItem12", "ToolMenuItem13", "StampMenuItem"}
+        For Each name In {"FileSaveAsMenuItem", "FileExportMenuItem", "FilePrintMenuItem", "StampMenuItem"}
             Assert.True(Field(Of ToolStripMenuItem)(form, name).Enabled, name)
         Next
     End Sub
@@ -99,7 +99,7 @@ Public Class MainFormTests
         NewFromImage()
         Answer(DialogResult.No, Sub() Run(form, "NewClear", Nothing, Nothing))
         Assert.False(AppState.Document.HasImage)
-        Assert.False(Field(Of ToolStripMenuItem)(form, "ToolMenuItem05").Enabled)
+        Assert.False(Field(Of ToolStripMenuItem)(form, "EditUndoMenuItem").Enabled)
     End Sub
 
     <Fact>
@@ -115,11 +115,11 @@ Public Class MainFormTests
         NewFromImage()
         Dim panel = Field(Of ScrollableControl)(form, "DesignOwnerPanel")
         Dim editor = Field(Of FabricImageEditor)(form, "DesignEditor")
-        Run(form, "HelpAction", Nothing, Nothing)
-        Run(form, "HelpAction", Nothing, Nothing)
+        Run(form, "ZoomIn", Nothing, Nothing)
+        Run(form, "ZoomIn", Nothing, Nothing)
         Assert.Equal(CInt(panel.Width * 2.25), editor.Width)
         Assert.True(panel.DisplayRectangle.Width > panel.ClientSize.Width)
-        Run(form, "PrintAction", Nothing, Nothing)
+        Run(form, "ResetZoom", Nothing, Nothing)
         Assert.Equal(panel.Size, editor.Size)
         Assert.Equal(panel.ClientSize, panel.DisplayRectangle.Size)
     End Sub
@@ -155,13 +155,13 @@ Public Class MainFormTests
         Assert.Equal(c_Data.PaperSize.A4, AppState.Document.PaperType)
         Assert.Equal(c_Data.ge_PaperOrientation.Landscape, AppState.Document.PaperOrientation)
         Assert.Equal(New Size(400, CInt(Math.Floor(210 * 400 / 297))), AppState.Document.PaperSizePixel)
-        Assert.True(Field(Of ToolStripMenuItem)(form, "ToolMenuItem18").Checked)
-        Assert.False(Field(Of ToolStripMenuItem)(form, "ToolMenuItem16").Checked)
+        Assert.True(Field(Of ToolStripMenuItem)(form, "SizeA4LandscapeMenuItem").Checked)
+        Assert.False(Field(Of ToolStripMenuItem)(form, "SizeA4MenuItem").Checked)
         ' The B4 size picture keeps the plain layout and its orientation; the C picture takes B4C.
-        Run(form, "RunPaperTypeActionB", Nothing, Nothing)
+        Run(form, "SizeB4PictureBox_Click", Nothing, Nothing)
         Assert.Equal(c_Data.PaperSize.B4, AppState.Document.PaperType)
         Assert.True(Field(Of ToolStripMenuItem)(form, "SizeB4LandscapeMenuItem").Checked)
-        Run(form, "RouteStageOneByPaper", Nothing, Nothing)
+        Run(form, "LayoutCPictureBox_Click", Nothing, Nothing)
         Assert.Equal(c_Data.PaperSize.B4C, AppState.Document.PaperType)
         Assert.Equal(AppState.Document.PaperSizePixel.Width, AppState.Document.PaperSizePixel.Height)
     End Sub
@@ -190,8 +190,8 @@ Public Class MainFormTests
     <Fact>
     Public Sub UndoAndRedoStepThroughTwoChanges()
         NewFromImage()
-        Dim undo = Field(Of ToolStripMenuItem)(form, "ToolMenuItem05")
-        Dim redo = Field(Of ToolStripMenuItem)(form, "ToolMenuItem06")
+        Dim undo = Field(Of ToolStripMenuItem)(form, "EditUndoMenuItem")
+        Dim redo = Field(Of ToolStripMenuItem)(form, "EditRedoMenuItem")
         Assert.False(undo.Enabled)
         Run(form, "SelectB4PortraitLayout", Nothing, Nothing)
         Run(form, "SelectA2LandscapeLayout", Nothing, Nothing)
@@ -256,7 +256,7 @@ Public Class MainFormTests
         Assert.Equal(1, items.Count)
         Assert.NotSame(pasted, items(1))
         Assert.True(AppState.Document.IsReady)
-        Assert.True(Field(Of ToolStripMenuItem)(form, "ToolMenuItem05").Enabled)
+        Assert.True(Field(Of ToolStripMenuItem)(form, "EditUndoMenuItem").Enabled)
     End Sub
 
     <Fact>
@@ -294,7 +294,7 @@ Public Class MainFormTests
         WaitFor(Function() corner() <> Color.Blue.ToArgb, 20)
         ' The Paint stand-in turns the picture into its negative: blue becomes yellow.
         Assert.Equal(Color.Yellow.ToArgb, corner())
-        Assert.True(Field(Of ToolStripMenuItem)(form, "ToolMenuItem05").Enabled)
+        Assert.True(Field(Of ToolStripMenuItem)(form, "EditUndoMenuItem").Enabled)
 
         ' The stand-in closes after saving; then the watch stops and Paint can be started again.
         WaitFor(Function() Field(Of IO.FileSystemWatcher)(form, "_folderWatcher") Is Nothing, 10)
