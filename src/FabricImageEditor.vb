@@ -20,19 +20,15 @@ Partial Class FabricImageEditor
     Private Const iFOREGROUND_BRUSH_MIN_ALPHA As Integer = 64
 #End Region
 
-    Private mss_ImageViewMagnificationPerMM As Single = 0.0F  ' 画面表示倍率（サイズ調整するたびに変わる）
+    Private mss_ViewScale As Single = 0.0F  ' 画面表示倍率（サイズ調整するたびに変わる）
     Private mss_GraphMagnificationPerMM As Single = 0.0F      ' 用紙のmmあたりのピクセル数（サイズ調整するたびに変わる）
 
 #Region " [I/F]イベント用デリゲート定義 "
     Friend Delegate Sub ActionEventHandler(ByVal sender As Object)
 
-    Friend Delegate Sub MouseActionHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-
-    Friend Delegate Sub NotifyEventHandler(ByVal sender As Object, ByVal e As System.EventArgs)
-
 #End Region
 
-    Private me_KeyPress As Boolean = False
+    Private mb_KeyHeld As Boolean = False
     Private mb_KeyRedraw As Boolean
 
     ' ドラッグの開始点・終了点（画像ピクセル）
@@ -52,11 +48,11 @@ Partial Class FabricImageEditor
 #End Region
 
     ' ContentChanged: once per committed change (move, resize, rotate, copy) of a stamp or the frame.
-    ' CanvasClick: on every mouse button press on the canvas.
-    ' ToolClick: a double-click on a selected stamp.
+    ' CanvasMouseDown: on every mouse button press on the canvas.
+    ' StampDoubleClick: a double-click on a selected stamp.
     Friend Event ContentChanged As ActionEventHandler
-    Friend Event CanvasClick As MouseActionHandler
-    Friend Event ToolClick As NotifyEventHandler
+    Friend Event CanvasMouseDown As MouseEventHandler
+    Friend Event StampDoubleClick As EventHandler
 
 #Region " Friend Properties "
     Friend ReadOnly Property StartPoint() As Point
@@ -85,7 +81,7 @@ Partial Class FabricImageEditor
     End Property
 
     ' 用紙の解像度（dpi）
-    Friend ReadOnly Property PaperScale() As Single
+    Friend ReadOnly Property PaperDpi() As Single
         Get
             ' Without an image the resolution is reported as 0.
             If Not AppState.Document.HasImage Then
@@ -192,8 +188,8 @@ Partial Class FabricImageEditor
     Private Sub FabricImageEditor_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' While a key is held, repeated KeyDown events are ignored until KeyUp clears the latch.
         ' The latch is set even when there is no image.
-        If me_KeyPress Then Exit Sub
-        me_KeyPress = True
+        If mb_KeyHeld Then Exit Sub
+        mb_KeyHeld = True
 
         If Not AppState.Document.HasImage Then Exit Sub
 
@@ -211,7 +207,7 @@ Partial Class FabricImageEditor
 
     Private Sub FabricImageEditor_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyUp
         ' The latch is cleared before any check, so the next KeyDown is always processed.
-        me_KeyPress = False
+        mb_KeyHeld = False
 
         If Not AppState.Document.HasImage Then Exit Sub
 
@@ -235,7 +231,7 @@ Partial Class FabricImageEditor
 
 #Region " マウス操作 "
     Private Sub Pic1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
-        RaiseEvent CanvasClick(sender, e)
+        RaiseEvent CanvasMouseDown(sender, e)
         If Not AppState.Document.HasImage Then Exit Sub
 
         ' キーによる再描画（KeyDown/KeyUp）がこのコントロールに届くように
@@ -286,7 +282,7 @@ Partial Class FabricImageEditor
                     Using g As Graphics = Graphics.FromImage(view)
                         Call DrawEditView(g)
                     End Using
-                    ms_State.ActiveSelection.HandleBrush = New TextureBrush(view)
+                    ms_State.ActiveSelection.ViewBrush = New TextureBrush(view)
                 End Using
             End If
             Call UpdateToolTip()
@@ -328,13 +324,12 @@ Partial Class FabricImageEditor
                         Call CalculateBounds(area.Width, area.Height, r.Left, r.Top, r.Right, r.Bottom)
                     Else
                         ' CalculateBounds と同じ決まり（はみ出している分はそのまま）を用紙枠に対して
-                        ms_State.Shape.Main.Left = Math.Min(0, area.Left - r.Left)
-                        ms_State.Shape.Main.Right = Math.Min(0, area.Top - r.Top)
-                        ms_State.Shape.Main.Top = Math.Max(0, area.Right - r.Right)
-                        ms_State.Shape.Main.Bottom = Math.Max(0, area.Bottom - r.Bottom)
+                        ms_State.Shape.Main.MinDX = Math.Min(0, area.Left - r.Left)
+                        ms_State.Shape.Main.MinDY = Math.Min(0, area.Top - r.Top)
+                        ms_State.Shape.Main.MaxDX = Math.Max(0, area.Right - r.Right)
+                        ms_State.Shape.Main.MaxDY = Math.Max(0, area.Bottom - r.Bottom)
                     End If
-                    ' Main.Left・Top は X の下限・上限、Main.Right・Bottom は Y の下限・上限
-                    d = New Point(Math.Max(ms_State.Shape.Main.Left, Math.Min(ms_State.Shape.Main.Top, d.X)), Math.Max(ms_State.Shape.Main.Right, Math.Min(ms_State.Shape.Main.Bottom, d.Y)))
+                    d = New Point(Math.Max(ms_State.Shape.Main.MinDX, Math.Min(ms_State.Shape.Main.MaxDX, d.X)), Math.Max(ms_State.Shape.Main.MinDY, Math.Min(ms_State.Shape.Main.MaxDY, d.Y)))
                 End If
                 c.CPosPixel = New Point(c.CPosPixel.X + d.X, c.CPosPixel.Y + d.Y)
                 ' Ctrl+移動：スタンプは元の位置に残り、コピーがポインタについてくる（用紙枠は除く）
@@ -525,7 +520,7 @@ Partial Class FabricImageEditor
 
     Private Sub pic1_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles pic1.DoubleClick
         ' The first click has already selected the stamp under the pointer, or the paper frame.
-        If Not AppState.Document.IsReady Then RaiseEvent ToolClick(sender, e)
+        If Not AppState.Document.IsReady Then RaiseEvent StampDoubleClick(sender, e)
     End Sub
 
     Private Sub pic1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pic1.Click
@@ -533,40 +528,40 @@ Partial Class FabricImageEditor
 
 #Region " 計算 "
     ''' <summary>
-    ''' Left and right are never above zero, and top and bottom never below zero. For example,
-    ''' paperWidth 1000, rectLeft 20 and rectRight 900 give left -20 and top 100.
+    ''' The move limits: minDX and minDY are never above zero, maxDX and maxDY never below zero.
+    ''' For example, paperWidth 1000, rectLeft 20 and rectRight 900 give minDX -20 and maxDX 100.
     ''' </summary>
     Private Sub CalculateBounds(ByVal paperWidth As Single, ByVal paperHeight As Single, ByVal rectLeft As Single, ByVal rectTop As Single, ByVal rectRight As Single, ByVal rectBottom As Single)
         If AppState.Document.IsReady Then
-            Dim left As Integer = CInt(Math.Min(0.0F, -1.0F * rectLeft))
-            Dim right As Integer = CInt(Math.Min(0.0F, -1.0F * rectTop))
-            Dim top As Integer = CInt(Math.Max(0.0F, paperWidth - rectRight))
-            Dim bottom As Integer = CInt(Math.Max(0.0F, paperHeight - rectBottom))
+            Dim minDX As Integer = CInt(Math.Min(0.0F, -1.0F * rectLeft))
+            Dim minDY As Integer = CInt(Math.Min(0.0F, -1.0F * rectTop))
+            Dim maxDX As Integer = CInt(Math.Max(0.0F, paperWidth - rectRight))
+            Dim maxDY As Integer = CInt(Math.Max(0.0F, paperHeight - rectBottom))
             ' A rectangle lying wholly beyond one paper edge sets the matching value to zero
             ' instead of a distance.
             If rectLeft > paperWidth Then
-                top = 0
+                maxDX = 0
             End If
             If rectRight < 0.0F Then
-                left = 0
+                minDX = 0
             End If
             If rectTop > paperHeight Then
-                bottom = 0
+                maxDY = 0
             End If
             If rectBottom < 0.0F Then
-                right = 0
+                minDY = 0
             End If
-            ms_State.Shape.Main.Left = left
-            ms_State.Shape.Main.Right = right
-            ms_State.Shape.Main.Top = top
-            ms_State.Shape.Main.Bottom = bottom
+            ms_State.Shape.Main.MinDX = minDX
+            ms_State.Shape.Main.MinDY = minDY
+            ms_State.Shape.Main.MaxDX = maxDX
+            ms_State.Shape.Main.MaxDY = maxDY
         Else
             ' When the document is not ready, the values are twice the paper size, with the same
             ' signs as in the ready case.
-            ms_State.Shape.Main.Left = CInt(-1.0F * paperWidth * 2.0F)
-            ms_State.Shape.Main.Right = CInt(-1.0F * paperHeight * 2.0F)
-            ms_State.Shape.Main.Top = CInt(paperWidth * 2.0F)
-            ms_State.Shape.Main.Bottom = CInt(paperHeight * 2.0F)
+            ms_State.Shape.Main.MinDX = CInt(-1.0F * paperWidth * 2.0F)
+            ms_State.Shape.Main.MinDY = CInt(-1.0F * paperHeight * 2.0F)
+            ms_State.Shape.Main.MaxDX = CInt(paperWidth * 2.0F)
+            ms_State.Shape.Main.MaxDY = CInt(paperHeight * 2.0F)
         End If
         ms_State.Shape.Corner.Lift = CInt(-1.0F * paperWidth * 2.0F)
         ms_State.Shape.Corner.Offset = CInt(-1.0F * paperHeight * 2.0F)
@@ -800,7 +795,7 @@ Partial Class FabricImageEditor
         Try
             g.Clear(Color.FromArgb(13, 11, 12))
 
-            g.FillRectangle(Me.ms_State.ActiveSelection.HandleBrush, Me.pic1.ClientRectangle)
+            g.FillRectangle(Me.ms_State.ActiveSelection.ViewBrush, Me.pic1.ClientRectangle)
 
             Dim e As Pen, s As Pen
             Dim r As Rectangle
@@ -841,7 +836,7 @@ Partial Class FabricImageEditor
     ''' rotate handle.
     ''' </summary>
     Private Sub DrawEditView(ByVal g As Graphics)
-        Dim s As Single = Me.mss_ImageViewMagnificationPerMM
+        Dim s As Single = Me.mss_ViewScale
         g.Clear(Me.pic1.BackColor)
         Call SetViewTransform(g)
         Call DrawDocument(g)
@@ -884,7 +879,7 @@ Partial Class FabricImageEditor
 
     ' ハンドル位置（表示座標）。添字はテンキー配置の番号（5 = 中央）、0 = 回転ハンドル（右上の角の外側）
     Private Function GetHandlePoints(ByVal target As c_Item) As Point()
-        Dim s As Single = Me.mss_ImageViewMagnificationPerMM
+        Dim s As Single = Me.mss_ViewScale
         Dim points(9) As Point
         For i As Integer = 1 To 9
             points(i) = ToViewPoint(If(i = 5, target.CPosPixel, target.GetHandlePosition(i)))
@@ -909,7 +904,7 @@ Partial Class FabricImageEditor
         If AppState.Document.Items.Count = 0 Then
             st = "位置 X=" & AppState.Document.PaperPosPixel.X & "px, Y=" & AppState.Document.PaperPosPixel.Y & "px" & vbNewLine & _
                 "サイズ B=" & AppState.Document.PaperSizePixel.Width & "px, H=" & AppState.Document.PaperSizePixel.Height & "px" & vbNewLine & _
-                "解像度=" & (GeometryHelper.RoundHalfAway(Me.PaperScale, 0)).ToString & "dpi" & vbNewLine & vbNewLine
+                "解像度=" & (GeometryHelper.RoundHalfAway(Me.PaperDpi, 0)).ToString & "dpi" & vbNewLine & vbNewLine
         End If
 
         Select Case Me.ms_State.ActiveSelection.Handle
@@ -974,7 +969,7 @@ Partial Class FabricImageEditor
         ' scale. For example, a 600x400 box and a 1000x500 image give min(0.5, 0.6) = 0.5.
         size2 = (Me.pic1.Width - 100.0F) / AppState.Document.CurrentImage.Width
         size1 = (Me.pic1.Height - 100.0F) / AppState.Document.CurrentImage.Height
-        Me.mss_ImageViewMagnificationPerMM = Math.Min(size2, size1)
+        Me.mss_ViewScale = Math.Min(size2, size1)
 
         ' Pixels per mm of paper, using the smaller of the two axes. For example, 2480 px over 210
         ' mm is about 11.81.
@@ -985,7 +980,7 @@ Partial Class FabricImageEditor
 
     ' 画像を pic1 の中央に置いたときの左上（表示座標）
     Private Function GetViewOffset() As PointF
-        Dim s As Single = Me.mss_ImageViewMagnificationPerMM
+        Dim s As Single = Me.mss_ViewScale
         Return New PointF((Me.pic1.Width - AppState.Document.CurrentImage.Width * s) / 2.0F, (Me.pic1.Height - AppState.Document.CurrentImage.Height * s) / 2.0F)
     End Function
 
@@ -993,18 +988,18 @@ Partial Class FabricImageEditor
     Private Sub SetViewTransform(ByVal g As Graphics)
         Dim o As PointF = GetViewOffset()
         g.TranslateTransform(o.X, o.Y)
-        g.ScaleTransform(Me.mss_ImageViewMagnificationPerMM, Me.mss_ImageViewMagnificationPerMM)
+        g.ScaleTransform(Me.mss_ViewScale, Me.mss_ViewScale)
     End Sub
 
     Private Function ToViewPoint(ByVal p As Point) As Point
         Dim o As PointF = GetViewOffset()
-        Return New Point(CInt(o.X + p.X * Me.mss_ImageViewMagnificationPerMM), CInt(o.Y + p.Y * Me.mss_ImageViewMagnificationPerMM))
+        Return New Point(CInt(o.X + p.X * Me.mss_ViewScale), CInt(o.Y + p.Y * Me.mss_ViewScale))
     End Function
 
     ' 表示座標から画像ピクセルへ
     Private Function ToPicturePoint(ByVal p As Point) As Point
         Dim o As PointF = GetViewOffset()
-        Return New Point(CInt((p.X - o.X) / Me.mss_ImageViewMagnificationPerMM), CInt((p.Y - o.Y) / Me.mss_ImageViewMagnificationPerMM))
+        Return New Point(CInt((p.X - o.X) / Me.mss_ViewScale), CInt((p.Y - o.Y) / Me.mss_ViewScale))
     End Function
 
 #End Region
@@ -1052,7 +1047,7 @@ Partial Class FabricImageEditor
 
             Friend Angles() As Single
 
-            Friend HandleBrush As TextureBrush
+            Friend ViewBrush As TextureBrush
 
             Friend Enum HandleKind
                 None
@@ -1080,10 +1075,10 @@ Partial Class FabricImageEditor
             Friend Inner As EditorState.Geometry.InnerRect
 
             Friend Structure MainRect
-                Friend Left As Integer
-                Friend Top As Integer
-                Friend Right As Integer
-                Friend Bottom As Integer
+                Friend MinDX As Integer
+                Friend MaxDX As Integer
+                Friend MinDY As Integer
+                Friend MaxDY As Integer
                 Friend ShadowRadius As Single
                 Friend Spread As Single
                 Friend Opacity As Single

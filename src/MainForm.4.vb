@@ -160,7 +160,7 @@ Partial Public Class MainForm
             AddHandler CType(ctrol, Label).Click, AddressOf HideMenuPanel    'HideMenuPanel 追加
         ElseIf wType = GetType(FabricImageEditor) Then
             '画像エディターの場合
-            AddHandler CType(ctrol, FabricImageEditor).CanvasClick, AddressOf HideMenuPanel    'HideMenuPanel 追加
+            AddHandler CType(ctrol, FabricImageEditor).CanvasMouseDown, AddressOf HideMenuPanel    'HideMenuPanel 追加
         ElseIf wType = GetType(MenuStrip) Then
             'メニューの場合
             'MenuStrip（アクセスキーが無効になるため無効にする）
@@ -433,7 +433,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub HandleStampDoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles DesignEditor.ToolClick
+    Private Sub HandleStampDoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles DesignEditor.StampDoubleClick
         EditSelectedStamp(sender, e)
     End Sub
 
