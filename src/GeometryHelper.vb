@@ -89,7 +89,7 @@ Public Class GeometryHelper
     ''' <summary>
     ''' Away from zero to a multiple: 7 with step 5 gives 10; -7 gives -10.
     ''' </summary>
-    Friend Shared Function CeilingToStep(ByVal value As Double, Optional ByVal unitStep As Double = 0) As Double
+    Friend Shared Function RoundUpToStep(ByVal value As Double, Optional ByVal unitStep As Double = 0) As Double
 
         If value = 0 Then
             Return 0
@@ -106,7 +106,7 @@ Public Class GeometryHelper
     ''' <summary>
     ''' Toward zero to a multiple: 359 with step 10 gives 350; -7 with step 5 gives -5.
     ''' </summary>
-    Friend Shared Function FloorToStep(ByVal value As Double, Optional ByVal unitStep As Double = 0) As Double
+    Friend Shared Function RoundDownToStep(ByVal value As Double, Optional ByVal unitStep As Double = 0) As Double
 
         If value = 0 Then
             Return 0

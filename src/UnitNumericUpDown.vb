@@ -201,7 +201,7 @@ Public Class UnitNumericUpDown
                 NumericUpDown1.Value = minValue
             End If
             If NumericUpDown1.Value < minValue Then
-                NumericUpDown1.Value = GeometryHelper.FloorToStep(CDbl(maxValue), CDbl(Increment))
+                NumericUpDown1.Value = GeometryHelper.RoundDownToStep(CDbl(maxValue), CDbl(Increment))
             End If
 
             isUpdating = False

@@ -12,9 +12,9 @@ Public Class GeometryTests
     <Fact>
     Public Sub RoundingToAStep()
         Assert.Equal(10.0, GeometryHelper.RoundToStep(7.5, 5))
-        Assert.Equal(-10.0, GeometryHelper.CeilingToStep(-7, 5))
-        Assert.Equal(350.0, GeometryHelper.FloorToStep(359, 10))
-        Assert.Equal(-5.0, GeometryHelper.FloorToStep(-7, 5))
+        Assert.Equal(-10.0, GeometryHelper.RoundUpToStep(-7, 5))
+        Assert.Equal(350.0, GeometryHelper.RoundDownToStep(359, 10))
+        Assert.Equal(-5.0, GeometryHelper.RoundDownToStep(-7, 5))
     End Sub
 
     <Fact>
