@@ -17,8 +17,7 @@ Public Class c_Item
     ''' shared and the image index fields point both items at the same entries in AppState.ItemImages.
     ''' </summary>
     Private Function Clone() As Object Implements ICloneable.Clone
-        Dim copy As c_Item = DirectCast(Me.MemberwiseClone(), c_Item)
-        Return copy
+        Return Me.MemberwiseClone()
     End Function
 
     ''' <summary>
@@ -80,8 +79,7 @@ Public Class c_Item
         Dim boundsHeight As Integer
         Dim boundsWidth As Integer = CInt(2 * (Math.Abs(Me.SizePixel.Width / 2 * Math.Cos(Me.AngleInRadians())) + Math.Abs(Me.SizePixel.Height / 2 * Math.Sin(Me.AngleInRadians()))))
         boundsHeight = CInt(2 * (Math.Abs(Me.SizePixel.Width / 2 * Math.Sin(Me.AngleInRadians())) + Math.Abs(Me.SizePixel.Height / 2 * Math.Cos(Me.AngleInRadians()))))
-        Dim result As Size = New Size(boundsWidth, boundsHeight)
-        Return result
+        Return New Size(boundsWidth, boundsHeight)
     End Function
 
     ''' <summary>
@@ -702,7 +700,7 @@ Public Structure gs_Text
         Dim maskBrush As Brush = New SolidBrush(Color.Black)
         'ビューサイズ
         Dim subDC As IntPtr
-        Dim subImage As Image
+        Dim maskBmp As Image
         Dim subBmp As Bitmap
         Dim subG As Graphics
         Dim g As Graphics
@@ -743,8 +741,8 @@ Public Structure gs_Text
 
         g.CompositingMode = Drawing2D.CompositingMode.SourceOver
 
-        subImage = New Bitmap(PanelImageWidth, PanelImageHeight)
-        subG = Graphics.FromImage(subImage)
+        maskBmp = New Bitmap(PanelImageWidth, PanelImageHeight)
+        subG = Graphics.FromImage(maskBmp)
         subG.SmoothingMode = Drawing2D.SmoothingMode.None
         subG.CompositingQuality = Drawing2D.CompositingQuality.Invalid
 
@@ -764,19 +762,19 @@ Public Structure gs_Text
         panelW = Me.SourceImage.Width * AppState.Zoom
         panelH = Me.SourceImage.Height * AppState.Zoom
 
-        Dim _resultPath As Region = Nothing
+        Dim clipRegion As Region = Nothing
         Select Case Me.StampInfo.Type
             Case gs_Stamp.ge_Stamp_Type.Rectangle
             Case gs_Stamp.ge_Stamp_Type.Ellipse
 
                 Dim _path As New GraphicsPath()
                 _path.AddEllipse(picX, picY, panelW, panelH)
-                _resultPath = New Region(_path)
+                clipRegion = New Region(_path)
                 _path.Dispose() : _path = Nothing
 
                 ' The clip keeps picture pixels inside the ellipse. Rectangle gets no clip, so
-                ' _resultPath stays Nothing for it.
-                g.Clip = _resultPath
+                ' clipRegion stays Nothing for it.
+                g.Clip = clipRegion
 
         End Select
 
@@ -803,7 +801,7 @@ Public Structure gs_Text
         If Me.StampInfo.Type <> c_Item.gs_Stamp.ge_Stamp_Type.Rectangle Then
             g.ResetClip()
 
-            _resultPath.Dispose() : _resultPath = Nothing
+            clipRegion.Dispose() : clipRegion = Nothing
         End If
 
         If Me.PenInfo.Type <> c_Item.PenStyle.ge_Pen_Type.null Then
@@ -835,7 +833,7 @@ Public Structure gs_Text
 
         Me.MetaImage = subMetaImage
 
-        Me.MaskImage = subImage
+        Me.MaskImage = maskBmp
 
     End Sub
 
