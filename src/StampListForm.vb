@@ -5,7 +5,7 @@
 Public Class StampListForm
 
     '更新中フラグ
-    Private mflgStaticUpdate As Boolean = False
+    Private mflgUpdating As Boolean = False
 
     'イベントの定義
     Friend Delegate Sub OrderChangedHandler(ByVal sender As Object, ByVal e As EventArgs)
@@ -36,7 +36,7 @@ Public Class StampListForm
     ''' selected stamp, or row 0 while the paper frame is edited, is selected again.
     ''' </summary>
     Friend Sub fe_UpdateList()
-        mflgStaticUpdate = True
+        mflgUpdating = True
         Me.lsbStamp.Items.Clear()
         Me.lsbStamp.Items.Add("用紙")
         Dim iRow As Integer = If(AppState.Document.IsReady, 0, -1)
@@ -46,7 +46,7 @@ Public Class StampListForm
             If item.Selected Then iRow = i
         Next
         Me.lsbStamp.SelectedIndex = iRow
-        mflgStaticUpdate = False
+        mflgUpdating = False
         Me.fe_Set()
     End Sub
 
@@ -67,7 +67,7 @@ Public Class StampListForm
 
         Dim item As c_Item = AppState.Document.Items(iRow)
         Dim natural As Size = fe_NaturalSize(item)
-        mflgStaticUpdate = True
+        mflgUpdating = True
         Me.XcNumeric.Value = item.CPosPixel.X
         Me.YcNumeric.Value = item.CPosPixel.Y
         Me.WidthNumeric.Value = item.SizePixel.Width
@@ -75,7 +75,7 @@ Public Class StampListForm
         Me.WidthPerNumeric.Value = fe_Percent(Me.WidthPerNumeric, item.SizePixel.Width, natural.Width)
         Me.HeightPerNumeric.Value = fe_Percent(Me.HeightPerNumeric, item.SizePixel.Height, natural.Height)
         Me.AngleNumeric.Value = CDec(item.Angle)
-        mflgStaticUpdate = False
+        mflgUpdating = False
     End Sub
 
     ''' <summary>
@@ -93,7 +93,7 @@ Public Class StampListForm
     End Function
 
     Private Sub lsbStamp_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If mflgStaticUpdate Then Return
+        If mflgUpdating Then Return
 
         Dim iRow As Integer = Me.lsbStamp.SelectedIndex
         AppState.Document.Items.ClearSelection()
@@ -143,16 +143,16 @@ Public Class StampListForm
     ''' field and a percent field its size field.
     ''' </summary>
     Private Sub fe_Apply(ByVal sender As Object)
-        If mflgStaticUpdate OrElse Me.lsbStamp.SelectedIndex <= 0 Then Return
+        If mflgUpdating OrElse Me.lsbStamp.SelectedIndex <= 0 Then Return
 
         Dim item As c_Item = AppState.Document.Items(Me.lsbStamp.SelectedIndex)
         Dim natural As Size = fe_NaturalSize(item)
-        mflgStaticUpdate = True
+        mflgUpdating = True
         If sender Is Me.WidthPerNumeric Then Me.WidthNumeric.Value = Math.Round(natural.Width * Me.WidthPerNumeric.Value / 100)
         If sender Is Me.HeightPerNumeric Then Me.HeightNumeric.Value = Math.Round(natural.Height * Me.HeightPerNumeric.Value / 100)
         If sender Is Me.WidthNumeric Then Me.WidthPerNumeric.Value = fe_Percent(Me.WidthPerNumeric, CInt(Me.WidthNumeric.Value), natural.Width)
         If sender Is Me.HeightNumeric Then Me.HeightPerNumeric.Value = fe_Percent(Me.HeightPerNumeric, CInt(Me.HeightNumeric.Value), natural.Height)
-        mflgStaticUpdate = False
+        mflgUpdating = False
 
         item.CPosPixel = New Point(CInt(Me.XcNumeric.Value), CInt(Me.YcNumeric.Value))
         item.SizePixel = New Size(CInt(Me.WidthNumeric.Value), CInt(Me.HeightNumeric.Value))
@@ -168,14 +168,13 @@ Public Class StampListForm
 
     Private Sub tspOrder_Top_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tspOrder_Top.Click
         ' Order and delete handlers do nothing while the update flag is set.
-        If mflgStaticUpdate Then Return
+        If mflgUpdating Then Return
 
         If Me.lsbStamp.SelectedIndex = -1 Then Return
         ' Row 0 is never moved or deleted from this window.
         If Me.lsbStamp.SelectedIndex = 0 Then Return
 
-        Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
-        AppState.Document.Items.MoveToFront(iPos1)
+        AppState.Document.Items.MoveToFront(Me.lsbStamp.SelectedIndex)
 
         ' This is read before the rebuild. The count is unchanged by a move, so the stamp now sits
         ' in the last row, at the very front.
@@ -193,13 +192,12 @@ Public Class StampListForm
     End Sub
 
     Private Sub tspOrder_Front_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tspOrder_Front.Click
-        If mflgStaticUpdate Then Return
+        If mflgUpdating Then Return
 
         If Me.lsbStamp.SelectedIndex = -1 Then Return
         If Me.lsbStamp.SelectedIndex = 0 Then Return
 
-        Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
-        AppState.Document.Items.MoveForward(iPos1)
+        AppState.Document.Items.MoveForward(Me.lsbStamp.SelectedIndex)
 
         ' One step toward the front is one row down, e.g. row 3 becomes row 4; the last row stays.
         Dim iPos0 As Integer = Math.Min(Me.lsbStamp.SelectedIndex + 1, AppState.Document.Items.Count)
@@ -214,13 +212,12 @@ Public Class StampListForm
     End Sub
 
     Private Sub tspOrder_Back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tspOrder_Back.Click
-        If mflgStaticUpdate Then Return
+        If mflgUpdating Then Return
 
         If Me.lsbStamp.SelectedIndex = -1 Then Return
         If Me.lsbStamp.SelectedIndex = 0 Then Return
 
-        Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
-        AppState.Document.Items.MoveBackward(iPos1)
+        AppState.Document.Items.MoveBackward(Me.lsbStamp.SelectedIndex)
 
         ' One step toward the back is one row up, e.g. row 3 becomes row 2; row 1 stays.
         Dim iPos0 As Integer = Math.Max(Me.lsbStamp.SelectedIndex - 1, 1)
@@ -235,13 +232,12 @@ Public Class StampListForm
     End Sub
 
     Private Sub tspOrder_Last_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tspOrder_Last.Click
-        If mflgStaticUpdate Then Return
+        If mflgUpdating Then Return
 
         If Me.lsbStamp.SelectedIndex = -1 Then Return
         If Me.lsbStamp.SelectedIndex = 0 Then Return
 
-        Dim iPos1 As Integer = Me.lsbStamp.SelectedIndex
-        AppState.Document.Items.MoveToBack(iPos1)
+        AppState.Document.Items.MoveToBack(Me.lsbStamp.SelectedIndex)
 
         ' Row 1 is the back-most place a stamp can move to, since row 0 stays put.
         Dim iPos0 As Integer = 1
@@ -256,7 +252,7 @@ Public Class StampListForm
     End Sub
 
     Private Sub tspOrder_Del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
-        If mflgStaticUpdate Then Return
+        If mflgUpdating Then Return
 
         If Me.lsbStamp.SelectedIndex = -1 Then Return
         If Me.lsbStamp.SelectedIndex = 0 Then Return
@@ -267,9 +263,8 @@ Public Class StampListForm
             Return
         End If
 
-        Dim iPos As Integer = Me.lsbStamp.SelectedIndex
         ' The selection is not set again after the rebuild.
-        AppState.Document.Items.RemoveAt(iPos)
+        AppState.Document.Items.RemoveAt(Me.lsbStamp.SelectedIndex)
 
         '全項目更新
         Me.fe_UpdateList()
