@@ -43,16 +43,16 @@ Partial Public Class ColorListControl
     ''' </summary>
     Private Sub ComboBox1_DrawItem(sender As Object, e As DrawItemEventArgs) Handles ComboBox1.DrawItem
         e.DrawBackground()
-        Dim bDroppedDown As Boolean = False
+        Dim isListRow As Boolean = False
         If Not e.Index = -1 Then
             Dim colorName As String = Me.ComboBox1.Items(e.Index).ToString
             If Me.ComboBox1.DroppedDown Then
                 If e.Bounds.Y >= 10 OrElse e.Bounds.Y = 0 Then
-                    bDroppedDown = True
+                    isListRow = True
                 End If
             End If
             Dim boxSize As Int32 = 0
-            If bDroppedDown Then
+            If isListRow Then
                 boxSize = 16
             Else
                 boxSize = e.Bounds.Height
@@ -66,7 +66,7 @@ Partial Public Class ColorListControl
             Dim fillBrush As Brush = New SolidBrush(Color.FromName(colorName))
 
             e.Graphics.FillRectangle(fillBrush, boxRect)
-            If bDroppedDown Then
+            If isListRow Then
                 e.Graphics.DrawRectangle(Pens.Black, boxRect)
             End If
             fillBrush.Dispose()
@@ -83,7 +83,7 @@ Partial Public Class ColorListControl
             e.Graphics.DrawString(colorName, Me.ComboBox1.Font, Brushes.Black, e.Bounds.X + boxSize + 4, e.Bounds.Y + (e.Bounds.Height - szStr.Height) / 2.0F)
 
         End If
-        If bDroppedDown Then
+        If isListRow Then
             e.DrawFocusRectangle()
         End If
     End Sub
