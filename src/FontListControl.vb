@@ -56,16 +56,16 @@ Partial Public Class FontListControl
         Public Width As Int32
         Public Escapement As Int32
         Public Orientation As Int32
-        Public Weight As Int32               '  由↓字符组成（↑字体粗细）(像↑LF_字体粗细)
+        Public Weight As Int32
         Public IsItalic As Byte        '  斜体（1或0）
         Public IsUnderlined As Byte     '  有下划线（1或0）
         Public IsStruckOut As Byte     '  有删除线（1或0）
         Public CharSet As Byte       '  字符集
         Public OutPrecision As Byte  '  精度......
         Public ClipPrecision As Byte '  精度......
-        Public Quality As Byte       '  ...你得看看SDK
+        Public Quality As Byte
         Public PitchAndFamily As Byte
-        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=32)> Public FaceName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=FaceNameLength)> Public FaceName As String
     End Structure
 
     ''' <summary>
@@ -103,9 +103,9 @@ Partial Public Class FontListControl
         Public PitchAndFamilyFlags As Byte
         Public CharacterSet As Byte
         Public FontFlags As Integer
-        Public SignatureLow As UInt32
-        Public SignatureMid As UInt32
-        Public SignatureHigh As UInt32
+        Public SizeEM As UInt32
+        Public CellHeight As UInt32
+        Public AverageWidth As UInt32
     End Structure
 
     ''' <summary>
@@ -196,7 +196,7 @@ Partial Public Class FontListControl
             ' font as FontStyle.Regular. The excluded-name test matches whole names only: "TTEdit"
             ' does not match ",TTEDITFONT,".
             If family.IsStyleAvailable(FontStyle.Regular) AndAlso _
-                Not ",TTEditFont,".ToUpper().IndexOf("," & faceName.ToUpper() & ",") <> -1 AndAlso _
+                Not ExcludedFonts.ToUpper().IndexOf("," & faceName.ToUpper() & ",") <> -1 AndAlso _
                 Not allFonts.ContainsKey(faceName) Then
                 allFonts.Add(faceName, faceName)
                 charsetFonts.Add(faceName, faceName)
@@ -215,9 +215,7 @@ Partial Public Class FontListControl
 
     Public ReadOnly Property DefaultFontName As String
         Get
-            Dim t As String
-            t = Control.DefaultFont.Name
-            Return t
+            Return Control.DefaultFont.Name
         End Get
     End Property
 
@@ -230,7 +228,7 @@ Partial Public Class FontListControl
             .AutoCompleteSource = AutoCompleteSource.ListItems
             .AutoCompleteMode = AutoCompleteMode.SuggestAppend
 
-            .MaxDropDownItems = 30 'You can set this to suit 
+            .MaxDropDownItems = 30
             .IntegralHeight = False
             .Sorted = False
             .DrawMode = DrawMode.OwnerDrawVariable
@@ -241,14 +239,11 @@ Partial Public Class FontListControl
 
         End Try
 
-
-        Dim _oldValue As String = Control.DefaultFont.Name
-
         ' This flag keeps the initial preselection from raising SelectionChanged.
         isUpdating = True
 
         Try
-            Me.ComboBox1.Text = _oldValue
+            Me.ComboBox1.Text = DefaultFontName
         Catch ex As Exception
 
         End Try
