@@ -14,7 +14,6 @@ Module ImageSaturation
         Dim result As Bitmap = Nothing
         Try
             Dim matrix As Imaging.ColorMatrix
-            'Region - ColorMatrix{r,r,r,0,0}<BR>{g,g,g,0,0}<BR>{b,b,b,0,0}<BR>{0,0,0,1,0}}
             matrix = New Imaging.ColorMatrix()
 
             ' The weights 0.3086, 0.6094 and 0.082 sum to 1, so white stays white. Saturation 1

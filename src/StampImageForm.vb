@@ -125,7 +125,6 @@ Public Class StampImageForm
 
     Private Sub trbBrushTransparencyPer_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trbBrushTransparencyPer.ValueChanged
 
-        'コントロール値を設定してください。
         Me.BrushTransparencyPer2Label.Text = _
         "(" & Me.trbBrushTransparencyPer.Value.ToString & "%)"
 
@@ -133,7 +132,6 @@ Public Class StampImageForm
 
     Private Sub trbPenTransparencyPer_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trbPenTransparencyPer.ValueChanged
 
-        'コントロール値を設定してください。
         Me.PenTransparencyPer2Label.Text = _
         "(" & Me.trbPenTransparencyPer.Value.ToString & "%)"
 
