@@ -30,9 +30,9 @@ Public Class CanvasTests
     Private Shared Sub Hold(ByVal keys As Keys)
         Dim board As Object = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", Flags).GetValue(Nothing)
         Dim table() As Byte = CType(board.GetType().GetField("key_state_table", Flags).GetValue(board), Byte())
-        table(16) = If((keys And Keys.Shift) = Keys.Shift, CByte(&H80), CByte(0))
-        table(17) = If((keys And Keys.Control) = Keys.Control, CByte(&H80), CByte(0))
-        table(18) = If((keys And Keys.Alt) = Keys.Alt, CByte(&H80), CByte(0))
+        table(Keys.ShiftKey) = If((keys And Keys.Shift) = Keys.Shift, CByte(&H80), CByte(0))
+        table(Keys.ControlKey) = If((keys And Keys.Control) = Keys.Control, CByte(&H80), CByte(0))
+        table(Keys.Menu) = If((keys And Keys.Alt) = Keys.Alt, CByte(&H80), CByte(0))
     End Sub
 
     Private Shared Sub Drag(ByVal editor As FabricImageEditor, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer, Optional ByVal keys As Keys = Keys.None)
