@@ -23,7 +23,7 @@ typedef struct {
     char first, last, deflt, brk;
     uint8_t italic, underline, strikeout, pitchfamily, charset;
     int32_t flags;
-    uint32_t sig[3];
+    uint32_t ntmsizeem, ntmcellheight, ntmavgwidth;
     int32_t codepage[2], unicoderange[4];           /* FontSignatureData */
 } NewTextMetricEx;                                  /* FontEnumMetrics: 96 bytes */
 _Static_assert(sizeof(EnumLogFontEx) == 156, "FontEnumRecord layout");
