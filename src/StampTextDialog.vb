@@ -28,10 +28,10 @@ Partial Public Class StampTextDialog
     ''' </summary>
     Friend Item As c_Item
 
-    Private Const max_fwd As Single = 3
-    Private Const max_fht As Single = 600
-    Private Const min_fit As Single = 0
-    Private Const min_fwd As Single = 50
+    Private Const FontSizeMinimum As Single = 3
+    Private Const FontSizeMaximum As Single = 600
+    Private Const PenWeightMinimum As Single = 0
+    Private Const PenWeightMaximum As Single = 50
 
     Public Sub New()
         InitializeComponent()
@@ -76,7 +76,7 @@ Partial Public Class StampTextDialog
     ''' <summary>
     ''' 塗潰し・縁取りの有効状態、文字揃えの絵、OK ボタンの有効状態を更新する
     ''' </summary>
-    Private Sub UpdateSample()
+    Private Sub UpdateControlState()
         btnBrush_Color.Enabled = chkBrush.Checked
         trbBrushTransparencyPer.Enabled = chkBrush.Checked
         cboPen_Weight.Enabled = chkPen.Checked
@@ -89,7 +89,7 @@ Partial Public Class StampTextDialog
         btnOK.Enabled = txtText.Text <> "" AndAlso (chkBrush.Checked OrElse chkPen.Checked)
     End Sub
 
-    Private Sub btnBrush_Color_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
+    Private Sub ColorButton_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
         ' Both color buttons share this handler, and each button's BackColor is where its color is
         ' kept.
         Dim MyColorDialog As System.Windows.Forms.ColorDialog = New System.Windows.Forms.ColorDialog()
@@ -108,43 +108,43 @@ Partial Public Class StampTextDialog
 
     Private Sub cboPen_Weight_TextChanged(sender As Object, e As EventArgs) Handles cboPen_Weight.TextChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（ペン太さ）
-        UpdateSample()
+        'コントロール状態を更新（ペン太さ）
+        UpdateControlState()
     End Sub
 
     Private Sub chkBrush_CheckedChanged(sender As Object, e As EventArgs) Handles chkBrush.CheckedChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（塗り色）
-        UpdateSample()
+        'コントロール状態を更新（塗り色）
+        UpdateControlState()
     End Sub
 
     Private Sub chkPen_CheckedChanged(sender As Object, e As EventArgs) Handles chkPen.CheckedChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（ペン色）
-        UpdateSample()
+        'コントロール状態を更新（ペン色）
+        UpdateControlState()
     End Sub
 
     Private Sub txtText_TextChanged(sender As Object, e As EventArgs) Handles txtText.TextChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（文字列）
-        UpdateSample()
+        'コントロール状態を更新（文字列）
+        UpdateControlState()
     End Sub
 
     Private Sub chkFont_V_CheckedChanged(sender As Object, e As EventArgs) Handles chkFont_V.CheckedChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（縦書き）
-        UpdateSample()
+        'コントロール状態を更新（縦書き）
+        UpdateControlState()
     End Sub
 
     Private Sub cboFont_Size_Validated(sender As Object, e As EventArgs) Handles cboFont_Size.Validated
         If bSuppressEvents Then Exit Sub
 
-        ' The flag stops FontSetting_Changed from rebuilding the preview when the text is
+        ' The flag stops Font_Changed from rebuilding the preview when the text is
         ' rewritten below.
         bSuppressEvents = True
-        ' The size is held between max_fwd and max_fht, so text with no number becomes "3 px"; the
-        ' " px" suffix is harmless because later reads go through Val.
-        cboFont_Size.Text = Math.Max(max_fwd, Math.Min(max_fht, Val(cboFont_Size.Text))).ToString("0 px")
+        ' The size is held between FontSizeMinimum and FontSizeMaximum, so text with no number
+        ' becomes "3 px"; the " px" suffix is harmless because later reads go through Val.
+        cboFont_Size.Text = Math.Max(FontSizeMinimum, Math.Min(FontSizeMaximum, Val(cboFont_Size.Text))).ToString("0 px")
         bSuppressEvents = False
     End Sub
 
@@ -155,10 +155,10 @@ Partial Public Class StampTextDialog
 
         ' The step is one device pixel in px units, so with PenWeightDivision 4 the step is 0.25 and the
         ' weight never goes below 0.25.
-        Dim max_pw As Single = CSng(1 / AppState.PenWeightDivision)
+        Dim penUnit As Single = CSng(1 / AppState.PenWeightDivision)
         ' Val reads only the leading number, so "1.5 px" gives 1.5 and text with no number gives
         ' 0, which Math.Max lifts to one step.
-        Dim penWeight As Single = CSng(Math.Max(max_pw, GeometryHelper.RoundToStep(Val(Me.cboPen_Weight.Text), max_pw)))
+        Dim penWeight As Single = CSng(Math.Max(penUnit, GeometryHelper.RoundToStep(Val(Me.cboPen_Weight.Text), penUnit)))
 
         ' Only as many decimals as the value needs are shown: 0.25 gives "0.25 px", 0.5 gives "0.5
         ' px" and 2 gives "2 px".
@@ -180,12 +180,12 @@ Partial Public Class StampTextDialog
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub FontSetting_Changed(sender As Object, e As EventArgs) Handles cboFont_Size.TextChanged, useFont_Name.SelectionChanged
+    Private Sub Font_Changed(sender As Object, e As EventArgs) Handles cboFont_Size.TextChanged, useFont_Name.SelectionChanged
         If bSuppressEvents Then Exit Sub
         'フォントを反映
         ApplyPreviewFont()
-        'サンプル表示更新（フォント）
-        UpdateSample()
+        'コントロール状態を更新（フォント）
+        UpdateControlState()
     End Sub
 
     ''' <summary>
@@ -356,7 +356,7 @@ Partial Public Class StampTextDialog
                                          , System.Drawing.GraphicsUnit.Pixel)
 
             Dim stringFormat As New StringFormat()
-            Dim P_ As Integer
+            Dim margin As Integer
             Dim MySize As SizeF
 
             'ビットマップ・グラフィックオブジェクトを準備
@@ -382,9 +382,9 @@ Partial Public Class StampTextDialog
             stringFormat = Nothing
 
             'トータル的な量を補正するための追加ピクセル数
-            P_ = 10 + CInt(IIf(chkPen.Checked, Val(cboPen_Weight.Text) * 2, 0))
+            margin = 10 + CInt(IIf(chkPen.Checked, Val(cboPen_Weight.Text) * 2, 0))
 
-            result = New Drawing.Size(CInt(MySize.Width + P_), CInt(MySize.Height + P_))
+            result = New Drawing.Size(CInt(MySize.Width + margin), CInt(MySize.Height + margin))
         End If
 
         Return result

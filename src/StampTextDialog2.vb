@@ -109,7 +109,7 @@ Partial Public Class StampTextDialog2
         End If
         btnOK.Enabled = If(txtText.Text = "" OrElse chkBrush.Checked = False AndAlso chkPen.Checked = False, False, True)
     End Sub
-    Private Sub btnBrush_Color_Click(sender As Object, e As System.EventArgs) _
+    Private Sub ColorButton_Click(sender As Object, e As System.EventArgs) _
         Handles btnPen_Color.Click, btnBrush_Color.Click
         Dim nDlg As New ColorDialog
         With nDlg
@@ -143,14 +143,14 @@ Partial Public Class StampTextDialog2
         FormEnableOrDisable()
     End Sub
 
-    Private Sub useFont_V_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles useFont_Name.SelectionChanged
+    Private Sub Font_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles useFont_Name.SelectionChanged
         If bolChanging Then Exit Sub
         bolChanging = True
-        setFontName()
+        ApplyPreviewFont()
         bolChanging = False
         FormEnableOrDisable()
     End Sub
-    Private Sub setFontName()
+    Private Sub ApplyPreviewFont()
         txtText.Font = New Font(useFont_Name.Text, txtText.Font.Size)
         'フォントの有効性の確認
         Try
@@ -301,11 +301,11 @@ Partial Public Class StampTextDialog2
                                  CInt(nSize.Height + nPenAddWidth))
     End Function
 
-    Private Sub trbPenTransparencyPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles trbBrushTransparencyPer.ValueChanged
+    Private Sub trbBrushTransparencyPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles trbBrushTransparencyPer.ValueChanged
         BrushAlphaLabel2.Text = "(" & trbBrushTransparencyPer.Value.ToString & "%)"
     End Sub
 
-    Private Sub trbLineTransparencyPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles trbPenTransparencyPer.ValueChanged
+    Private Sub trbPenTransparencyPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles trbPenTransparencyPer.ValueChanged
         PenAlphaLabel2.Text = "(" & trbPenTransparencyPer.Value.ToString & "%)"
     End Sub
 #End Region

@@ -24,7 +24,7 @@ Public Class StampTextDialog3
     Friend _savedPlacement As PlacementState
 
     ''' <summary>コード上で切り替える際の切替フラグ</summary>
-    Private m_EnableChanging As Boolean = False
+    Private m_SuppressEvents As Boolean = False
 
     Private m_Counter As Integer = 0
 
@@ -77,7 +77,7 @@ Public Class StampTextDialog3
 
 
     ''' <summary>ビジネスロジック上のコントロール</summary>
-    Private Sub SetControlByBizLogic()
+    Private Sub UpdateControlState()
 
         ' 塗潰子Alpha値、縁取りPen子Alpha値、を有効にする条件
         btnBrush_Color.Enabled = chkBrush.Checked
@@ -152,7 +152,7 @@ Public Class StampTextDialog3
     Private Sub StampTextDialog3_Load(sender As Object, e As EventArgs)
 
         Dim source As c_Item = If(m_EditMode = EditMode.Edit, Item, StampDefaultFormat.DefaultTextItem())
-        m_EnableChanging = True
+        m_SuppressEvents = True
         With source
             StampDefaultFormat.ShowTextFormat(source, txtText, useFont_Name, chkFont_V, {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}, chkBrush, btnBrush_Color, trbBrushTransparencyPer, chkPen, btnPen_Color, trbPenTransparencyPer)
             cboFont_Size.Text = .TextInfo.Font_Size.ToString("0 px")
@@ -164,12 +164,12 @@ Public Class StampTextDialog3
                 AngleBox.Value = CDec(.Angle)
             End If
         End With
-        m_EnableChanging = False
+        m_SuppressEvents = False
 
         Call SetFontToTextBox()
-        Call SetBoundSizeToTextBox()
-        Call SetCalcSizeToTextBox()
-        Call SetControlByBizLogic()
+        Call MeasureTextSize()
+        Call ShowPlacedSize()
+        Call UpdateControlState()
 
     End Sub
 
@@ -193,7 +193,7 @@ Public Class StampTextDialog3
     End Sub
 
     ''' <summary>色選択ダイアログを表示するサブルーチン</summary>
-    Private Sub btnBrush_Color_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
+    Private Sub ColorButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
 
         '色選択ダイアログ定義
         Dim _ColorDialog As New ColorDialog
@@ -213,93 +213,93 @@ Public Class StampTextDialog3
 
     Private Sub cboPen_Weight_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPen_Weight.TextChanged
 
-        ' Changes made by code set m_EnableChanging so these recalculations are skipped.
-        If m_EnableChanging Then Exit Sub
+        ' Changes made by code set m_SuppressEvents so these recalculations are skipped.
+        If m_SuppressEvents Then Exit Sub
 
-        Call SetBoundSizeToTextBox()
-        Call SetCalcSizeToTextBox()
+        Call MeasureTextSize()
+        Call ShowPlacedSize()
 
-        Call SetControlByBizLogic()
+        Call UpdateControlState()
 
 
     End Sub
 
     Private Sub chkPen_CheckedChanged(sender As Object, e As EventArgs) Handles chkPen.CheckedChanged
 
-        If m_EnableChanging Then Exit Sub
+        If m_SuppressEvents Then Exit Sub
 
-        Call SetBoundSizeToTextBox()
-        Call SetCalcSizeToTextBox()
+        Call MeasureTextSize()
+        Call ShowPlacedSize()
 
-        Call SetControlByBizLogic()
+        Call UpdateControlState()
 
     End Sub
 
     Private Sub txtText_TextChanged(sender As Object, e As EventArgs) Handles txtText.TextChanged
 
-        If m_EnableChanging Then Exit Sub
+        If m_SuppressEvents Then Exit Sub
 
         ' Sizes are measured only while the Size tab is shown. Switching to that tab and leaving
         ' the box both measure again.
         If tabText.SelectedTab Is SizeTab Then
-            Call SetBoundSizeToTextBox()
-            Call SetCalcSizeToTextBox()
+            Call MeasureTextSize()
+            Call ShowPlacedSize()
         End If
 
-        Call SetControlByBizLogic()
+        Call UpdateControlState()
 
     End Sub
 
     Private Sub txtText_Validated(sender As Object, e As EventArgs) Handles txtText.Validated
 
-        If m_EnableChanging Then Exit Sub
+        If m_SuppressEvents Then Exit Sub
 
-        Call SetBoundSizeToTextBox()
-        Call SetCalcSizeToTextBox()
+        Call MeasureTextSize()
+        Call ShowPlacedSize()
 
     End Sub
 
     Private Sub chkBrush_CheckedChanged(sender As Object, e As EventArgs) Handles chkBrush.CheckedChanged
 
-        If m_EnableChanging Then Exit Sub
+        If m_SuppressEvents Then Exit Sub
 
-        Call SetControlByBizLogic()
+        Call UpdateControlState()
 
     End Sub
 
     Private Sub cboFont_Size_Validated(sender As Object, e As EventArgs) Handles cboFont_Size.Validated
 
-        If m_EnableChanging Then Exit Sub
+        If m_SuppressEvents Then Exit Sub
 
         ' The flag is raised while Text is rewritten so the TextChanged handlers exit early, then
         ' the previous value is restored.
-        Dim EnableChanging_Current As Boolean
+        Dim SuppressEvents_Current As Boolean
         'ﾌｫｰﾑ情報を更新
-        EnableChanging_Current = m_EnableChanging
-        m_EnableChanging = True
+        SuppressEvents_Current = m_SuppressEvents
+        m_SuppressEvents = True
         ' Val stops at the first character that is not numeric, so "24 px" stays "24 px"; the size
         ' is held between c_MinFontSize_px and c_MaxFontSize_px, so "abc" becomes "3 px".
         cboFont_Size.Text = Math.Max(c_MinFontSize_px, Math.Min(c_MaxFontSize_px, Val(cboFont_Size.Text))).ToString("0 px")
-        m_EnableChanging = EnableChanging_Current
+        m_SuppressEvents = SuppressEvents_Current
 
     End Sub
 
     Private Sub cboPen_Weight_Validated(sender As Object, e As EventArgs) Handles cboPen_Weight.Validated
 
-        If m_EnableChanging Then Exit Sub
+        If m_SuppressEvents Then Exit Sub
 
-        Dim EnableChanging_Current As Boolean
+        Dim SuppressEvents_Current As Boolean
 
 
-        EnableChanging_Current = m_EnableChanging
-        m_EnableChanging = True
+        SuppressEvents_Current = m_SuppressEvents
+        m_SuppressEvents = True
 
         ' This is the smallest allowed weight and the rounding step. PenWeightDivision 1 gives 1,
         ' and PenWeightDivision 10 gives 0.1.
-        Dim minNum As Single = CSng(1 / AppState.PenWeightDivision)
+        Dim PenUnit As Single = CSng(1 / AppState.PenWeightDivision)
 
         'stpImage用にテキストボックスの値を補正を行う
-        Dim Num As Single = CSng(Math.Max(minNum, GeometryHelper.RoundToStep(Val(cboPen_Weight.Text), minNum)))
+        Dim Num As Single = CSng(Math.Max(PenUnit, GeometryHelper.RoundToStep(Val(cboPen_Weight.Text), PenUnit)))
 
         If AppState.PenWeightDivision = 1 Then
             '単位がpxの場合
@@ -314,16 +314,16 @@ Public Class StampTextDialog3
         End If
 
         'ﾌｫｰﾑ情報を更新
-        m_EnableChanging = EnableChanging_Current
+        m_SuppressEvents = SuppressEvents_Current
 
     End Sub
 
-    Private Sub cboFont_Size_TextChanged(sender As Object, e As EventArgs) Handles cboFont_Size.TextChanged, useFont_Name.SelectionChanged
+    Private Sub Font_Changed(sender As Object, e As EventArgs) Handles cboFont_Size.TextChanged, useFont_Name.SelectionChanged
 
-        If m_EnableChanging Then Exit Sub
+        If m_SuppressEvents Then Exit Sub
 
-        Call SetBoundSizeToTextBox()
-        Call SetCalcSizeToTextBox()
+        Call MeasureTextSize()
+        Call ShowPlacedSize()
         Call SetFontToTextBox()
 
     End Sub
@@ -358,17 +358,17 @@ Public Class StampTextDialog3
 
     Private Sub chkFont_V_CheckedChanged(sender As Object, e As EventArgs) Handles chkFont_V.CheckedChanged
 
-        If m_EnableChanging Then Exit Sub
+        If m_SuppressEvents Then Exit Sub
 
         '縦横比率を入れ替える
         Dim _WidthPer As Decimal = WidthPercentBox.Value
         WidthPercentBox.Value = HeightPercentBox.Value
         HeightPercentBox.Value = _WidthPer
 
-        Call SetBoundSizeToTextBox()
-        Call SetCalcSizeToTextBox()
+        Call MeasureTextSize()
+        Call ShowPlacedSize()
 
-        Call SetControlByBizLogic()
+        Call UpdateControlState()
 
     End Sub
 
@@ -538,7 +538,7 @@ Public Class StampTextDialog3
     ''' <summary>Zoomに100％ボタンクリック</summary>
     Private Sub ResetPercentButton_Click(sender As Object, e As EventArgs) Handles ResetPercentButton.Click
 
-        ' Each assignment raises OnValueChanged, which updates the placed size and the reset
+        ' Each assignment raises ValueChanged, which updates the placed size and the reset
         ' button.
         WidthPercentBox.Value = 100
         HeightPercentBox.Value = 100
@@ -550,7 +550,7 @@ Public Class StampTextDialog3
 #Region "プレビュー関連ユーティリティ"
 
     ''' <summary>文字列のバウンディングサイズを計測する関数</summary>
-    Private Sub SetBoundSizeToTextBox()
+    Private Sub MeasureTextSize()
         ' Empty text shows 0 x 0 and skips creating the font.
         If txtText.Text = "" Then
             WidthValueLabel.Text = "0 px"
@@ -571,7 +571,7 @@ Public Class StampTextDialog3
                                              System.Drawing.GraphicsUnit.Pixel)
 
         Dim _StringFormat As New Drawing.StringFormat()
-        Dim _StrikeWidth As Integer
+        Dim margin As Integer
         Dim _SizeF As Drawing.SizeF
 
         ' A 1 x 1 bitmap only supplies a Graphics for MeasureString. Nothing is drawn.
@@ -596,9 +596,9 @@ Public Class StampTextDialog3
 
         ' The size includes a 10 px margin plus the outline on both sides when the outline is on.
         ' For example, measured 30 x 20 with weight 3 gives 10 + 6 = 16, so 46 x 36 px.
-        _StrikeWidth = 10 + CInt(IIf(chkPen.Checked = True, Val(cboPen_Weight.Text) * 2, 0))
+        margin = 10 + CInt(IIf(chkPen.Checked = True, Val(cboPen_Weight.Text) * 2, 0))
 
-        _SizeInPic = New Size(CInt(_SizeF.Width + _StrikeWidth), CInt(_SizeF.Height + _StrikeWidth))
+        _SizeInPic = New Size(CInt(_SizeF.Width + margin), CInt(_SizeF.Height + margin))
 
         WidthValueLabel.Text = _SizeInPic.Width.ToString("0 px")
         HeightValueLabel.Text = _SizeInPic.Height.ToString("0 px")
@@ -607,11 +607,11 @@ Public Class StampTextDialog3
 
 
     ''' <summary>文字列のバウンディングサイズより計算値を設定する関数</summary>
-    Private Sub SetCalcSizeToTextBox()
+    Private Sub ShowPlacedSize()
         Try
 
             ' Val reads the leading number of the label, so "46 px" at 150 % gives 69 and shows
-            ' "69 px". This must run after SetBoundSizeToTextBox, or it scales the previous
+            ' "69 px". This must run after MeasureTextSize, or it scales the previous
             ' measurement.
             WidthSizeLabel.Text = (Val(WidthValueLabel.Text) * Convert.ToDouble(WidthPercentBox.Value) / 100).ToString("0 px")
             HeightSizeLabel.Text = (Val(HeightValueLabel.Text) * Convert.ToDouble(HeightPercentBox.Value) / 100).ToString("0 px")
@@ -621,28 +621,28 @@ Public Class StampTextDialog3
         End Try
     End Sub
 
-    Private Sub WidthPercentBox_OnValueChanged(sender As Object, e As EventArgs) Handles WidthPercentBox.ValueChanged
+    Private Sub WidthPercentBox_ValueChanged(sender As Object, e As EventArgs) Handles WidthPercentBox.ValueChanged
 
-        Call SetCalcSizeToTextBox()
-        Call SetControlByBizLogic()
+        Call ShowPlacedSize()
+        Call UpdateControlState()
 
     End Sub
 
-    Private Sub HeightPercentBox_OnValueChanged(sender As Object, e As EventArgs) Handles HeightPercentBox.ValueChanged
+    Private Sub HeightPercentBox_ValueChanged(sender As Object, e As EventArgs) Handles HeightPercentBox.ValueChanged
 
-        Call SetCalcSizeToTextBox()
-        Call SetControlByBizLogic()
+        Call ShowPlacedSize()
+        Call UpdateControlState()
 
     End Sub
 
     Private Sub tabText_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tabText.SelectedIndexChanged
 
         If (Me.tabText.SelectedTab Is Me.SizeTab) Then
-            Call SetBoundSizeToTextBox()
-            Call SetCalcSizeToTextBox()
+            Call MeasureTextSize()
+            Call ShowPlacedSize()
         End If
 
-        Call SetControlByBizLogic()
+        Call UpdateControlState()
 
     End Sub
 

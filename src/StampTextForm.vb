@@ -22,7 +22,7 @@ Partial Public Class StampTextForm
     ''' This is set while a Validated handler rewrites a box's text. The change handlers check it to
     ''' skip their own reaction to that rewrite.
     ''' </summary>
-    Private _splitTerm As Boolean = False
+    Private _suppressEvents As Boolean = False
 
     Private _reduceWidth As Integer = 0
 
@@ -70,7 +70,7 @@ Partial Public Class StampTextForm
     ''' </summary>
     Private Sub StampTextForm_Load(sender As Object, e As EventArgs)
         Dim source As c_Item = If(_Mode = EditMode.Edit, Item, StampDefaultFormat.DefaultTextItem())
-        _splitTerm = True
+        _suppressEvents = True
         With source
             StampDefaultFormat.ShowTextFormat(source, txtText, useFont_Name, chkFont_V, {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}, chkBrush, btnBrush_Color, trbBrushTransparencyPer, chkPen, btnPen_Color, trbPenTransparencyPer)
             cboFont_Size.Text = .TextInfo.Font_Size.ToString("0 px")
@@ -81,7 +81,7 @@ Partial Public Class StampTextForm
                 AngleUpDown.Value = CDec(.Angle)
             End If
         End With
-        _splitTerm = False
+        _suppressEvents = False
         UpdateTextFont()
         MeasureTextSize()
         UpdateControlState()
@@ -142,7 +142,7 @@ Partial Public Class StampTextForm
     ''' This handler serves both colour buttons. Each button's BackColor holds its chosen colour and
     ''' is the value read when saving.
     ''' </summary>
-    Private Sub btnColor_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
+    Private Sub ColorButton_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
         Dim col As New ColorDialog
         With col
             .Color = DirectCast(sender, Button).BackColor
@@ -155,19 +155,19 @@ Partial Public Class StampTextForm
     End Sub
 
     Private Sub cboPen_Weight_TextChanged(sender As Object, e As EventArgs) Handles cboPen_Weight.TextChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         MeasureTextSize()
         UpdateControlState()
     End Sub
     Private Sub chkPen_CheckedChanged(sender As Object, e As EventArgs) Handles chkPen.CheckedChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         MeasureTextSize()
         UpdateControlState()
     End Sub
     Private Sub txtText_TextChanged(sender As Object, e As EventArgs) Handles txtText.TextChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         ' A hidden open icon means the size panel is expanded, so sizes are measured live only
         ' then. Otherwise measuring waits for Validated or for the panel to be opened.
@@ -178,30 +178,30 @@ Partial Public Class StampTextForm
         UpdateControlState()
     End Sub
     Private Sub txtText_Validated(sender As Object, e As EventArgs) Handles txtText.Validated
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         MeasureTextSize()
     End Sub
     Private Sub chkBrush_CheckedChanged(sender As Object, e As EventArgs) Handles chkBrush.CheckedChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         UpdateControlState()
     End Sub
 
     Private Sub cboFont_Size_Validated(sender As Object, e As EventArgs) Handles cboFont_Size.Validated
-        If _splitTerm Then Exit Sub
-        _splitTerm = True
+        If _suppressEvents Then Exit Sub
+        _suppressEvents = True
 
         ' Val reads only the leading number, so "12 px" gives 12; the size is held between
         ' FontSizeMinimum and FontSizeMaximum, so empty text gives 3. The guard flag is set around
         ' this so the resulting TextChanged does not re-measure or restyle the preview.
         cboFont_Size.Text = Math.Max(FontSizeMinimum, Math.Min(FontSizeMaximum, Val(cboFont_Size.Text))).ToString("0 px")
 
-        _splitTerm = False
+        _suppressEvents = False
     End Sub
     Private Sub cboPen_Weight_Validated(sender As Object, e As EventArgs) Handles cboPen_Weight.Validated
-        If _splitTerm Then Exit Sub
-        _splitTerm = True
+        If _suppressEvents Then Exit Sub
+        _suppressEvents = True
 
         ' One step of pen weight. For example, a division of 4 gives steps of 0.25 px.
         Dim PenUnit = CSng(1 / AppState.PenWeightDivision)
@@ -219,10 +219,10 @@ Partial Public Class StampTextForm
             cboPen_Weight.Text = PenWeight.ToString("0 px")
         End If
 
-        _splitTerm = False
+        _suppressEvents = False
     End Sub
     Private Sub Font_Changed(sender As Object, e As EventArgs) Handles useFont_Name.SelectionChanged, cboFont_Size.TextChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         MeasureTextSize()
         UpdateTextFont()
@@ -246,7 +246,7 @@ Partial Public Class StampTextForm
         End If
     End Sub
     Private Sub chkFont_V_CheckedChanged(sender As Object, e As EventArgs) Handles chkFont_V.CheckedChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         ' Vertical writing swaps the text's axes, so the width and height ratios are swapped to
         ' keep the placed shape the same.
@@ -432,8 +432,8 @@ Partial Public Class StampTextForm
 
         ' The margin is 10 px plus twice the outline weight when the outline is on. For example, a
         ' 3 px pen adds 16 px to both width and height.
-        Dim mj As Integer = 10 + CInt(IIf(chkPen.Checked, Val(cboPen_Weight.Text) * 2, 0))
-        s = New Size(CInt(fSize.Width + mj), CInt(fSize.Height + mj))
+        Dim margin As Integer = 10 + CInt(IIf(chkPen.Checked, Val(cboPen_Weight.Text) * 2, 0))
+        s = New Size(CInt(fSize.Width + margin), CInt(fSize.Height + margin))
 
         WidthValueLabel.Text = s.Width.ToString("0 px")
         HeightValueLabel.Text = s.Height.ToString("0 px")
