@@ -194,13 +194,10 @@ Partial Public Class StampTextDialog
     ''' <remarks></remarks>
     Private Sub ApplyPreviewFont()
         'フォントを変更
-        Dim fnt As New System.Drawing.Font(useFont_Name.Text _
+        txtText.Font = New System.Drawing.Font(useFont_Name.Text _
                                          , Math.Max(10.0F, Math.Min(72.0F, CSng(Val(Me.cboFont_Size.Text)))) _
                                          , System.Drawing.FontStyle.Regular _
                                          , System.Drawing.GraphicsUnit.Pixel)
-
-        txtText.Font = fnt
-        fnt = Nothing
         Dim family As FontFamily
         ' The raw value is tested here, not the clamped one, so the note appears whenever the
         ' preview size differs from the entered size.
@@ -242,7 +239,7 @@ Partial Public Class StampTextDialog
     End Sub
 
     Private Sub ResetDefaultMenuItem_Click(sender As Object, e As EventArgs) Handles ResetDefaultMenuItem.Click
-        If MessageBox.Show("保存済みの既定の書式をリセットします。" & Chr(13) & Chr(10) & "続けてよろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
+        If MessageBox.Show("保存済みの既定の書式をリセットします。" & vbCrLf & "続けてよろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -254,11 +251,11 @@ Partial Public Class StampTextDialog
         My.Settings.DefFormat_Stamp_Align = 0 '左揃え
         My.Settings.DefFormat_Stamp_VAlign = 0 '上揃え
         My.Settings.DefFormat_Stamp_Brush_Checked = True               '塗潰し
-        My.Settings.DefFormat_Stamp_Brush_Color = &HFF000000           '塗り色
+        My.Settings.DefFormat_Stamp_Brush_Color = Color.Black.ToArgb    '塗り色
         My.Settings.DefFormat_Stamp_Brush_Alpha = 255                  '塗り色（アルファ）
         My.Settings.DefFormat_Stamp_Pen_Checked = False                '縁取り
         My.Settings.DefFormat_Stamp_Pen_Weight = 1                     '縁取り太（ペン太さ）
-        My.Settings.DefFormat_Stamp_Pen_Color = &HFF000000             '縁取り色
+        My.Settings.DefFormat_Stamp_Pen_Color = Color.Black.ToArgb      '縁取り色
         My.Settings.DefFormat_Stamp_Pen_Alpha = 255                    '縁取り色（アルファ）
 
         Dim s As String
@@ -269,12 +266,12 @@ Partial Public Class StampTextDialog
         s += vbCrLf & "縁取り なし"
 
         ' The open dialog keeps its current controls; only the settings are reset.
-        MessageBox.Show("保存済みの既定の書式を以下の通りリセットしました。" & Chr(13) & Chr(10) & "リセット内容は、次回以降に本ダイアログを開いた際に反映されます。" & Chr(13) & Chr(10) & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show("保存済みの既定の書式を以下の通りリセットしました。" & vbCrLf & "リセット内容は、次回以降に本ダイアログを開いた際に反映されます。" & vbCrLf & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
 
     Private Sub SetDefaultMenuItem_Click(sender As Object, e As EventArgs) Handles SetDefaultMenuItem.Click
-        If MessageBox.Show("現在の書式を、文字スタンプを新規作成する際の既定の書式に設定します。" & Chr(13) & Chr(10) & "続けてよろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
+        If MessageBox.Show("現在の書式を、文字スタンプを新規作成する際の既定の書式に設定します。" & vbCrLf & "続けてよろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -317,13 +314,13 @@ Partial Public Class StampTextDialog
             My.Settings.DefFormat_Stamp_Brush_Color = btnBrush_Color.BackColor.ToArgb         '塗り色
             ' The track bar runs 0 to 100, so the stored alpha is 255 minus that, a range of 155
             ' to 255; 30% gives 225.
-            My.Settings.DefFormat_Stamp_Brush_Alpha = CByte(255 - trbBrushTransparencyPer.Value)     '塗り色（アルファ）
+            My.Settings.DefFormat_Stamp_Brush_Alpha = 255 - trbBrushTransparencyPer.Value     '塗り色（アルファ）
         End If
         My.Settings.DefFormat_Stamp_Pen_Checked = chkPen.Checked          '縁取り
         If chkPen.Checked Then
             My.Settings.DefFormat_Stamp_Pen_Weight = CSng(Val(cboPen_Weight.Text))              '縁取り太（ペン太さ）
             My.Settings.DefFormat_Stamp_Pen_Color = btnPen_Color.BackColor.ToArgb           '縁取り色
-            My.Settings.DefFormat_Stamp_Pen_Alpha = CByte(255 - trbPenTransparencyPer.Value)           '縁取り色（アルファ）
+            My.Settings.DefFormat_Stamp_Pen_Alpha = 255 - trbPenTransparencyPer.Value           '縁取り色（アルファ）
         End If
 
         Dim s As String
@@ -334,7 +331,7 @@ Partial Public Class StampTextDialog
         s += vbCrLf & "塗潰し" & IIf(chkBrush.Checked, " 色=RGB(" & btnBrush_Color.BackColor.R.ToString & "," & btnBrush_Color.BackColor.G.ToString & "," & btnBrush_Color.BackColor.B.ToString & IIf(AppState.AlphaFromTransparency, ",Alpha=" & (255 - trbBrushTransparencyPer.Value).ToString(), "").ToString() & ")", "なし").ToString()
         s += vbCrLf & "縁取り" & IIf(chkPen.Checked, " 色=RGB(" & btnPen_Color.BackColor.R.ToString & "," & btnPen_Color.BackColor.G.ToString & "," & btnPen_Color.BackColor.B.ToString & IIf(AppState.AlphaFromTransparency, ",Alpha=" & (255 - trbPenTransparencyPer.Value).ToString(), "").ToString() & ")、太さ=" & cboPen_Weight.Text, "なし").ToString()
 
-        MessageBox.Show("以下の内容を既定の書式として設定しました。" & Chr(13) & Chr(10) & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Question)
+        MessageBox.Show("以下の内容を既定の書式として設定しました。" & vbCrLf & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Question)
 
     End Sub
 
@@ -407,7 +404,7 @@ Partial Public Class StampTextDialog
 
     Private Sub SizeResetButton_Click(sender As Object, e As EventArgs) Handles SizeResetButton.Click
         '配置範囲リセット
-        If MessageBox.Show("配置サイズをリセットします。" & Chr(13) & Chr(10) & "よろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Exit Sub
+        If MessageBox.Show("配置サイズをリセットします。" & vbCrLf & "よろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Exit Sub
         ' Disabling the button means the reset can be asked for only once while the dialog is
         ' open.
         Me.bBtnSizeResetClick = True

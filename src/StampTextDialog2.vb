@@ -173,7 +173,7 @@ Partial Public Class StampTextDialog2
     End Sub
     Private Sub cmsKitei_Reset_Click(sender As Object, e As System.EventArgs) Handles ResetDefaultItem.Click
         If MessageBox.Show("保存済みの既定の書式をリセットします。" & vbCrLf & "続けてよろしいですか？", _
-                            My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = vbCancel Then
+                            My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -189,10 +189,8 @@ Partial Public Class StampTextDialog2
         My.Settings.DefFormat_Stamp_Pen_Color = Color.Black.ToArgb
         My.Settings.DefFormat_Stamp_Pen_Alpha = 255
 
-        Dim strFont_V As String
         Dim strFontInfo As String = ""
-        strFont_V = useFont_Name.DefaultFontName
-        strFontInfo &= vbCrLf & "フォント=" & strFont_V
+        strFontInfo &= vbCrLf & "フォント=" & useFont_Name.DefaultFontName
         strFontInfo &= vbCrLf & "横書き(左揃え)"
 
         strFontInfo &= vbCrLf & "塗潰し" & " 色=RGB(0,0,0)"
@@ -206,7 +204,7 @@ Partial Public Class StampTextDialog2
     Private Sub cmsKitei_Set_Click(sender As Object, e As System.EventArgs) Handles SetDefaultItem.Click
         If MessageBox.Show("現在の書式を、文字スタンプを新規作成する際の既定の書式に設定します。" & vbCrLf & _
                      "続けてよろしいですか？", _
-                        My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = vbCancel Then
+                        My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -235,15 +233,13 @@ Partial Public Class StampTextDialog2
         End If
         My.Settings.DefFormat_Stamp_Pen_Checked = chkPen.Checked         '線色
         If chkPen.Checked Then
-            My.Settings.DefFormat_Stamp_Pen_Weight = CSng(Val(Me.PenWeightSpinner.Value))     '線色太さ
+            My.Settings.DefFormat_Stamp_Pen_Weight = CSng(PenWeightSpinner.Value)     '線色太さ
             My.Settings.DefFormat_Stamp_Pen_Color = btnPen_Color.BackColor.ToArgb
             My.Settings.DefFormat_Stamp_Pen_Alpha = 255 - trbPenTransparencyPer.Value
         End If
 
-        Dim strFont_V As String
         Dim strFontInfo As String = ""
-        strFont_V = useFont_Name.Text
-        strFontInfo &= vbCrLf & "フォント=" & strFont_V
+        strFontInfo &= vbCrLf & "フォント=" & useFont_Name.Text
         strFontInfo &= vbCrLf & IIf(chkFont_V.Checked, "縦書き(" & IIf(rdoAlignLeft_VAlignTop.Checked, "上", _
                                                                  IIf(rdoAlignCenter_VAlignMiddle.Checked, _
                                                                 "中央", "下").ToString).ToString & "揃え)", _

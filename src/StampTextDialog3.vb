@@ -333,12 +333,10 @@ Public Class StampTextDialog3
 
         ' The preview font in the input box is clamped to 10..72 px so it stays readable. The
         ' measured size uses the real size.
-        Dim _FontInText As Font = New System.Drawing.Font(useFont_Name.Text,
+        txtText.Font = New System.Drawing.Font(useFont_Name.Text,
                                                           Math.Max(10.0F, Math.Min(72.0F, CType(Val(cboFont_Size.Text), Single))),
                                                           System.Drawing.FontStyle.Regular,
                                                           System.Drawing.GraphicsUnit.Pixel)
-        txtText.Font = _FontInText
-        _FontInText = Nothing
 
         Dim _FontSize As Double = Val(cboFont_Size.Text)
         ' These thresholds must match the clamp above so the tip appears exactly when the preview
@@ -559,10 +557,8 @@ Public Class StampTextDialog3
         End If
 
         Dim _FontInPic As Font
-        Dim _PointInPic As Point
         Dim _SizeInPic As Size
         _SizeInPic = New Size
-        _PointInPic = New Point
         ' Only the lower limit c_MinFontSize_px is applied here, so sizes above 72 are measured at
         ' full size.
         _FontInPic = New System.Drawing.Font(useFont_Name.Text, _

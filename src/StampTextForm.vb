@@ -122,7 +122,7 @@ Partial Public Class StampTextForm
 
         ' OK needs non-empty text and at least one of fill or outline, otherwise nothing would be
         ' drawn.
-        btnOK.Enabled = (If(txtText.Text = "" OrElse (chkBrush.Checked = False AndAlso chkPen.Checked = False), 0, 1)) <> 0
+        btnOK.Enabled = Not (txtText.Text = "" OrElse (chkBrush.Checked = False AndAlso chkPen.Checked = False))
 
         ' The same three buttons mean left/centre/right for horizontal text and top/middle/bottom
         ' for vertical text, so only their icons change.
@@ -230,8 +230,7 @@ Partial Public Class StampTextForm
     Private Sub UpdateTextFont()
         ' The preview font is held between 10 and 72 px so the text box stays readable. For
         ' example, a size of 200 is previewed at 72, and the tip below says so.
-        Dim f As New Font(useFont_Name.Text, Math.Max(10.0!, Math.Min(72.0!, CSng(Val(cboFont_Size.Text)))), FontStyle.Regular, GraphicsUnit.Pixel)
-        txtText.Font = f
+        txtText.Font = New Font(useFont_Name.Text, Math.Max(10.0!, Math.Min(72.0!, CSng(Val(cboFont_Size.Text)))), FontStyle.Regular, GraphicsUnit.Pixel)
 
         Dim _i = Val(cboFont_Size.Text)
         If _i < 10.0! Then
@@ -355,7 +354,7 @@ Partial Public Class StampTextForm
                 .DefFormat_Stamp_Brush_Color = btnBrush_Color.BackColor.ToArgb
                 ' Alpha is 255 minus the track value, with the track running 0 to 100. So 40
                 ' stores 215, and the lowest stored alpha is 155.
-                .DefFormat_Stamp_Brush_Alpha = CByte(255 - trbBrushTransparencyPer.Value)
+                .DefFormat_Stamp_Brush_Alpha = 255 - trbBrushTransparencyPer.Value
             End If
             .DefFormat_Stamp_Pen_Checked = chkPen.Checked
             ' Weight, colour and alpha are written only while the outline is on. Otherwise the
@@ -363,7 +362,7 @@ Partial Public Class StampTextForm
             If chkPen.Checked = True Then
                 .DefFormat_Stamp_Pen_Weight = CSng(Val(cboPen_Weight.Text))
                 .DefFormat_Stamp_Pen_Color = btnPen_Color.BackColor.ToArgb
-                .DefFormat_Stamp_Pen_Alpha = CByte(255 - trbPenTransparencyPer.Value)
+                .DefFormat_Stamp_Pen_Alpha = 255 - trbPenTransparencyPer.Value
             End If
         End With
 
@@ -371,24 +370,24 @@ Partial Public Class StampTextForm
         Dim InfoMessage As String
         InfoMessage = ""
         InfoMessage += vbCrLf + "フォント=" + useFont_Name.Text + "(" + cboFont_Size.Text + "px)"
-        InfoMessage += vbCrLf + If(chkFont_V.Checked, "縦書き(" + If(rdoAlignLeft_VAlignTop.Checked, "上", If(rdoAlignCenter_VAlignMiddle.Checked, "中央", "下").ToString).ToString + "揃え)", _
-                                                 "横書き(" + If(rdoAlignLeft_VAlignTop.Checked, "左", If(rdoAlignCenter_VAlignMiddle.Checked, "中央", "右").ToString).ToString + "揃え)").ToString
+        InfoMessage += vbCrLf + If(chkFont_V.Checked, "縦書き(" + If(rdoAlignLeft_VAlignTop.Checked, "上", If(rdoAlignCenter_VAlignMiddle.Checked, "中央", "下")) + "揃え)", _
+                                                 "横書き(" + If(rdoAlignLeft_VAlignTop.Checked, "左", If(rdoAlignCenter_VAlignMiddle.Checked, "中央", "右")) + "揃え)")
         InfoMessage += vbCrLf + "塗潰し" + _
             If(chkBrush.Checked, _
                " 色=RGB(" + btnBrush_Color.BackColor.R.ToString + "," + _
                             btnBrush_Color.BackColor.G.ToString + "," + _
                             btnBrush_Color.BackColor.B.ToString + _
-                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbBrushTransparencyPer.Value).ToString, "").ToString + _
+                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbBrushTransparencyPer.Value).ToString, "") + _
                ")", _
-               "なし").ToString
+               "なし")
         InfoMessage += vbCrLf + "縁取り" + _
             If(chkPen.Checked, _
                " 色=RGB(" + btnPen_Color.BackColor.R.ToString + "," + _
                             btnPen_Color.BackColor.G.ToString + "," + _
                             btnPen_Color.BackColor.B.ToString + _
-                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbPenTransparencyPer.Value).ToString, "").ToString + _
+                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbPenTransparencyPer.Value).ToString, "") + _
                ")、太さ=" + cboPen_Weight.Text, _
-               "なし").ToString
+               "なし")
 
 
         MessageBox.Show("以下の内容を既定の書式として設定しました。" + vbCrLf + InfoMessage, _
@@ -408,7 +407,6 @@ Partial Public Class StampTextForm
         If CSng(Val(cboFont_Size.Text)) <= 0 Then Exit Sub
 
         Dim f As Font
-        Dim p As Point
         Dim s As New Size
 
         f = New Font(useFont_Name.Text, CSng(Val(cboFont_Size.Text)), FontStyle.Regular, GraphicsUnit.Pixel)
