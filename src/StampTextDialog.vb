@@ -248,8 +248,8 @@ Partial Public Class StampTextDialog
         My.Settings.DefFormat_Stamp_Font_Name = ""                     'フォント名
         My.Settings.DefFormat_Stamp_Font_Size = 72                     'フォントサイズ
         My.Settings.DefFormat_Stamp_Font_V = False                     '文字を縦書き
-        My.Settings.DefFormat_Stamp_Align = 0 '左揃え
-        My.Settings.DefFormat_Stamp_VAlign = 0 '上揃え
+        My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left '左揃え
+        My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top '上揃え
         My.Settings.DefFormat_Stamp_Brush_Checked = True               '塗潰し
         My.Settings.DefFormat_Stamp_Brush_Color = Color.Black.ToArgb    '塗り色
         My.Settings.DefFormat_Stamp_Brush_Alpha = 255                  '塗り色（アルファ）
@@ -287,22 +287,22 @@ Partial Public Class StampTextDialog
 
             Select Case True
                 Case rdoAlignLeft_VAlignTop.Checked
-                    My.Settings.DefFormat_Stamp_VAlign = 0
+                    My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
                 Case rdoAlignCenter_VAlignMiddle.Checked
-                    My.Settings.DefFormat_Stamp_VAlign = 1
+                    My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Middle
                 Case rdoAlignRight_VAlignBottom.Checked
-                    My.Settings.DefFormat_Stamp_VAlign = 2
+                    My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Bottom
             End Select
         Else
             My.Settings.DefFormat_Stamp_VAlign = 0
 
             Select Case True
                 Case rdoAlignLeft_VAlignTop.Checked
-                    My.Settings.DefFormat_Stamp_Align = 0
+                    My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
                 Case rdoAlignCenter_VAlignMiddle.Checked
-                    My.Settings.DefFormat_Stamp_Align = 1
+                    My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Center
                 Case rdoAlignRight_VAlignBottom.Checked
-                    My.Settings.DefFormat_Stamp_Align = 2
+                    My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Right
             End Select
 
         End If

@@ -179,8 +179,8 @@ Partial Public Class StampTextDialog2
 
         My.Settings.DefFormat_Stamp_Font_Name = ""
         My.Settings.DefFormat_Stamp_Font_V = False
-        My.Settings.DefFormat_Stamp_Align = 0
-        My.Settings.DefFormat_Stamp_VAlign = 0
+        My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
+        My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
         My.Settings.DefFormat_Stamp_Brush_Checked = True
         My.Settings.DefFormat_Stamp_Brush_Color = Color.Black.ToArgb
         My.Settings.DefFormat_Stamp_Brush_Alpha = 255
@@ -214,16 +214,16 @@ Partial Public Class StampTextDialog2
         If chkFont_V.Checked Then
             My.Settings.DefFormat_Stamp_Align = 2
             Select Case True
-                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_VAlign = 0
-                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_VAlign = 1
-                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_VAlign = 2
+                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
+                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Middle
+                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Bottom
             End Select
         Else
             My.Settings.DefFormat_Stamp_VAlign = 0
             Select Case True
-                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_Align = 0
-                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_Align = 1
-                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_Align = 2
+                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
+                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Center
+                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Right
             End Select
         End If
         My.Settings.DefFormat_Stamp_Brush_Checked = chkBrush.Checked      '塗潰し

@@ -401,9 +401,9 @@ Public Class StampTextDialog3
         '縦書き
         My.Settings.DefFormat_Stamp_Font_V = False
         '横方向文字揃え
-        My.Settings.DefFormat_Stamp_Align = 0
+        My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
         '縦方向文字揃え
-        My.Settings.DefFormat_Stamp_VAlign = 0
+        My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
         '塗潰しするか？
         My.Settings.DefFormat_Stamp_Brush_Checked = True
         '塗潰し色　色成分On
@@ -467,9 +467,9 @@ Public Class StampTextDialog3
             '縦方向文字揃え
             Select Case True
                 ' In vertical writing Align is always stored as 2 and the buttons set VAlign.
-                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_VAlign = 0
-                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_VAlign = 1
-                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_VAlign = 2
+                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
+                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Middle
+                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Bottom
             End Select
         Else
             '横書き↓↓↓↓↓↓↓
@@ -477,9 +477,9 @@ Public Class StampTextDialog3
             '横方向文字揃え
             Select Case True
                 ' In horizontal writing VAlign is always stored as 0 and the buttons set Align.
-                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_Align = 0
-                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_Align = 1
-                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_Align = 2
+                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
+                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Center
+                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Right
             End Select
         End If
 

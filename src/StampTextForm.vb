@@ -284,8 +284,8 @@ Partial Public Class StampTextForm
             .DefFormat_Stamp_Font_Size = 72.0!
             .DefFormat_Stamp_Font_V = False
 
-            .DefFormat_Stamp_Align = 0
-            .DefFormat_Stamp_VAlign = 0
+            .DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
+            .DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
 
             .DefFormat_Stamp_Brush_Checked = True
             .DefFormat_Stamp_Brush_Color = Color.Black.ToArgb
@@ -328,22 +328,22 @@ Partial Public Class StampTextForm
                 'グリフ文字縦置きの場合
                 .DefFormat_Stamp_Align = 2
                 If True = rdoAlignLeft_VAlignTop.Checked Then
-                    .DefFormat_Stamp_VAlign = 0
+                    .DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
                 ElseIf True = rdoAlignCenter_VAlignMiddle.Checked Then
-                    .DefFormat_Stamp_VAlign = 1
+                    .DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Middle
                 ElseIf True = rdoAlignRight_VAlignBottom.Checked Then
-                    .DefFormat_Stamp_VAlign = 2
+                    .DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Bottom
                 End If
 
             Else
                 'グリフ文字横置きの場合
                 .DefFormat_Stamp_VAlign = 0
                 If True = rdoAlignLeft_VAlignTop.Checked Then
-                    .DefFormat_Stamp_Align = 0
+                    .DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
                 ElseIf True = rdoAlignCenter_VAlignMiddle.Checked Then
-                    .DefFormat_Stamp_Align = 1
+                    .DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Center
                 ElseIf True = rdoAlignRight_VAlignBottom.Checked Then
-                    .DefFormat_Stamp_Align = 2
+                    .DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Right
                 End If
             End If
 
