@@ -28,10 +28,10 @@ Partial Public Class StampTextDialog
     ''' </summary>
     Friend Item As c_Item
 
-    Private Const max_fwd As Single = 3
-    Private Const max_fht As Single = 600
-    Private Const min_fit As Single = 0
-    Private Const min_fwd As Single = 50
+    Private Const FontSizeMinimum As Single = 3
+    Private Const FontSizeMaximum As Single = 600
+    Private Const PenWeightMinimum As Single = 0
+    Private Const PenWeightMaximum As Single = 50
 
     Public Sub New()
         InitializeComponent()
@@ -76,7 +76,7 @@ Partial Public Class StampTextDialog
     ''' <summary>
     ''' 塗潰し・縁取りの有効状態、文字揃えの絵、OK ボタンの有効状態を更新する
     ''' </summary>
-    Private Sub UpdateSample()
+    Private Sub UpdateControlState()
         btnBrush_Color.Enabled = chkBrush.Checked
         trbBrushTransparencyPer.Enabled = chkBrush.Checked
         cboPen_Weight.Enabled = chkPen.Checked
@@ -89,7 +89,7 @@ Partial Public Class StampTextDialog
         btnOK.Enabled = txtText.Text <> "" AndAlso (chkBrush.Checked OrElse chkPen.Checked)
     End Sub
 
-    Private Sub btnBrush_Color_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
+    Private Sub ColorButton_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
         ' Both color buttons share this handler, and each button's BackColor is where its color is
         ' kept.
         Dim MyColorDialog As System.Windows.Forms.ColorDialog = New System.Windows.Forms.ColorDialog()
@@ -108,43 +108,43 @@ Partial Public Class StampTextDialog
 
     Private Sub cboPen_Weight_TextChanged(sender As Object, e As EventArgs) Handles cboPen_Weight.TextChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（ペン太さ）
-        UpdateSample()
+        'コントロール状態を更新（ペン太さ）
+        UpdateControlState()
     End Sub
 
     Private Sub chkBrush_CheckedChanged(sender As Object, e As EventArgs) Handles chkBrush.CheckedChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（塗り色）
-        UpdateSample()
+        'コントロール状態を更新（塗り色）
+        UpdateControlState()
     End Sub
 
     Private Sub chkPen_CheckedChanged(sender As Object, e As EventArgs) Handles chkPen.CheckedChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（ペン色）
-        UpdateSample()
+        'コントロール状態を更新（ペン色）
+        UpdateControlState()
     End Sub
 
     Private Sub txtText_TextChanged(sender As Object, e As EventArgs) Handles txtText.TextChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（文字列）
-        UpdateSample()
+        'コントロール状態を更新（文字列）
+        UpdateControlState()
     End Sub
 
     Private Sub chkFont_V_CheckedChanged(sender As Object, e As EventArgs) Handles chkFont_V.CheckedChanged
         If bSuppressEvents Then Exit Sub
-        'サンプル表示更新（縦書き）
-        UpdateSample()
+        'コントロール状態を更新（縦書き）
+        UpdateControlState()
     End Sub
 
     Private Sub cboFont_Size_Validated(sender As Object, e As EventArgs) Handles cboFont_Size.Validated
         If bSuppressEvents Then Exit Sub
 
-        ' The flag stops FontSetting_Changed from rebuilding the preview when the text is
+        ' The flag stops Font_Changed from rebuilding the preview when the text is
         ' rewritten below.
         bSuppressEvents = True
-        ' The size is held between max_fwd and max_fht, so text with no number becomes "3 px"; the
-        ' " px" suffix is harmless because later reads go through Val.
-        cboFont_Size.Text = Math.Max(max_fwd, Math.Min(max_fht, Val(cboFont_Size.Text))).ToString("0 px")
+        ' The size is held between FontSizeMinimum and FontSizeMaximum, so text with no number
+        ' becomes "3 px"; the " px" suffix is harmless because later reads go through Val.
+        cboFont_Size.Text = Math.Max(FontSizeMinimum, Math.Min(FontSizeMaximum, Val(cboFont_Size.Text))).ToString("0 px")
         bSuppressEvents = False
     End Sub
 
@@ -155,10 +155,10 @@ Partial Public Class StampTextDialog
 
         ' The step is one device pixel in px units, so with PenWeightDivision 4 the step is 0.25 and the
         ' weight never goes below 0.25.
-        Dim max_pw As Single = CSng(1 / AppState.PenWeightDivision)
+        Dim penUnit As Single = CSng(1 / AppState.PenWeightDivision)
         ' Val reads only the leading number, so "1.5 px" gives 1.5 and text with no number gives
         ' 0, which Math.Max lifts to one step.
-        Dim penWeight As Single = CSng(Math.Max(max_pw, GeometryHelper.RoundToStep(Val(Me.cboPen_Weight.Text), max_pw)))
+        Dim penWeight As Single = CSng(Math.Max(penUnit, GeometryHelper.RoundToStep(Val(Me.cboPen_Weight.Text), penUnit)))
 
         ' Only as many decimals as the value needs are shown: 0.25 gives "0.25 px", 0.5 gives "0.5
         ' px" and 2 gives "2 px".
@@ -180,12 +180,12 @@ Partial Public Class StampTextDialog
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub FontSetting_Changed(sender As Object, e As EventArgs) Handles cboFont_Size.TextChanged, useFont_Name.SelectionChanged
+    Private Sub Font_Changed(sender As Object, e As EventArgs) Handles cboFont_Size.TextChanged, useFont_Name.SelectionChanged
         If bSuppressEvents Then Exit Sub
         'フォントを反映
         ApplyPreviewFont()
-        'サンプル表示更新（フォント）
-        UpdateSample()
+        'コントロール状態を更新（フォント）
+        UpdateControlState()
     End Sub
 
     ''' <summary>
@@ -194,13 +194,10 @@ Partial Public Class StampTextDialog
     ''' <remarks></remarks>
     Private Sub ApplyPreviewFont()
         'フォントを変更
-        Dim fnt As New System.Drawing.Font(useFont_Name.Text _
+        txtText.Font = New System.Drawing.Font(useFont_Name.Text _
                                          , Math.Max(10.0F, Math.Min(72.0F, CSng(Val(Me.cboFont_Size.Text)))) _
                                          , System.Drawing.FontStyle.Regular _
                                          , System.Drawing.GraphicsUnit.Pixel)
-
-        txtText.Font = fnt
-        fnt = Nothing
         Dim family As FontFamily
         ' The raw value is tested here, not the clamped one, so the note appears whenever the
         ' preview size differs from the entered size.
@@ -242,7 +239,7 @@ Partial Public Class StampTextDialog
     End Sub
 
     Private Sub ResetDefaultMenuItem_Click(sender As Object, e As EventArgs) Handles ResetDefaultMenuItem.Click
-        If MessageBox.Show("保存済みの既定の書式をリセットします。" & Chr(13) & Chr(10) & "続けてよろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
+        If MessageBox.Show("保存済みの既定の書式をリセットします。" & vbCrLf & "続けてよろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -251,14 +248,14 @@ Partial Public Class StampTextDialog
         My.Settings.DefFormat_Stamp_Font_Name = ""                     'フォント名
         My.Settings.DefFormat_Stamp_Font_Size = 72                     'フォントサイズ
         My.Settings.DefFormat_Stamp_Font_V = False                     '文字を縦書き
-        My.Settings.DefFormat_Stamp_Align = 0 '左揃え
-        My.Settings.DefFormat_Stamp_VAlign = 0 '上揃え
+        My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left '左揃え
+        My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top '上揃え
         My.Settings.DefFormat_Stamp_Brush_Checked = True               '塗潰し
-        My.Settings.DefFormat_Stamp_Brush_Color = &HFF000000           '塗り色
+        My.Settings.DefFormat_Stamp_Brush_Color = Color.Black.ToArgb    '塗り色
         My.Settings.DefFormat_Stamp_Brush_Alpha = 255                  '塗り色（アルファ）
         My.Settings.DefFormat_Stamp_Pen_Checked = False                '縁取り
         My.Settings.DefFormat_Stamp_Pen_Weight = 1                     '縁取り太（ペン太さ）
-        My.Settings.DefFormat_Stamp_Pen_Color = &HFF000000             '縁取り色
+        My.Settings.DefFormat_Stamp_Pen_Color = Color.Black.ToArgb      '縁取り色
         My.Settings.DefFormat_Stamp_Pen_Alpha = 255                    '縁取り色（アルファ）
 
         Dim s As String
@@ -269,12 +266,12 @@ Partial Public Class StampTextDialog
         s += vbCrLf & "縁取り なし"
 
         ' The open dialog keeps its current controls; only the settings are reset.
-        MessageBox.Show("保存済みの既定の書式を以下の通りリセットしました。" & Chr(13) & Chr(10) & "リセット内容は、次回以降に本ダイアログを開いた際に反映されます。" & Chr(13) & Chr(10) & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show("保存済みの既定の書式を以下の通りリセットしました。" & vbCrLf & "リセット内容は、次回以降に本ダイアログを開いた際に反映されます。" & vbCrLf & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
 
     Private Sub SetDefaultMenuItem_Click(sender As Object, e As EventArgs) Handles SetDefaultMenuItem.Click
-        If MessageBox.Show("現在の書式を、文字スタンプを新規作成する際の既定の書式に設定します。" & Chr(13) & Chr(10) & "続けてよろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
+        If MessageBox.Show("現在の書式を、文字スタンプを新規作成する際の既定の書式に設定します。" & vbCrLf & "続けてよろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -290,22 +287,22 @@ Partial Public Class StampTextDialog
 
             Select Case True
                 Case rdoAlignLeft_VAlignTop.Checked
-                    My.Settings.DefFormat_Stamp_VAlign = 0
+                    My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
                 Case rdoAlignCenter_VAlignMiddle.Checked
-                    My.Settings.DefFormat_Stamp_VAlign = 1
+                    My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Middle
                 Case rdoAlignRight_VAlignBottom.Checked
-                    My.Settings.DefFormat_Stamp_VAlign = 2
+                    My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Bottom
             End Select
         Else
             My.Settings.DefFormat_Stamp_VAlign = 0
 
             Select Case True
                 Case rdoAlignLeft_VAlignTop.Checked
-                    My.Settings.DefFormat_Stamp_Align = 0
+                    My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
                 Case rdoAlignCenter_VAlignMiddle.Checked
-                    My.Settings.DefFormat_Stamp_Align = 1
+                    My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Center
                 Case rdoAlignRight_VAlignBottom.Checked
-                    My.Settings.DefFormat_Stamp_Align = 2
+                    My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Right
             End Select
 
         End If
@@ -317,13 +314,13 @@ Partial Public Class StampTextDialog
             My.Settings.DefFormat_Stamp_Brush_Color = btnBrush_Color.BackColor.ToArgb         '塗り色
             ' The track bar runs 0 to 100, so the stored alpha is 255 minus that, a range of 155
             ' to 255; 30% gives 225.
-            My.Settings.DefFormat_Stamp_Brush_Alpha = CByte(255 - trbBrushTransparencyPer.Value)     '塗り色（アルファ）
+            My.Settings.DefFormat_Stamp_Brush_Alpha = 255 - trbBrushTransparencyPer.Value     '塗り色（アルファ）
         End If
         My.Settings.DefFormat_Stamp_Pen_Checked = chkPen.Checked          '縁取り
         If chkPen.Checked Then
             My.Settings.DefFormat_Stamp_Pen_Weight = CSng(Val(cboPen_Weight.Text))              '縁取り太（ペン太さ）
             My.Settings.DefFormat_Stamp_Pen_Color = btnPen_Color.BackColor.ToArgb           '縁取り色
-            My.Settings.DefFormat_Stamp_Pen_Alpha = CByte(255 - trbPenTransparencyPer.Value)           '縁取り色（アルファ）
+            My.Settings.DefFormat_Stamp_Pen_Alpha = 255 - trbPenTransparencyPer.Value           '縁取り色（アルファ）
         End If
 
         Dim s As String
@@ -334,7 +331,7 @@ Partial Public Class StampTextDialog
         s += vbCrLf & "塗潰し" & IIf(chkBrush.Checked, " 色=RGB(" & btnBrush_Color.BackColor.R.ToString & "," & btnBrush_Color.BackColor.G.ToString & "," & btnBrush_Color.BackColor.B.ToString & IIf(AppState.AlphaFromTransparency, ",Alpha=" & (255 - trbBrushTransparencyPer.Value).ToString(), "").ToString() & ")", "なし").ToString()
         s += vbCrLf & "縁取り" & IIf(chkPen.Checked, " 色=RGB(" & btnPen_Color.BackColor.R.ToString & "," & btnPen_Color.BackColor.G.ToString & "," & btnPen_Color.BackColor.B.ToString & IIf(AppState.AlphaFromTransparency, ",Alpha=" & (255 - trbPenTransparencyPer.Value).ToString(), "").ToString() & ")、太さ=" & cboPen_Weight.Text, "なし").ToString()
 
-        MessageBox.Show("以下の内容を既定の書式として設定しました。" & Chr(13) & Chr(10) & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Question)
+        MessageBox.Show("以下の内容を既定の書式として設定しました。" & vbCrLf & s, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Question)
 
     End Sub
 
@@ -356,7 +353,7 @@ Partial Public Class StampTextDialog
                                          , System.Drawing.GraphicsUnit.Pixel)
 
             Dim stringFormat As New StringFormat()
-            Dim P_ As Integer
+            Dim margin As Integer
             Dim MySize As SizeF
 
             'ビットマップ・グラフィックオブジェクトを準備
@@ -382,9 +379,9 @@ Partial Public Class StampTextDialog
             stringFormat = Nothing
 
             'トータル的な量を補正するための追加ピクセル数
-            P_ = 10 + CInt(IIf(chkPen.Checked, Val(cboPen_Weight.Text) * 2, 0))
+            margin = 10 + CInt(IIf(chkPen.Checked, Val(cboPen_Weight.Text) * 2, 0))
 
-            result = New Drawing.Size(CInt(MySize.Width + P_), CInt(MySize.Height + P_))
+            result = New Drawing.Size(CInt(MySize.Width + margin), CInt(MySize.Height + margin))
         End If
 
         Return result
@@ -407,7 +404,7 @@ Partial Public Class StampTextDialog
 
     Private Sub SizeResetButton_Click(sender As Object, e As EventArgs) Handles SizeResetButton.Click
         '配置範囲リセット
-        If MessageBox.Show("配置サイズをリセットします。" & Chr(13) & Chr(10) & "よろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Exit Sub
+        If MessageBox.Show("配置サイズをリセットします。" & vbCrLf & "よろしいですか？", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Exit Sub
         ' Disabling the button means the reset can be asked for only once while the dialog is
         ' open.
         Me.bBtnSizeResetClick = True

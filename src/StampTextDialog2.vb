@@ -109,7 +109,7 @@ Partial Public Class StampTextDialog2
         End If
         btnOK.Enabled = If(txtText.Text = "" OrElse chkBrush.Checked = False AndAlso chkPen.Checked = False, False, True)
     End Sub
-    Private Sub btnBrush_Color_Click(sender As Object, e As System.EventArgs) _
+    Private Sub ColorButton_Click(sender As Object, e As System.EventArgs) _
         Handles btnPen_Color.Click, btnBrush_Color.Click
         Dim nDlg As New ColorDialog
         With nDlg
@@ -143,14 +143,14 @@ Partial Public Class StampTextDialog2
         FormEnableOrDisable()
     End Sub
 
-    Private Sub useFont_V_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles useFont_Name.SelectionChanged
+    Private Sub Font_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles useFont_Name.SelectionChanged
         If bolChanging Then Exit Sub
         bolChanging = True
-        setFontName()
+        ApplyPreviewFont()
         bolChanging = False
         FormEnableOrDisable()
     End Sub
-    Private Sub setFontName()
+    Private Sub ApplyPreviewFont()
         txtText.Font = New Font(useFont_Name.Text, txtText.Font.Size)
         'フォントの有効性の確認
         Try
@@ -173,14 +173,14 @@ Partial Public Class StampTextDialog2
     End Sub
     Private Sub cmsKitei_Reset_Click(sender As Object, e As System.EventArgs) Handles ResetDefaultItem.Click
         If MessageBox.Show("保存済みの既定の書式をリセットします。" & vbCrLf & "続けてよろしいですか？", _
-                            My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = vbCancel Then
+                            My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
         My.Settings.DefFormat_Stamp_Font_Name = ""
         My.Settings.DefFormat_Stamp_Font_V = False
-        My.Settings.DefFormat_Stamp_Align = 0
-        My.Settings.DefFormat_Stamp_VAlign = 0
+        My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
+        My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
         My.Settings.DefFormat_Stamp_Brush_Checked = True
         My.Settings.DefFormat_Stamp_Brush_Color = Color.Black.ToArgb
         My.Settings.DefFormat_Stamp_Brush_Alpha = 255
@@ -189,10 +189,8 @@ Partial Public Class StampTextDialog2
         My.Settings.DefFormat_Stamp_Pen_Color = Color.Black.ToArgb
         My.Settings.DefFormat_Stamp_Pen_Alpha = 255
 
-        Dim strFont_V As String
         Dim strFontInfo As String = ""
-        strFont_V = useFont_Name.DefaultFontName
-        strFontInfo &= vbCrLf & "フォント=" & strFont_V
+        strFontInfo &= vbCrLf & "フォント=" & useFont_Name.DefaultFontName
         strFontInfo &= vbCrLf & "横書き(左揃え)"
 
         strFontInfo &= vbCrLf & "塗潰し" & " 色=RGB(0,0,0)"
@@ -206,7 +204,7 @@ Partial Public Class StampTextDialog2
     Private Sub cmsKitei_Set_Click(sender As Object, e As System.EventArgs) Handles SetDefaultItem.Click
         If MessageBox.Show("現在の書式を、文字スタンプを新規作成する際の既定の書式に設定します。" & vbCrLf & _
                      "続けてよろしいですか？", _
-                        My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = vbCancel Then
+                        My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -216,16 +214,16 @@ Partial Public Class StampTextDialog2
         If chkFont_V.Checked Then
             My.Settings.DefFormat_Stamp_Align = 2
             Select Case True
-                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_VAlign = 0
-                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_VAlign = 1
-                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_VAlign = 2
+                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
+                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Middle
+                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Bottom
             End Select
         Else
             My.Settings.DefFormat_Stamp_VAlign = 0
             Select Case True
-                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_Align = 0
-                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_Align = 1
-                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_Align = 2
+                Case rdoAlignLeft_VAlignTop.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
+                Case rdoAlignCenter_VAlignMiddle.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Center
+                Case rdoAlignRight_VAlignBottom.Checked : My.Settings.DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Right
             End Select
         End If
         My.Settings.DefFormat_Stamp_Brush_Checked = chkBrush.Checked      '塗潰し
@@ -235,15 +233,13 @@ Partial Public Class StampTextDialog2
         End If
         My.Settings.DefFormat_Stamp_Pen_Checked = chkPen.Checked         '線色
         If chkPen.Checked Then
-            My.Settings.DefFormat_Stamp_Pen_Weight = CSng(Val(Me.PenWeightSpinner.Value))     '線色太さ
+            My.Settings.DefFormat_Stamp_Pen_Weight = CSng(PenWeightSpinner.Value)     '線色太さ
             My.Settings.DefFormat_Stamp_Pen_Color = btnPen_Color.BackColor.ToArgb
             My.Settings.DefFormat_Stamp_Pen_Alpha = 255 - trbPenTransparencyPer.Value
         End If
 
-        Dim strFont_V As String
         Dim strFontInfo As String = ""
-        strFont_V = useFont_Name.Text
-        strFontInfo &= vbCrLf & "フォント=" & strFont_V
+        strFontInfo &= vbCrLf & "フォント=" & useFont_Name.Text
         strFontInfo &= vbCrLf & IIf(chkFont_V.Checked, "縦書き(" & IIf(rdoAlignLeft_VAlignTop.Checked, "上", _
                                                                  IIf(rdoAlignCenter_VAlignMiddle.Checked, _
                                                                 "中央", "下").ToString).ToString & "揃え)", _
@@ -301,11 +297,11 @@ Partial Public Class StampTextDialog2
                                  CInt(nSize.Height + nPenAddWidth))
     End Function
 
-    Private Sub trbPenTransparencyPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles trbBrushTransparencyPer.ValueChanged
+    Private Sub trbBrushTransparencyPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles trbBrushTransparencyPer.ValueChanged
         BrushAlphaLabel2.Text = "(" & trbBrushTransparencyPer.Value.ToString & "%)"
     End Sub
 
-    Private Sub trbLineTransparencyPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles trbPenTransparencyPer.ValueChanged
+    Private Sub trbPenTransparencyPer_ValueChanged(sender As System.Object, e As System.EventArgs) Handles trbPenTransparencyPer.ValueChanged
         PenAlphaLabel2.Text = "(" & trbPenTransparencyPer.Value.ToString & "%)"
     End Sub
 #End Region

@@ -22,7 +22,7 @@ Partial Public Class StampTextForm
     ''' This is set while a Validated handler rewrites a box's text. The change handlers check it to
     ''' skip their own reaction to that rewrite.
     ''' </summary>
-    Private _splitTerm As Boolean = False
+    Private _suppressEvents As Boolean = False
 
     Private _reduceWidth As Integer = 0
 
@@ -70,7 +70,7 @@ Partial Public Class StampTextForm
     ''' </summary>
     Private Sub StampTextForm_Load(sender As Object, e As EventArgs)
         Dim source As c_Item = If(_Mode = EditMode.Edit, Item, StampDefaultFormat.DefaultTextItem())
-        _splitTerm = True
+        _suppressEvents = True
         With source
             StampDefaultFormat.ShowTextFormat(source, txtText, useFont_Name, chkFont_V, {rdoAlignLeft_VAlignTop, rdoAlignCenter_VAlignMiddle, rdoAlignRight_VAlignBottom}, chkBrush, btnBrush_Color, trbBrushTransparencyPer, chkPen, btnPen_Color, trbPenTransparencyPer)
             cboFont_Size.Text = .TextInfo.Font_Size.ToString("0 px")
@@ -81,7 +81,7 @@ Partial Public Class StampTextForm
                 AngleUpDown.Value = CDec(.Angle)
             End If
         End With
-        _splitTerm = False
+        _suppressEvents = False
         UpdateTextFont()
         MeasureTextSize()
         UpdateControlState()
@@ -122,7 +122,7 @@ Partial Public Class StampTextForm
 
         ' OK needs non-empty text and at least one of fill or outline, otherwise nothing would be
         ' drawn.
-        btnOK.Enabled = (If(txtText.Text = "" OrElse (chkBrush.Checked = False AndAlso chkPen.Checked = False), 0, 1)) <> 0
+        btnOK.Enabled = Not (txtText.Text = "" OrElse (chkBrush.Checked = False AndAlso chkPen.Checked = False))
 
         ' The same three buttons mean left/centre/right for horizontal text and top/middle/bottom
         ' for vertical text, so only their icons change.
@@ -142,7 +142,7 @@ Partial Public Class StampTextForm
     ''' This handler serves both colour buttons. Each button's BackColor holds its chosen colour and
     ''' is the value read when saving.
     ''' </summary>
-    Private Sub btnColor_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
+    Private Sub ColorButton_Click(sender As Object, e As EventArgs) Handles btnBrush_Color.Click, btnPen_Color.Click
         Dim col As New ColorDialog
         With col
             .Color = DirectCast(sender, Button).BackColor
@@ -155,19 +155,19 @@ Partial Public Class StampTextForm
     End Sub
 
     Private Sub cboPen_Weight_TextChanged(sender As Object, e As EventArgs) Handles cboPen_Weight.TextChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         MeasureTextSize()
         UpdateControlState()
     End Sub
     Private Sub chkPen_CheckedChanged(sender As Object, e As EventArgs) Handles chkPen.CheckedChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         MeasureTextSize()
         UpdateControlState()
     End Sub
     Private Sub txtText_TextChanged(sender As Object, e As EventArgs) Handles txtText.TextChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         ' A hidden open icon means the size panel is expanded, so sizes are measured live only
         ' then. Otherwise measuring waits for Validated or for the panel to be opened.
@@ -178,30 +178,30 @@ Partial Public Class StampTextForm
         UpdateControlState()
     End Sub
     Private Sub txtText_Validated(sender As Object, e As EventArgs) Handles txtText.Validated
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         MeasureTextSize()
     End Sub
     Private Sub chkBrush_CheckedChanged(sender As Object, e As EventArgs) Handles chkBrush.CheckedChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         UpdateControlState()
     End Sub
 
     Private Sub cboFont_Size_Validated(sender As Object, e As EventArgs) Handles cboFont_Size.Validated
-        If _splitTerm Then Exit Sub
-        _splitTerm = True
+        If _suppressEvents Then Exit Sub
+        _suppressEvents = True
 
         ' Val reads only the leading number, so "12 px" gives 12; the size is held between
         ' FontSizeMinimum and FontSizeMaximum, so empty text gives 3. The guard flag is set around
         ' this so the resulting TextChanged does not re-measure or restyle the preview.
         cboFont_Size.Text = Math.Max(FontSizeMinimum, Math.Min(FontSizeMaximum, Val(cboFont_Size.Text))).ToString("0 px")
 
-        _splitTerm = False
+        _suppressEvents = False
     End Sub
     Private Sub cboPen_Weight_Validated(sender As Object, e As EventArgs) Handles cboPen_Weight.Validated
-        If _splitTerm Then Exit Sub
-        _splitTerm = True
+        If _suppressEvents Then Exit Sub
+        _suppressEvents = True
 
         ' One step of pen weight. For example, a division of 4 gives steps of 0.25 px.
         Dim PenUnit = CSng(1 / AppState.PenWeightDivision)
@@ -219,10 +219,10 @@ Partial Public Class StampTextForm
             cboPen_Weight.Text = PenWeight.ToString("0 px")
         End If
 
-        _splitTerm = False
+        _suppressEvents = False
     End Sub
     Private Sub Font_Changed(sender As Object, e As EventArgs) Handles useFont_Name.SelectionChanged, cboFont_Size.TextChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         MeasureTextSize()
         UpdateTextFont()
@@ -230,8 +230,7 @@ Partial Public Class StampTextForm
     Private Sub UpdateTextFont()
         ' The preview font is held between 10 and 72 px so the text box stays readable. For
         ' example, a size of 200 is previewed at 72, and the tip below says so.
-        Dim f As New Font(useFont_Name.Text, Math.Max(10.0!, Math.Min(72.0!, CSng(Val(cboFont_Size.Text)))), FontStyle.Regular, GraphicsUnit.Pixel)
-        txtText.Font = f
+        txtText.Font = New Font(useFont_Name.Text, Math.Max(10.0!, Math.Min(72.0!, CSng(Val(cboFont_Size.Text)))), FontStyle.Regular, GraphicsUnit.Pixel)
 
         Dim _i = Val(cboFont_Size.Text)
         If _i < 10.0! Then
@@ -246,7 +245,7 @@ Partial Public Class StampTextForm
         End If
     End Sub
     Private Sub chkFont_V_CheckedChanged(sender As Object, e As EventArgs) Handles chkFont_V.CheckedChanged
-        If _splitTerm Then Exit Sub
+        If _suppressEvents Then Exit Sub
 
         ' Vertical writing swaps the text's axes, so the width and height ratios are swapped to
         ' keep the placed shape the same.
@@ -285,8 +284,8 @@ Partial Public Class StampTextForm
             .DefFormat_Stamp_Font_Size = 72.0!
             .DefFormat_Stamp_Font_V = False
 
-            .DefFormat_Stamp_Align = 0
-            .DefFormat_Stamp_VAlign = 0
+            .DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
+            .DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
 
             .DefFormat_Stamp_Brush_Checked = True
             .DefFormat_Stamp_Brush_Color = Color.Black.ToArgb
@@ -329,22 +328,22 @@ Partial Public Class StampTextForm
                 'グリフ文字縦置きの場合
                 .DefFormat_Stamp_Align = 2
                 If True = rdoAlignLeft_VAlignTop.Checked Then
-                    .DefFormat_Stamp_VAlign = 0
+                    .DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Top
                 ElseIf True = rdoAlignCenter_VAlignMiddle.Checked Then
-                    .DefFormat_Stamp_VAlign = 1
+                    .DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Middle
                 ElseIf True = rdoAlignRight_VAlignBottom.Checked Then
-                    .DefFormat_Stamp_VAlign = 2
+                    .DefFormat_Stamp_VAlign = c_Item.gs_Text.gs_Text_VAlign.Bottom
                 End If
 
             Else
                 'グリフ文字横置きの場合
                 .DefFormat_Stamp_VAlign = 0
                 If True = rdoAlignLeft_VAlignTop.Checked Then
-                    .DefFormat_Stamp_Align = 0
+                    .DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Left
                 ElseIf True = rdoAlignCenter_VAlignMiddle.Checked Then
-                    .DefFormat_Stamp_Align = 1
+                    .DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Center
                 ElseIf True = rdoAlignRight_VAlignBottom.Checked Then
-                    .DefFormat_Stamp_Align = 2
+                    .DefFormat_Stamp_Align = c_Item.gs_Text.gs_Text_Align.Right
                 End If
             End If
 
@@ -355,7 +354,7 @@ Partial Public Class StampTextForm
                 .DefFormat_Stamp_Brush_Color = btnBrush_Color.BackColor.ToArgb
                 ' Alpha is 255 minus the track value, with the track running 0 to 100. So 40
                 ' stores 215, and the lowest stored alpha is 155.
-                .DefFormat_Stamp_Brush_Alpha = CByte(255 - trbBrushTransparencyPer.Value)
+                .DefFormat_Stamp_Brush_Alpha = 255 - trbBrushTransparencyPer.Value
             End If
             .DefFormat_Stamp_Pen_Checked = chkPen.Checked
             ' Weight, colour and alpha are written only while the outline is on. Otherwise the
@@ -363,7 +362,7 @@ Partial Public Class StampTextForm
             If chkPen.Checked = True Then
                 .DefFormat_Stamp_Pen_Weight = CSng(Val(cboPen_Weight.Text))
                 .DefFormat_Stamp_Pen_Color = btnPen_Color.BackColor.ToArgb
-                .DefFormat_Stamp_Pen_Alpha = CByte(255 - trbPenTransparencyPer.Value)
+                .DefFormat_Stamp_Pen_Alpha = 255 - trbPenTransparencyPer.Value
             End If
         End With
 
@@ -371,24 +370,24 @@ Partial Public Class StampTextForm
         Dim InfoMessage As String
         InfoMessage = ""
         InfoMessage += vbCrLf + "フォント=" + useFont_Name.Text + "(" + cboFont_Size.Text + "px)"
-        InfoMessage += vbCrLf + If(chkFont_V.Checked, "縦書き(" + If(rdoAlignLeft_VAlignTop.Checked, "上", If(rdoAlignCenter_VAlignMiddle.Checked, "中央", "下").ToString).ToString + "揃え)", _
-                                                 "横書き(" + If(rdoAlignLeft_VAlignTop.Checked, "左", If(rdoAlignCenter_VAlignMiddle.Checked, "中央", "右").ToString).ToString + "揃え)").ToString
+        InfoMessage += vbCrLf + If(chkFont_V.Checked, "縦書き(" + If(rdoAlignLeft_VAlignTop.Checked, "上", If(rdoAlignCenter_VAlignMiddle.Checked, "中央", "下")) + "揃え)", _
+                                                 "横書き(" + If(rdoAlignLeft_VAlignTop.Checked, "左", If(rdoAlignCenter_VAlignMiddle.Checked, "中央", "右")) + "揃え)")
         InfoMessage += vbCrLf + "塗潰し" + _
             If(chkBrush.Checked, _
                " 色=RGB(" + btnBrush_Color.BackColor.R.ToString + "," + _
                             btnBrush_Color.BackColor.G.ToString + "," + _
                             btnBrush_Color.BackColor.B.ToString + _
-                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbBrushTransparencyPer.Value).ToString, "").ToString + _
+                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbBrushTransparencyPer.Value).ToString, "") + _
                ")", _
-               "なし").ToString
+               "なし")
         InfoMessage += vbCrLf + "縁取り" + _
             If(chkPen.Checked, _
                " 色=RGB(" + btnPen_Color.BackColor.R.ToString + "," + _
                             btnPen_Color.BackColor.G.ToString + "," + _
                             btnPen_Color.BackColor.B.ToString + _
-                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbPenTransparencyPer.Value).ToString, "").ToString + _
+                            If(AppState.AlphaFromTransparency, ",Alpha=" + (255 - trbPenTransparencyPer.Value).ToString, "") + _
                ")、太さ=" + cboPen_Weight.Text, _
-               "なし").ToString
+               "なし")
 
 
         MessageBox.Show("以下の内容を既定の書式として設定しました。" + vbCrLf + InfoMessage, _
@@ -408,7 +407,6 @@ Partial Public Class StampTextForm
         If CSng(Val(cboFont_Size.Text)) <= 0 Then Exit Sub
 
         Dim f As Font
-        Dim p As Point
         Dim s As New Size
 
         f = New Font(useFont_Name.Text, CSng(Val(cboFont_Size.Text)), FontStyle.Regular, GraphicsUnit.Pixel)
@@ -432,8 +430,8 @@ Partial Public Class StampTextForm
 
         ' The margin is 10 px plus twice the outline weight when the outline is on. For example, a
         ' 3 px pen adds 16 px to both width and height.
-        Dim mj As Integer = 10 + CInt(IIf(chkPen.Checked, Val(cboPen_Weight.Text) * 2, 0))
-        s = New Size(CInt(fSize.Width + mj), CInt(fSize.Height + mj))
+        Dim margin As Integer = 10 + CInt(IIf(chkPen.Checked, Val(cboPen_Weight.Text) * 2, 0))
+        s = New Size(CInt(fSize.Width + margin), CInt(fSize.Height + margin))
 
         WidthValueLabel.Text = s.Width.ToString("0 px")
         HeightValueLabel.Text = s.Height.ToString("0 px")
