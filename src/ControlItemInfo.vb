@@ -14,7 +14,8 @@ Public Class c_Item
 
     ''' <summary>
     ''' MemberwiseClone is shallow. Structures are copied by value, but SourceImageBuf arrays are
-    ''' shared and the image index fields point both items at the same entries in AppState.ItemImages.
+    ''' shared and the image index fields point both items at the same entries in
+    ''' AppState.ItemImages.
     ''' </summary>
     Private Function Clone() As Object Implements ICloneable.Clone
         Return Me.MemberwiseClone()

@@ -593,8 +593,8 @@ Partial Public Class MainForm
         StampInsertTextFromContextMenuItem.Visible = False
         StampPasteMenuItem.Visible = True
         StampPasteFromContextMenuItem.Visible = False
-        ' The separator and list-view entry come back only when ShowStampListInMenu is set. Otherwise they
-        ' stay hidden, as Opening left them.
+        ' The separator and list-view entry come back only when ShowStampListInMenu is set.
+        ' Otherwise they stay hidden, as Opening left them.
         If AppState.ShowStampListInMenu Then
             StampSeparator4.Visible = True
             StampListViewMenuItem.Visible = True

@@ -147,8 +147,8 @@ Public Class StampImageForm
         ' handlers running during this update.
         m_changing = True
 
-        ' The smallest width is one unit at the current scale, e.g. PenWeightDivision 4 gives 0.25; Max
-        ' keeps an empty or zero entry (Val returns 0) at that minimum.
+        ' The smallest width is one unit at the current scale, e.g. PenWeightDivision 4 gives 0.25;
+        ' Max keeps an empty or zero entry (Val returns 0) at that minimum.
         Dim penWidth_Min As Single = CSng(1 / AppState.PenWeightDivision)
         Dim penWidth As Single = CSng(Math.Max(penWidth_Min, GeometryHelper.RoundToStep(Val(cboPen_Weight.Text), penWidth_Min)))
 

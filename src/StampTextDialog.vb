@@ -153,8 +153,8 @@ Partial Public Class StampTextDialog
 
         bSuppressEvents = True
 
-        ' The step is one device pixel in px units, so with PenWeightDivision 4 the step is 0.25 and the
-        ' weight never goes below 0.25.
+        ' The step is one device pixel in px units, so with PenWeightDivision 4 the step is 0.25
+        ' and the weight never goes below 0.25.
         Dim penUnit As Single = CSng(1 / AppState.PenWeightDivision)
         ' Val reads only the leading number, so "1.5 px" gives 1.5 and text with no number gives
         ' 0, which Math.Max lifts to one step.
